@@ -1,0 +1,4 @@
+Partial Class BarcodeXtraReport_Stickersfour
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class BarcodeXtraReport_StickersfournewFenlavik
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class
