@@ -46,7 +46,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        txtOutputPath.Text = "C:\Licensing.dll"
+        txtOutputPath.Text = Library.LicenceFile
         ' Right("0" & n, 2) pads to two digits: 3 gives "03", 12 gives "12".
         txtStartDate.Text = Now.Year.ToString & "-" & Microsoft.VisualBasic.Right("0" & Now.Month.ToString, 2) & "-" & Microsoft.VisualBasic.Right("0" & Now.Day.ToString, 2)
     End Sub
