@@ -98,7 +98,7 @@ Public Class BillOfMaterial
     ''' Only a button captioned "Refresh" does anything: it re-queries the active locations. Other
     ''' buttons pass through untouched.
     ''' </summary>
-    Private Sub lkpLocations_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub lkpLocations_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lkpLocation.ButtonClick
         If e.Button.Caption = "Refresh" Then
             PopulateLocations()
         End If
@@ -622,7 +622,7 @@ P1:
                     oConn.ExecuteNonQuery(cmd.GetCommand_InventoryLedger_Insert(dtpDate.EditValue, strProductCode, txtBillNo.Text, GetSourceName(Sources.Bill_Of_Material), dblOpeningStock, dblClosingStock, dblOpeningValue, dblClosingValue, g_SelectedCompanyCode, 0, 0, strAttributes_Input_Input), True)
 
                     'Update Item Movement table
-                    oConn.ExecuteNonQuery(cmd.GetCommand_StockTransfers_Insert(CType(nTransferID, Decimal), i + 1, dtpDate.EditValue, lkpLocation.EditValue, GetSourceName(Sources.Bill_Of_Material), strProductCode, strAttributes_Input_Input, dblQuantity, mdlGeneral.LoginedUserName), True)
+                    oConn.ExecuteNonQuery(cmd.GetCommand_StockTransfers_Insert(CType(nTransferID, Decimal), i + 1, dtpDate.EditValue, GetSourceName(Sources.Bill_Of_Material), lkpLocation.EditValue, strProductCode, strAttributes_Input_Input, dblQuantity, mdlGeneral.LoginedUserName), True)
 
                     '****************************************
                     strUnit = GridViewInput.GetRowCellValue(i, "Unit")
@@ -990,7 +990,7 @@ P1:
     ''' Rebuilding through FillData swaps the item lookups so that Current Stock reflects the chosen
     ''' location. It also re-creates the attribute and account editors.
     ''' </summary>
-    Private Sub lkpLocation_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub lkpLocation_EditValueChanged(sender As Object, e As EventArgs) Handles lkpLocation.EditValueChanged
 
         FillData()
 

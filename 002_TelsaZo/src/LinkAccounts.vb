@@ -38,7 +38,7 @@ Public Class LinkAccounts
         GridView1.Columns("AccountCode").Width = 200
 
         If g_bCustomChartOfAccountsSetup = False Then
-            GridView1.Columns(1).OptionsColumn.ReadOnly = True
+            GridView1.Columns(2).OptionsColumn.ReadOnly = True
             btnSave.Text = "OK"
         Else
             btnSave.Text = "Save Changes"

@@ -998,8 +998,7 @@ Public Class PrintBarcodes
         Else
             ' Same Int16 limit of 32767 as in the preview handler.
             g_PrintCopies = CType(txtCopies.Text, Int16)
-            ' Thermal, NameAndPrice and ThreeStickers pass False and print directly; the A4 branch
-            ' calls printcomand with True, which opens a preview dialog for each page.
+            ' Every branch passes False, so each layout, A4 pages included, prints directly.
             If LabelPrinterType = LabelPrinters.Thermal Then
                 PrintReport(False)
             ElseIf LabelPrinterType = LabelPrinters.NameAndPrice Then
@@ -1007,7 +1006,7 @@ Public Class PrintBarcodes
             ElseIf LabelPrinterType = LabelPrinters.ThreeStickers Then
                 PrintReport_Stickers(False)
             ElseIf LabelPrinterType = LabelPrinters.A4Stickers Then
-                printcomand(True)
+                printcomand(False)
             End If
         End If
     End Sub

@@ -282,7 +282,7 @@ Partial Public Class ProductsManager
     ''' holding the first one with no clash. There is no attempt limit, so the loop keeps drawing
     ''' for as long as every candidate collides.
     ''' </summary>
-    Sub GetNewBarcode()
+    Sub GetNewBarcode() Handles Button7.Click
 
         Dim s As String = GetRandomBarcode()
 

@@ -212,7 +212,7 @@ Partial Public Class PurchaseBill
 
             ' The supplier balance grows by the bill's total amount, taken from txtTotalAmount
             ' when the method started.
-            conn.ExecuteNonQuery("Update Suppliers Set Balance = Balance + " & TotalAmount & "Where Code='" & Replace(CStr(Me.lkpSuppliers.EditValue), "'", "''") & "'")
+            conn.ExecuteNonQuery("Update Suppliers Set Balance = Balance + " & TotalAmount & " Where Code='" & Replace(CStr(Me.lkpSuppliers.EditValue), "'", "''") & "'")
 
 
             Dim SupplierBalance As Double

@@ -519,7 +519,15 @@ Partial Public Class PurchaseBill
 
     End Sub
     Sub PrintReport_Stickers(ByVal ProductName As String, ByVal Price As Double, ByVal Barcode As String, ByVal copies As Short)
-
-
+        Dim report As New BarcodeXtraReport_Stickers
+        g_PrintCopies = copies
+        report.Label = ProductName
+        report.Price = Price
+        report.BarcodeData = Barcode
+        AddHandler report.PrintingSystem.StartPrint, AddressOf XtraReport1_PrintingSystem_StartPrint
+        report.ShowPrintStatusDialog = False
+        report.ShowPrintMarginsWarning = False
+        report.CreateDocument()
+        report.Print()
     End Sub
 End Class

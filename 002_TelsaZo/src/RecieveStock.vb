@@ -298,4 +298,23 @@ Public Class RecieveStock
         XtraSuiteFunctions.SearchLookupEdit(SearchLookUpEditProducts, dt, 8, 1000, "Code", "Name", "Code,Name,PurchasePrice,SalePrice,Company,Shelf,Formulation,StockOnHand", "50,250,100,100,150,100,100,100", "Code,Name,PurchasePrice,SalePrice,Company,Shelf,Formulation,StockOnHand", "Name", "")
     End Sub
 
+    Private Sub SearchLookUpEditSalesMan_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles SearchLookUpEditSalesMan.ButtonClick
+        If e.Button.Caption = "Refresh" Then
+            PopulateSalesMan()
+        ElseIf e.Button.Caption = "Add" Then
+            Dim obj As New EmployeeManager
+            obj.ShowDialog()
+            PopulateSalesMan()
+        End If
+    End Sub
+
+    Private Sub SearchLookUpEditProducts_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles SearchLookUpEditProducts.ButtonClick
+        If e.Button.Caption = "Refresh" Then
+            PopulateProductsSearchLookupEdit()
+        ElseIf e.Button.Caption = "Add" Then
+            Dim obj As New ProductsManager
+            obj.ShowDialog()
+            PopulateProductsSearchLookupEdit()
+        End If
+    End Sub
 End Class

@@ -33,7 +33,8 @@ Public Class ServicesType
             ' the database.
             If txtCategory.Text <> String.Empty Then
                 db.Open()
-                db.ExecuteNonQuery(cmd.GetCommand_EmployeeExpenseTypes_Insert(txtCategory.Text), True)
+                db.AddParameter("@Name", txtCategory.Text)
+                db.ExecuteNonQuery("Insert Into ServicesCatigory (ServicesCatigories) Values(@Name)")
                 ' Reached only when the insert did not throw, so a failed insert leaves the list
                 ' and the typed text as they were.
                 lstCategories.Items.Add(txtCategory.Text)
@@ -52,7 +53,8 @@ Public Class ServicesType
             Dim db As New DBConn
             Try
                 db.Open()
-                db.ExecuteNonQuery(cmd.GetCommand_EmployeeExpenseTypes_Delete(CStr(lstCategories.SelectedItem)), True)
+                db.AddParameter("@Name", CStr(lstCategories.SelectedItem))
+                db.ExecuteNonQuery("Delete From ServicesCatigory Where ServicesCatigories=@Name")
                 ' Removed only once the delete returned without error.
                 lstCategories.Items.Remove(lstCategories.SelectedItem)
             Catch ex As Exception
