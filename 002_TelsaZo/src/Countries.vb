@@ -10,7 +10,7 @@ Public Class Countries
         Title = "Countries"
         DBTableName = "Countries"
         DBKeyColumnName = "Code"
-        EntityList.Add(New EntityClass("Country", "Code", "Code", EntityClass.ValidationRules.IsNumeric, EntityClass.FieldVisibility.Hide, EntityClass.ControlTypes.TextBox, "MaxID", False))
-        EntityList.Add(New EntityClass("Country", "Country", "Country", EntityClass.ValidationRules.NotEmpty, EntityClass.FieldVisibility.Show, EntityClass.ControlTypes.TextBox, String.Empty, False))
+        EntityList.Add(New EntityClass("General", "Code", "Code", EntityClass.ValidationRules.IsNumeric, EntityClass.FieldVisibility.Hide, EntityClass.ControlTypes.TextBox, "MaxID", False))
+        EntityList.Add(New EntityClass("General", "Country", "Country", EntityClass.ValidationRules.NotEmpty, EntityClass.FieldVisibility.Show, EntityClass.ControlTypes.TextBox, String.Empty, False))
     End Sub
 End Class

@@ -12,21 +12,20 @@ Public Class MDIMain
 
     ''' <summary>
     ''' Makes the database ready (created from the shipped schema on the first start), loads the
-    ''' globals and options for company 1, and shows the settings wizard until it has been finished
-    ''' once (the wizard writes WizardCompleted=1 last).
+    ''' globals and options (with the currency) for company 1 and the user signed in to the
+    ''' machine, and shows the settings wizard until it has been finished once (the wizard writes
+    ''' WizardCompleted=1 last).
     ''' </summary>
     Private Sub MDIMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DBConn.EnsureDatabase()
         g_SelectedCompanyCode = "1"
         LoginedUserName = Environment.UserName
-        FillLinkedAccountsDataSet()
         Utility.GlobalOptions.LoadOptions()
 
         Dim DB As New DBConn
         Dim WizardCompleted As Object = Nothing
         Try
             DB.Open()
-            CurrencyCode = DB.ExecuteScalar("Select Code From Currency")
             WizardCompleted = DB.ExecuteScalar("Select Value From Options Where Name='WizardCompleted' ")
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -60,7 +59,7 @@ Public Class MDIMain
             frmTokens.EntityList.Add(New EntityClass("Token", "TokenTimeStamp", "Date", EntityClass.ValidationRules.NotEmpty, EntityClass.FieldVisibility.Show, EntityClass.ControlTypes.DatePicker, Now, False))
             frmTokens.EntityList.Add(New EntityClass("Token", "MRN", "Patient", EntityClass.ValidationRules.NotEmpty, EntityClass.FieldVisibility.Show, EntityClass.ControlTypes.LookupEdit, Nothing, False))
             frmTokens.EntityList.Add(New EntityClass("Token", "DoctorID", "Doctor", EntityClass.ValidationRules.NotEmpty, EntityClass.FieldVisibility.Show, EntityClass.ControlTypes.LookupEdit, Nothing, False))
-            frmTokens.EntityList.Add(New EntityClass("Token", "DoctorFee", "Doctor Fee", EntityClass.ValidationRules.IsNumeric, EntityClass.FieldVisibility.Show, EntityClass.ControlTypes.TextBox, 0, False))
+            frmTokens.EntityList.Add(New EntityClass("Token", "DoctorFee", "Doctor Fee", EntityClass.ValidationRules.IsNumeric, EntityClass.FieldVisibility.Show, EntityClass.ControlTypes.TextBox, "0", False))
             frmTokens.EntityList.Add(New EntityClass("Token", "IsActive", "Active", EntityClass.ValidationRules.OptionalValue, EntityClass.FieldVisibility.Hide, EntityClass.ControlTypes.CheckBox, True, False))
             frmTokens.LookupEditInfoList.Add(New LookupEditDBInfo With {.PopulateForColumnName = "MRN", .DBTableName = "Patients", .ValueMember = "MRN", .DisplayMember = "Name"})
             frmTokens.LookupEditInfoList.Add(New LookupEditDBInfo With {.PopulateForColumnName = "DoctorID", .DBTableName = "Staff", .ValueMember = "StaffID", .DisplayMember = "Name"})

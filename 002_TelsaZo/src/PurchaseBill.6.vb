@@ -211,6 +211,11 @@ Partial Public Class PurchaseBill
     ''' exception is swallowed, so a cell that will not convert leaves the row as it was.
     ''' </summary>
     Private Sub dgvPurchase_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPurchase.CellValueChanged
+        ' Mono raises CellValueChanged again for every write, even of an equal value, where .NET stops
+        ' once the value is the same; the writes below would then call this without end.
+        Static bRecalculating As Boolean
+        If bRecalculating Then Exit Sub
+        bRecalculating = True
         Try
             Dim NewQty As Double = CDbl(dgvPurchase.Rows(e.RowIndex).Cells("Quantity").Value)
             ' Columns are read by position here. Column 8 times the quantity gives the line total;
@@ -243,6 +248,7 @@ Partial Public Class PurchaseBill
         Catch ex As Exception
 
         End Try
+        bRecalculating = False
     End Sub
 
     Private Sub txtBarcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBarcode.TextChanged

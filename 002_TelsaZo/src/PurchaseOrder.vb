@@ -1193,6 +1193,11 @@ Public Class PurchaseOrder
     ''' refreshed too. Errors, such as a non-numeric edit, leave the line unchanged.
     ''' </summary>
     Private Sub dgvPurchase_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPurchaseOrder.CellValueChanged
+        ' Mono raises CellValueChanged again for every write, even of an equal value, where .NET stops
+        ' once the value is the same; the writes below would then call this without end.
+        Static bRecalculating As Boolean
+        If bRecalculating Then Exit Sub
+        bRecalculating = True
         Try
             Dim Qty As Double = CDbl(dgvPurchaseOrder.Rows(e.RowIndex).Cells("Quantity").Value)
             Dim LineTotal As Double = CDbl(dgvPurchaseOrder.Rows(e.RowIndex).Cells(8).Value) * Qty
@@ -1214,6 +1219,7 @@ Public Class PurchaseOrder
             UpdateTotals()
         Catch ex As Exception
         End Try
+        bRecalculating = False
     End Sub
 
 

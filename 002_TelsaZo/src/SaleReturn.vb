@@ -1165,6 +1165,11 @@ Public Class SaleReturn
     ''' calculation. Conversion errors are swallowed and leave the row as it was.
     ''' </summary>
     Private Sub dgvPurchase_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSR.CellValueChanged
+        ' Mono raises CellValueChanged again for every write, even of an equal value, where .NET stops
+        ' once the value is the same; the writes below would then call this without end.
+        Static bRecalculating As Boolean
+        If bRecalculating Then Exit Sub
+        bRecalculating = True
         Dim dbCon As New DBConn
         Try
             dbCon.Open()
@@ -1184,6 +1189,7 @@ Public Class SaleReturn
             dbCon.Close()
         End Try
 
+        bRecalculating = False
     End Sub
 
     ''' <summary>

@@ -207,7 +207,7 @@ Public Module mdlGeneral
     ''' </summary>
     Private Function GetLeafAccounts(ByVal CompanyCode As String, ByVal Header As Object) As DataTable
         Dim SQL As String = "Select AccountCode, Name as AccountName, AccountType From ChartOfAccounts Where CompanyCode=@p0 " & _
-                            "And AccountCode Not In (Select ParentAccountCode From ChartOfAccounts Where CompanyCode=@p0)"
+                            "And AccountCode Not In (Select ParentAccountCode From ChartOfAccounts Where CompanyCode=@p0 And ParentAccountCode Is Not Null)"
         If Header IsNot Nothing Then SQL &= " And AccountType=@p1"
         Dim dt As DataTable = TableP(Nothing, SQL & " Order By AccountCode", CompanyCode, If(Header Is Nothing, Nothing, Header.ToString))
         dt.Columns.Add("AccountCodeName", GetType(String), "AccountCode + ' - ' + AccountName")

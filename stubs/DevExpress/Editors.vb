@@ -113,6 +113,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             SetStyle(ControlStyles.Selectable, False)
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             _item = CreateItem()
             AddHandler _item.Changed, AddressOf ItemChanged
             Size = New Size(100, 20)
@@ -348,13 +349,10 @@ Namespace DevExpress.XtraEditors
                 If Not eb.Visible Then Continue For
                 If HasOwnDropButton AndAlso (eb.Kind = ButtonPredefines.Combo OrElse eb.Kind = ButtonPredefines.DropDown) Then Continue For
                 Dim b As New Button With {.Tag = eb, .Enabled = eb.Enabled, .TabStop = False, .Image = eb.Image}
-                Dim w As Integer
-                If eb.Image IsNot Nothing Then
-                    w = eb.Image.Width + 10
-                Else
-                    b.Text = If(eb.Caption <> "", eb.Caption, KindText(eb.Kind))
-                    w = TextRenderer.MeasureText(b.Text, Font).Width + 14
-                End If
+                b.Text = If(eb.Caption <> "" OrElse eb.Image IsNot Nothing, eb.Caption, KindText(eb.Kind))
+                b.TextImageRelation = If(eb.ImageLocation = ImageLocation.MiddleLeft, TextImageRelation.ImageBeforeText, TextImageRelation.ImageAboveText)
+                Dim w = TextRenderer.MeasureText(b.Text, Font).Width + 10
+                If eb.Image IsNot Nothing Then w = If(eb.ImageLocation = ImageLocation.MiddleLeft, w + eb.Image.Width, Math.Max(w, eb.Image.Width + 10))
                 If eb.Width > 0 Then w = eb.Width
                 b.SetBounds(x, 0, Math.Max(w, 20), _strip.Height)
                 b.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left

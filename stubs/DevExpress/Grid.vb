@@ -18,7 +18,7 @@ Namespace DevExpress.XtraGrid
     End Enum
 
     ''' <summary>
-    ''' The grid: a DataGridView (with a find box above and a summary footer below) that its MainView
+    ''' The grid: a DataGridView (with a find box above, a new-row line and a summary footer below) that its MainView
     ''' (a GridView) drives over a DataView of DataSource.
     ''' </summary>
     Public Class GridControl
@@ -30,6 +30,7 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly FindPanel As New Panel With {.Dock = DockStyle.Top, .Height = 28, .Visible = False}
         Friend ReadOnly FindBox As New TextBox With {.Left = 40, .Top = 4, .Width = 220}
         Friend ReadOnly Footer As New Panel With {.Dock = DockStyle.Bottom, .Height = 22, .Visible = False, .BackColor = SystemColors.Control}
+        Friend ReadOnly NewRowLink As New LinkLabel With {.Dock = DockStyle.Bottom, .Height = 20, .Text = "Click here to add a new row", .Visible = False, .TextAlign = ContentAlignment.MiddleLeft, .BackColor = SystemColors.Window}
         Private _mainView As BaseView, _source As Object
         Public ReadOnly Property ViewCollection As New ViewRepositoryCollection
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
@@ -47,6 +48,7 @@ Namespace DevExpress.XtraGrid
             FindPanel.Controls.AddRange(New Control() {New Label With {.Text = "Find", .Left = 6, .Top = 7, .AutoSize = True}, FindBox, clear})
             Controls.Add(Dgv)
             Controls.Add(FindPanel)
+            Controls.Add(NewRowLink)
             Controls.Add(Footer)
             AddHandler Dgv.DoubleClick, Sub(s, e) OnDoubleClick(e)
             AddHandler Dgv.Leave, Sub() If Dgv.IsCurrentCellInEditMode Then Dgv.EndEdit()
@@ -654,7 +656,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _prevRow As Integer = GridControl.InvalidRowHandle
         Private _prevCol As GridColumn
         Private _busy As Boolean, _hadGroups As Boolean
-        Private _inplace As XtraEditors.BaseEdit
+        Private _inplace As XtraEditors.BaseEdit, _pendingRow As DataRow
         Private ReadOnly _groups As New List(Of GroupInfo)
         Friend ReadOnly VisibleOrder As New List(Of GridColumn)
         Friend OwnerItem As RepositoryItemLookUpEditBase
@@ -701,6 +703,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler _dgv.KeyDown, Sub(s, e) RaiseEvent KeyDown(Me, e)
             AddHandler _dgv.DataError, Sub(s, e) e.ThrowException = False
             AddHandler _dgv.CellBeginEdit, AddressOf DgvCellBeginEdit
+            AddHandler _dgv.CellClick, Sub(s, e) If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso Not _dgv.ReadOnly Then _dgv.BeginEdit(True)
+            AddHandler _dgv.SizeChanged, Sub() FitColumns()
             AddHandler _dgv.CellFormatting, AddressOf DgvCellFormatting
             AddHandler _dgv.ColumnHeaderMouseClick, AddressOf DgvHeaderClick
             AddHandler _dgv.DataBindingComplete, Sub() ApplyGroupLayout()
@@ -715,6 +719,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                                                 End Sub
             AddHandler GridControl.Footer.Paint, AddressOf FooterPaint
             AddHandler GridControl.FindBox.TextChanged, Sub() ApplyFind()
+            AddHandler GridControl.NewRowLink.LinkClicked, Sub() AddNewRow()
             ApplyOptions()
             BindSource()
         End Sub
@@ -846,14 +851,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 dc.DataPropertyName = c.FieldName
                 dc.HeaderText = c.GetCaption()
                 dc.Visible = VisibleOrder.Contains(c)
-                If auto Then
-                    dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-                    dc.FillWeight = Math.Max(1, Math.Min(1000, c.Width))
-                Else
-                    dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
-                    dc.Width = Math.Max(5, c.Width)
-                End If
+                dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+                If Not auto Then dc.Width = Math.Max(5, c.Width)
             Next
+            If auto Then FitColumns()
+            If _dgv.CurrentCell IsNot Nothing AndAlso Not _dgv.Columns(_dgv.CurrentCell.ColumnIndex).Visible Then
+                Dim first = _dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                Try
+                    _dgv.CurrentCell = If(first Is Nothing, Nothing, _dgv.Rows(_dgv.CurrentCell.RowIndex).Cells(first.Index))
+                Catch ex As InvalidOperationException
+                End Try
+            End If
             Dim i = 0
             Dim order = VisibleOrder.OrderBy(Function(x) If(x.Fixed = FixedStyle.Left, 0, 1)).Concat(Columns.ToList().Where(Function(x) Not VisibleOrder.Contains(x))).ToList()
             For Each c In order
@@ -865,13 +873,26 @@ Namespace DevExpress.XtraGrid.Views.Grid
             GridControl.Footer.Invalidate()
         End Sub
 
+        ''' <summary>ColumnAutoWidth: the visible columns share the grid's width in proportion to their Width.</summary>
+        Private Sub FitColumns()
+            If _dgv Is Nothing OrElse Not OptionsView.ColumnAutoWidth Then Return
+            Dim cols = VisibleOrder.Where(Function(c) c.DgvColumn IsNot Nothing AndAlso c.DgvColumn.DataGridView IsNot Nothing).ToList()
+            Dim total = cols.Sum(Function(c) Math.Max(1, c.Width))
+            Dim bar = If(_dgv.Controls.OfType(Of VScrollBar)().Any(Function(v) v.Visible), SystemInformation.VerticalScrollBarWidth, 0)
+            Dim avail = _dgv.ClientSize.Width - bar - 3
+            If total = 0 OrElse avail <= 0 Then Return
+            For Each c In cols
+                c.DgvColumn.Width = Math.Max(10, CInt(avail * Math.Max(1, c.Width) / total))
+            Next
+        End Sub
+
         Private Sub ApplyOptions()
             If _dgv Is Nothing Then Return
             Dim editable = OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly
             _dgv.ReadOnly = Not editable
-            _dgv.AllowUserToAddRows = editable AndAlso OptionsView.NewItemRowPosition <> NewItemRowPosition.None
+            GridControl.NewRowLink.Visible = editable AndAlso OptionsView.NewItemRowPosition <> NewItemRowPosition.None
             _dgv.SelectionMode = If(editable, DataGridViewSelectionMode.CellSelect, DataGridViewSelectionMode.FullRowSelect)
-            _dgv.EditMode = DataGridViewEditMode.EditOnEnter
+            _dgv.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
             _dgv.MultiSelect = OptionsSelection.MultiSelect
             GridControl.Footer.Visible = OptionsView.ShowFooter
             ApplyColumns()
@@ -1281,6 +1302,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim row = If(_dgv.Rows(cell.RowIndex).IsNewRow, GridControl.NewItemRowHandle, cell.RowIndex)
             Dim col = TryCast(_dgv.Columns(cell.ColumnIndex).Tag, GridColumn)
             If row >= 0 Then _focused = row
+            DropPendingRow(GetDataRow(row))
             Dim oldRow = _prevRow, oldCol = _prevCol
             _prevRow = row : _prevCol = col
             If _busy Then Return
@@ -1308,32 +1330,41 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>
         ''' Puts an editor made from the column's ColumnEdit (with its buttons; Tag = the item) over the cell.
-        ''' What the user picks is written to the row at once (a pick in the empty last row adds a row).
+        ''' What the user picks is written to the row at once.
         ''' </summary>
         Private Sub ShowInplaceEditor(rowIndex As Integer, c As GridColumn)
             HideInplaceEditor()
             Dim ed = c.ColumnEdit.CreateEditor()
             ed.Tag = c.ColumnEdit
-            Dim isNew = _dgv.Rows(rowIndex).IsNewRow
-            ed.EditValue = If(isNew, Nothing, GetRowCellValue(rowIndex, c.FieldName))
+            ed.EditValue = GetRowCellValue(rowIndex, c.FieldName)
             Dim r = _dgv.GetCellDisplayRectangle(c.DgvColumn.Index, rowIndex, False)
             Dim h = Math.Min(r.Height, _dgv.RowTemplate.Height + 1)
             ed.SetBounds(r.X, r.Bottom - h, Math.Max(r.Width, 60), h)
-            AddHandler ed.EditValueChanged, Sub()
-                                                If Not isNew Then
-                                                    SetRowCellValue(rowIndex, c.FieldName, ed.EditValue)
-                                                ElseIf _view IsNot Nothing Then
-                                                    Dim drv = _view.AddNew()
-                                                    drv(c.FieldName) = If(ed.EditValue, DBNull.Value)
-                                                    drv.EndEdit()
-                                                    Dim added = Enumerable.Range(0, _view.Count).FirstOrDefault(Function(i) _view(i).Row Is drv.Row)
-                                                    RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(added, c, ed.EditValue))
-                                                    _dgv.BeginInvoke(New MethodInvoker(AddressOf HideInplaceEditor))
-                                                End If
-                                            End Sub
+            AddHandler ed.EditValueChanged, Sub() SetRowCellValue(rowIndex, c.FieldName, ed.EditValue)
             _inplace = ed
             _dgv.Controls.Add(ed)
             ed.Focus()
+        End Sub
+
+        ''' <summary>Adds an empty row and focuses it; it is dropped again if left with nothing entered.</summary>
+        Public Sub AddNewRow()
+            If _view Is Nothing Then Return
+            PostEditor()
+            Dim row = _view.Table.NewRow()
+            _view.Table.Rows.Add(row)
+            _pendingRow = row
+            Dim h = Enumerable.Range(0, _view.Count).FirstOrDefault(Function(i) _view(i).Row Is row)
+            FocusedRowHandle = h
+            If _dgv IsNot Nothing Then _dgv.Focus()
+        End Sub
+
+        Private Sub DropPendingRow(current As DataRow)
+            Dim p = _pendingRow
+            If p Is Nothing OrElse p Is current Then Return
+            _pendingRow = Nothing
+            If p.RowState = DataRowState.Added AndAlso p.Table.Columns.Cast(Of DataColumn)().All(Function(c) Object.Equals(p(c), c.DefaultValue)) Then
+                _dgv.BeginInvoke(New MethodInvoker(Sub() If p.RowState = DataRowState.Added Then p.Delete()))
+            End If
         End Sub
 
         Private Sub HideInplaceEditor()

@@ -110,7 +110,12 @@ Namespace DevExpress.Utils
             If _owner Is Nothing Then Return
             If _font IsNot Nothing Then _owner.Font = _font
             If Not _fore.IsEmpty Then _owner.ForeColor = _fore
-            If Not _back.IsEmpty Then _owner.BackColor = _back
+            If Not _back.IsEmpty Then
+                Try
+                    _owner.BackColor = _back
+                Catch ex As ArgumentException
+                End Try
+            End If
         End Sub
     End Class
 
@@ -146,10 +151,27 @@ Namespace DevExpress.Utils
         End Function
     End Class
 
-    ''' <summary>Serializable image list, so a resource file can carry an ImageCollection's pictures.</summary>
+    ''' <summary>The pictures of an ImageCollection as a resource file carries them (serialized, or a picture strip).</summary>
     <Serializable>
     Public Class ImageCollectionStreamer
         Public Property Images As New List(Of Image)
+
+        Public Sub New()
+        End Sub
+
+        ''' <summary>Reads a picture strip: square images side by side, each as high as the strip.</summary>
+        Public Sub New(stream As IO.Stream)
+            Using strip As New Bitmap(stream)
+                Dim side = strip.Height
+                For x As Integer = 0 To strip.Width - side Step Math.Max(1, side)
+                    Dim img As New Bitmap(side, side)
+                    Using g = Graphics.FromImage(img)
+                        g.DrawImage(strip, New Rectangle(0, 0, side, side), New Rectangle(x, 0, side, side), GraphicsUnit.Pixel)
+                    End Using
+                    Images.Add(img)
+                Next
+            End Using
+        End Sub
     End Class
 
     Public Class ImageCollectionImages

@@ -14,7 +14,7 @@ CREATE TABLE CompaniesManager (Code INT PRIMARY KEY, Name NVARCHAR(100) COLLATE 
 CREATE TABLE LocationsManager (Code INT PRIMARY KEY, Name NVARCHAR(100) COLLATE NOCASE, IsActive INT);
 
 -- Lookups --------------------------------------------------------------------------------------------
-CREATE TABLE Countries (Country NVARCHAR(100) COLLATE NOCASE PRIMARY KEY);
+CREATE TABLE Countries (Code INT PRIMARY KEY, Country NVARCHAR(100) COLLATE NOCASE UNIQUE);
 CREATE TABLE Terms (Code INT PRIMARY KEY, Description NVARCHAR(100) COLLATE NOCASE);
 CREATE TABLE Companies (Name NVARCHAR(100) COLLATE NOCASE PRIMARY KEY);
 CREATE TABLE Categories (Name NVARCHAR(100) COLLATE NOCASE PRIMARY KEY);
@@ -52,7 +52,7 @@ CREATE TABLE ProductAttributes (ProductCode INT, AttributeName NVARCHAR(100) COL
 CREATE TABLE ItemAttributesCurrentStock (ProductCode INT, Attributes NVARCHAR(255) COLLATE NOCASE, Stock FLOAT, Value FLOAT, InventoryAccountCode NVARCHAR(50) COLLATE NOCASE, COGSAccountCode NVARCHAR(50) COLLATE NOCASE, IncomeAccountCode NVARCHAR(50) COLLATE NOCASE, PRIMARY KEY (ProductCode, Attributes));
 CREATE TABLE ItemAttributesStockDetail (ProductCode INT, RowID INT, Attributes NVARCHAR(255) COLLATE NOCASE, SourceID INT, Source NVARCHAR(50) COLLATE NOCASE);
 CREATE TABLE StockByLocation (LocationCode INT, ProductCode INT, Attributes NVARCHAR(255) COLLATE NOCASE, Stock FLOAT, Value FLOAT, PRIMARY KEY (LocationCode, ProductCode, Attributes));
-CREATE TABLE StockTransfers (ID INT, RowID INT, TransferDate DATETIME, Source NVARCHAR(50) COLLATE NOCASE, LocationCode INT, ProductCode INT, Attributes NVARCHAR(255) COLLATE NOCASE, Quantity FLOAT, UserName NVARCHAR(100) COLLATE NOCASE, PRIMARY KEY (ID, RowID));
+CREATE TABLE StockTransfers (ID INT, RowID INT, TransferDate DATETIME, Source NVARCHAR(50) COLLATE NOCASE, LocationCode INT, ProductCode INT, Attributes NVARCHAR(255) COLLATE NOCASE, Quantity FLOAT, UserName NVARCHAR(100) COLLATE NOCASE);
 CREATE TABLE InventoryLedger (LedgerDate DATETIME, ProductCode INT, ReferenceNo INT, Source NVARCHAR(50) COLLATE NOCASE, OpeningStock FLOAT, ClosingStock FLOAT, OpeningValue FLOAT, ClosingValue FLOAT, CompanyCode INT, OpeningBonus FLOAT, ClosingBonus FLOAT, Attributes NVARCHAR(255) COLLATE NOCASE);
 CREATE TABLE ExpiryManager (ProductCode INT, BatchNo NVARCHAR(50) COLLATE NOCASE, Quantity FLOAT, ExpiryDate DATETIME, Bonus FLOAT, CompanyCode INT, PRIMARY KEY (ProductCode, BatchNo));
 
@@ -121,14 +121,14 @@ INSERT INTO Currency (Code, Name) VALUES ('PKR', 'Pakistani Rupee');
 INSERT INTO CompaniesManager VALUES (1, 'My Company');
 INSERT INTO LocationsManager VALUES (1, 'Main Store', 1);
 
-INSERT INTO Countries VALUES ('Pakistan');
-INSERT INTO Countries VALUES ('India');
-INSERT INTO Countries VALUES ('Bangladesh');
-INSERT INTO Countries VALUES ('China');
-INSERT INTO Countries VALUES ('United Arab Emirates');
-INSERT INTO Countries VALUES ('Saudi Arabia');
-INSERT INTO Countries VALUES ('United Kingdom');
-INSERT INTO Countries VALUES ('United States');
+INSERT INTO Countries VALUES (1, 'Pakistan');
+INSERT INTO Countries VALUES (2, 'India');
+INSERT INTO Countries VALUES (3, 'Bangladesh');
+INSERT INTO Countries VALUES (4, 'China');
+INSERT INTO Countries VALUES (5, 'United Arab Emirates');
+INSERT INTO Countries VALUES (6, 'Saudi Arabia');
+INSERT INTO Countries VALUES (7, 'United Kingdom');
+INSERT INTO Countries VALUES (8, 'United States');
 INSERT INTO Terms VALUES (1, 'Cash');
 INSERT INTO Terms VALUES (2, 'Net 15 Days');
 INSERT INTO Terms VALUES (3, 'Net 30 Days');
