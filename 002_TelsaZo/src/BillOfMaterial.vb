@@ -595,6 +595,15 @@ P1:
                     End If
 
 
+                    ' The opening figures are read through oConn before the decrements below, and
+                    ' the closing figures subtract this row's quantity and amount from them.
+                    ' Example: read 20 units worth 150, quantity 4, amount 50, giving a closing of
+                    ' 16 units worth 100.
+                    Dim dblOpeningStock As Double = mdlGeneral.GetStockForProductAttributes(strProductCode, strAttributes_Input_Input, oConn)
+                    Dim dblClosingStock As Double = dblOpeningStock - dblQuantity
+                    Dim dblOpeningValue As Double = mdlGeneral.GetCurrentValueForProductAttributes(strProductCode, strAttributes_Input_Input, oConn)
+                    Dim dblClosingValue As Double = dblOpeningValue - dblAmount
+
                     ' Takes the row's quantity and amount off the product's overall loose stock
                     ' and value. The product code is quoted with its apostrophes doubled.
                     oConn.ExecuteNonQuery("UPDATE ProductsManager SET CurrentValue = CurrentValue - " & dblAmount & ", CurrentStockLoose = CurrentStockLoose - " & dblQuantity & " WHERE Code='" & Replace(strProductCode, "'", "''") & "'")
@@ -607,15 +616,6 @@ P1:
                     ' Decrements the chosen location's stock for the same product and attributes
                     ' by the same quantity and amount.
                     oConn.ExecuteNonQuery(cmd.GetCommand_StockByLocation_UpdateDecrementStock(lkpLocation.EditValue, strProductCode, strAttributes_Input_Input, dblQuantity, dblAmount), True) 'UPDATE ITEM STOCK LOCATION WISE
-
-                    ' The opening figures are read through oConn after the decrements above, and
-                    ' the closing figures subtract this row's quantity and amount from them.
-                    ' Example: read 20 units worth 150, quantity 4, amount 50, giving a closing of
-                    ' 16 units worth 100.
-                    Dim dblOpeningStock As Double = mdlGeneral.GetStockForProductAttributes(strProductCode, strAttributes_Input_Input, oConn)
-                    Dim dblClosingStock As Double = dblOpeningStock - dblQuantity
-                    Dim dblOpeningValue As Double = mdlGeneral.GetCurrentValueForProductAttributes(strProductCode, strAttributes_Input_Input, oConn)
-                    Dim dblClosingValue As Double = dblOpeningValue - dblAmount
 
                     ' The ledger row is keyed by bill number and the Bill_Of_Material source name,
                     ' with 0 for both of the numeric arguments that follow the company code.
@@ -761,6 +761,13 @@ P1:
                     ' the saved output row.
                     strInventoryCreditAccount = GridViewOutput.GetRowCellValue(i, "InventoryDebitAccount")
 
+                    Dim dblOpeningStock As Double = mdlGeneral.GetStockForProductAttributes(strProductCode, strAttributes_Input_Output, oConn)
+                    ' As with inputs, the opening figures are read before the increments below, and
+                    ' the closing figures add this row's quantity and amount to them.
+                    Dim dblClosingStock As Double = dblOpeningStock + dblQuantity
+                    Dim dblOpeningValue As Double = mdlGeneral.GetCurrentValueForProductAttributes(strProductCode, strAttributes_Input_Output, oConn)
+                    Dim dblClosingValue As Double = dblOpeningValue + dblAmount
+
                     '****************************************
 
                     'Increment Item Quantity
@@ -784,12 +791,6 @@ P1:
                     End If
 
                     '****************************************
-                    Dim dblOpeningStock As Double = mdlGeneral.GetStockForProductAttributes(strProductCode, strAttributes_Input_Output, oConn)
-                    ' As with inputs, the opening figures are read after the increments above, and
-                    ' the closing figures add this row's quantity and amount to them.
-                    Dim dblClosingStock As Double = dblOpeningStock + dblQuantity
-                    Dim dblOpeningValue As Double = mdlGeneral.GetCurrentValueForProductAttributes(strProductCode, strAttributes_Input_Output, oConn)
-                    Dim dblClosingValue As Double = dblOpeningValue + dblAmount
 
                     oConn.ExecuteNonQuery(cmd.GetCommand_InventoryLedger_Insert(dtpDate.EditValue, strProductCode, txtBillNo.Text, GetSourceName(Sources.Bill_Of_Material), dblOpeningStock, dblClosingStock, dblOpeningValue, dblClosingValue, g_SelectedCompanyCode, 0, 0, strAttributes_Input_Output), True)
 

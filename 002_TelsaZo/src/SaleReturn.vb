@@ -924,6 +924,21 @@ Public Class SaleReturn
             InsertJournalEntry(nJournalID, nJADate, nJASource, nJASourceID, nJAAccountCode, nJASLCode, nJALink, nJAActualID, nJASalesManCode, nJASubLedgerCode, nJASR, nJADistributors, nJADescription, nJACredit, nJADebit, g_AccountOpeningBalance, g_AccountClosingBalance, g_SelectedCompanyCode, dbCon, "")
             g_AccountsListForVoucher.Add(New Utility.AccountInfoForVoucher(nJAAccountCode, GetAccountNameForCode(nJAAccountCode, dbCon), nJADescription, nJACredit, nJADebit))
 
+            ' What the total keeps back from the subtotal (the SaleReturnDeductionPercentage amount
+            ' and the rounding to whole units) goes to the discount-taken account, the other side of
+            ' the customer line, so the voucher balances.
+            Dim nDeduction As Double = CDbl(txtSubTotal.Text) - nTotalAmount
+            If nDeduction <> 0 Then
+                nJAAccountCode = DiscountTakenAccount
+                nJACredit = If(nDeduction < 0, -nDeduction, 0)
+                nJADebit = If(nDeduction > 0, nDeduction, 0)
+                g_AccountOpeningBalance = GetAccountClosingBalance(nJAAccountCode, g_SelectedCompanyCode, dbCon)
+                g_DebitOrCreditAmount = DebitOrCreditAccount(nJAAccountCode, AccountTypes.Creditor, g_SelectedCompanyCode, nJACredit, nJADebit, dbCon)
+                g_AccountClosingBalance = GetAccountClosingBalance(nJAAccountCode, g_SelectedCompanyCode, dbCon)
+                InsertJournalEntry(nJournalID, nJADate, nJASource, nJASourceID, nJAAccountCode, nJASLCode, nJALink, nJAActualID, nJASalesManCode, nJASubLedgerCode, nJASR, nJADistributors, nJADescription, nJACredit, nJADebit, g_AccountOpeningBalance, g_AccountClosingBalance, g_SelectedCompanyCode, dbCon, "")
+                g_AccountsListForVoucher.Add(New Utility.AccountInfoForVoucher(nJAAccountCode, GetAccountNameForCode(nJAAccountCode, dbCon), nJADescription, nJACredit, nJADebit))
+            End If
+
             ' Three lines per row: inventory credited with cost, income credited with the line
             ' total, and COGS debited with cost. In non-item-level attribute mode the accounts
             ' come from columns 14, 15 and 16; otherwise from the product defaults. With cost 10,
@@ -1126,9 +1141,10 @@ Public Class SaleReturn
         Next
 
         If bLineExists = False Then
-            ' New-row values follow the column order from Load. The SR# cell is blank for the
-            ' RowsAdded handler to number, and Disc holds the per-unit amount from txtDiscRs.
-            dgvSR.Rows.Add("", txtBarcode.Text, txtProductCode.Text, SearchLookUpEditProducts.Properties.GetDisplayTextByKeyValue(SearchLookUpEditProducts.EditValue), txtPackQuantity.Text, cmbType.SelectedItem, txtReturnPrice.Text, txtQuantity.Text, txtBonus.Text, txtDiscount.Text, CDbl(txtDiscRs.Text), nLineTotal, IIf(cmbBatchNo.Enabled = True, cmbBatchNo.SelectedItem, ""), sProductAttributes, InventoryAccountCode, IncomeAccountCode, COGSAccountCode)
+            ' New-row values follow the column order from Load. The SR# cell gets the number the
+            ' RowsAdded handler gives it (Mono raises RowsAdded before it writes the values, which
+            ' would leave it blank), and Disc holds the per-unit amount from txtDiscRs.
+            dgvSR.Rows.Add((dgvSR.Rows.Count + 1).ToString, txtBarcode.Text, txtProductCode.Text, SearchLookUpEditProducts.Properties.GetDisplayTextByKeyValue(SearchLookUpEditProducts.EditValue), txtPackQuantity.Text, cmbType.SelectedItem, txtReturnPrice.Text, txtQuantity.Text, txtBonus.Text, txtDiscount.Text, CDbl(txtDiscRs.Text), nLineTotal, IIf(cmbBatchNo.Enabled = True, cmbBatchNo.SelectedItem, ""), sProductAttributes, InventoryAccountCode, IncomeAccountCode, COGSAccountCode)
         End If
 
         ' Sets the invoice percentage from Options; its TextChanged handler then recalculates the

@@ -517,9 +517,10 @@ Public Module mdlGeneral
         For Each r As DataRow In dtNames.Rows
             dt.Columns.Add(r("Name").ToString, GetType(String))
         Next
-        dt.Columns.Add("InventoryAccount", GetType(String))
-        dt.Columns.Add("IncomeAccount", GetType(String))
-        dt.Columns.Add("COGSAccount", GetType(String))
+        ' The account cells start as "" (not DBNull): the screens read them with If(value, "").
+        dt.Columns.Add("InventoryAccount", GetType(String)).DefaultValue = ""
+        dt.Columns.Add("IncomeAccount", GetType(String)).DefaultValue = ""
+        dt.Columns.Add("COGSAccount", GetType(String)).DefaultValue = ""
         dt.Rows.Add(dt.NewRow)
 
         View.Columns.Clear()
@@ -694,12 +695,16 @@ Public Module mdlGeneral
         txtBox.Focus()
     End Sub
 
-    ''' <summary>Closes every open child window of the main (MDI) window.</summary>
+    ''' <summary>
+    ''' Closes every open child window of the main (MDI) window. They are disposed, not closed: the
+    ''' caller (a flush from Options) runs under a modal dialog, and Mono ignores Close on the windows
+    ''' a modal dialog has disabled.
+    ''' </summary>
     Public Sub CloseAllTabs()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
             If f.IsMdiContainer Then
                 For Each Child As Form In f.MdiChildren
-                    Child.Close()
+                    Child.Dispose()
                 Next
             End If
         Next

@@ -277,7 +277,6 @@ Namespace DevExpress.XtraEditors
             If tb Is Nothing Then Return
             tb.ReadOnly = Properties.ReadOnly
             tb.PasswordChar = Properties.PasswordChar
-            If Properties.MaxLength > 0 Then tb.MaxLength = Properties.MaxLength
         End Sub
 
         Protected Overrides Sub ShowValue()
@@ -467,9 +466,15 @@ Namespace DevExpress.XtraEditors
             End If
             _combo.EndUpdate()
             _combo.MaxDropDownItems = Math.Max(1, Math.Min(100, LookupItem.DropDownRows))
-            Dim w = LookupItem.PopupColumns().Sum(Function(c) Math.Max(c.Value, 20)) + 20
-            _combo.DropDownWidth = Math.Max(Math.Max(Width, 20), Math.Max(LookupItem.PopupWidth, w))
+            OnSizeChanged(EventArgs.Empty)
             ShowValue()
+        End Sub
+
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            If _combo Is Nothing Then Return
+            Dim w = LookupItem.PopupColumns().Sum(Function(c) Math.Max(c.Value, 20)) + 20
+            _combo.DropDownWidth = Math.Max(Math.Max(_combo.Width, 20), Math.Max(LookupItem.PopupWidth, w))
         End Sub
 
         Protected Overrides Sub ShowValue()
@@ -493,7 +498,7 @@ Namespace DevExpress.XtraEditors
             End If
             Dim entry = CType(_combo.Items(e.Index), Entry)
             Dim cols = LookupItem.PopupColumns()
-            If cols.Count = 0 OrElse (e.State And DrawItemState.ComboBoxEdit) <> 0 OrElse e.Bounds.Width < _combo.DropDownWidth - 30 Then
+            If cols.Count = 0 OrElse (e.State And DrawItemState.ComboBoxEdit) <> 0 OrElse e.Bounds.Width < cols.Sum(Function(c) Math.Max(c.Value, 20)) * 0.8 Then
                 TextRenderer.DrawText(e.Graphics, entry.Text, e.Font, e.Bounds, fg, flags)
             Else
                 Dim x = e.Bounds.X
@@ -636,23 +641,7 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Property SelectedIndex As Integer
-            Get
-                Return If(_combo Is Nothing, -1, _combo.SelectedIndex)
-            End Get
-            Set(value As Integer)
-                EditValue = If(value >= 0 AndAlso value < Properties.Items.Count, Properties.Items(value), Nothing)
-            End Set
-        End Property
 
-        Public Property SelectedItem As Object
-            Get
-                Return _combo.SelectedItem
-            End Get
-            Set(value As Object)
-                EditValue = value
-            End Set
-        End Property
 
         Protected Overrides Sub ApplyItem()
             MyBase.ApplyItem()

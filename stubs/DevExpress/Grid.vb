@@ -18,7 +18,7 @@ Namespace DevExpress.XtraGrid
     End Enum
 
     ''' <summary>
-    ''' The grid: a DataGridView (with a find box above, a new-row line and a summary footer below) that its MainView
+    ''' The grid: a DataGridView (with the group band and find box above, a new-row line and a summary footer below) that its MainView
     ''' (a GridView) drives over a DataView of DataSource.
     ''' </summary>
     Public Class GridControl
@@ -30,6 +30,7 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly FindPanel As New Panel With {.Dock = DockStyle.Top, .Height = 28, .Visible = False}
         Friend ReadOnly FindBox As New TextBox With {.Left = 40, .Top = 4, .Width = 220}
         Friend ReadOnly Footer As New Panel With {.Dock = DockStyle.Bottom, .Height = 22, .Visible = False, .BackColor = SystemColors.Control}
+        Friend ReadOnly GroupPanel As New Panel With {.Dock = DockStyle.Top, .Height = 40, .BackColor = SystemColors.ControlDark}
         Friend ReadOnly NewRowLink As New LinkLabel With {.Dock = DockStyle.Bottom, .Height = 20, .Text = "Click here to add a new row", .Visible = False, .TextAlign = ContentAlignment.MiddleLeft, .BackColor = SystemColors.Window}
         Private _mainView As BaseView, _source As Object
         Public ReadOnly Property ViewCollection As New ViewRepositoryCollection
@@ -50,8 +51,8 @@ Namespace DevExpress.XtraGrid
             Controls.Add(FindPanel)
             Controls.Add(NewRowLink)
             Controls.Add(Footer)
+            Controls.Add(GroupPanel)
             AddHandler Dgv.DoubleClick, Sub(s, e) OnDoubleClick(e)
-            AddHandler Dgv.Leave, Sub() If Dgv.IsCurrentCellInEditMode Then Dgv.EndEdit()
         End Sub
 
         Public Property MainView As BaseView
@@ -304,11 +305,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
         End Property
 
-        Public ReadOnly Property AbsoluteIndex As Integer
-            Get
-                Return If(View Is Nothing, -1, View.Columns.IndexOf(Me))
-            End Get
-        End Property
 
         Public Function GetCaption() As String
             If _caption <> "" Then Return _caption
@@ -317,7 +313,13 @@ Namespace DevExpress.XtraGrid.Columns
 
         ''' <summary>Sets Width to what the column's header and cells need.</summary>
         Public Sub BestFit()
-            If DgvColumn IsNot Nothing AndAlso DgvColumn.DataGridView IsNot Nothing Then Width = DgvColumn.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
+            If View Is Nothing Then Return
+            Dim font = If(DgvColumn IsNot Nothing AndAlso DgvColumn.DataGridView IsNot Nothing, DgvColumn.DataGridView.Font, Control.DefaultFont)
+            Dim w = TextRenderer.MeasureText(GetCaption(), font).Width
+            For i As Integer = 0 To View.RowCount - 1
+                w = Math.Max(w, TextRenderer.MeasureText(TextOf(View.GetRowCellValue(i, _fieldName)), font).Width)
+            Next
+            Width = w + 16
         End Sub
 
         ''' <summary>A cell value as the column shows it (lookup text, DisplayFormat).</summary>
@@ -360,9 +362,6 @@ Namespace DevExpress.XtraGrid.Columns
             Return _list.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
         End Function
 
-        Public Function ColumnByName(name As String) As GridColumn
-            Return _list.FirstOrDefault(Function(c) c.Name = name)
-        End Function
 
         Public Function IndexOf(column As GridColumn) As Integer
             Return _list.IndexOf(column)
@@ -373,11 +372,6 @@ Namespace DevExpress.XtraGrid.Columns
             _view.RebuildColumns()
         End Sub
 
-        Public Function AddField(fieldName As String) As GridColumn
-            Dim c As New GridColumn With {.FieldName = fieldName, .Name = "col" & fieldName}
-            Add(c)
-            Return c
-        End Function
 
         Public Function AddVisible(fieldName As String) As GridColumn
             Return AddVisible(fieldName, "")
@@ -489,22 +483,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
     End Class
 
-    Public Class FocusedRowChangedEventArgs
-        Inherits EventArgs
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
-        Public ReadOnly Property FocusedRowHandle As Integer
-        Public Sub New(prev As Integer, focused As Integer)
-            PrevFocusedRowHandle = prev : FocusedRowHandle = focused
-        End Sub
-    End Class
 
     Public Class CustomColumnSortEventArgs
         Inherits EventArgs
-        Public Property Column As GridColumn
-        Public Property Value1 As Object
-        Public Property Value2 As Object
-        Public Property Result As Integer
-        Public Property Handled As Boolean
     End Class
 
     ''' <summary>Drawing of a group header band: Bounds starts at the first column's left edge.</summary>
@@ -557,8 +538,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Class GridOptionsView
         Inherits ViewOptionsBase
         Private _footer As Boolean, _autoWidth As Boolean = True, _newRow As NewItemRowPosition
-        Public Property ShowGroupPanel As Boolean = True
+        Private _groupPanel As Boolean = True
         Public Property ShowAutoFilterRow As Boolean
+
+        ''' <summary>The band above the column headers (the vendor's group panel; here it only takes its room).</summary>
+        Public Property ShowGroupPanel As Boolean
+            Get
+                Return _groupPanel
+            End Get
+            Set(value As Boolean)
+                _groupPanel = value : Changed()
+            End Set
+        End Property
 
         Public Property ShowFooter As Boolean
             Get
@@ -672,11 +663,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Event CellValueChanged(sender As Object, e As CellValueChangedEventArgs)
         Public Event FocusedColumnChanged(sender As Object, e As FocusedColumnChangedEventArgs)
-        Public Event FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs)
         Public Event RowClick(sender As Object, e As RowClickEventArgs)
         Public Event DoubleClick As EventHandler
         Public Event KeyUp As KeyEventHandler
-        Public Event KeyDown As KeyEventHandler
         Public Event CustomColumnSort(sender As Object, e As CustomColumnSortEventArgs)
         Public Event CustomDrawGroupRow(sender As Object, e As RowObjectCustomDrawEventArgs)
 
@@ -700,11 +689,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler _dgv.CellMouseClick, Sub(s, e) If e.RowIndex >= 0 AndAlso Not _dgv.Rows(e.RowIndex).IsNewRow Then RaiseEvent RowClick(Me, New RowClickEventArgs(e, e.RowIndex))
             AddHandler _dgv.DoubleClick, Sub(s, e) RaiseEvent DoubleClick(Me, e)
             AddHandler _dgv.KeyUp, Sub(s, e) RaiseEvent KeyUp(Me, e)
-            AddHandler _dgv.KeyDown, Sub(s, e) RaiseEvent KeyDown(Me, e)
             AddHandler _dgv.DataError, Sub(s, e) e.ThrowException = False
             AddHandler _dgv.CellBeginEdit, AddressOf DgvCellBeginEdit
             AddHandler _dgv.CellClick, Sub(s, e) If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso Not _dgv.ReadOnly Then _dgv.BeginEdit(True)
-            AddHandler _dgv.SizeChanged, Sub() FitColumns()
+            AddHandler _dgv.Resize, Sub() FitColumns()
             AddHandler _dgv.CellFormatting, AddressOf DgvCellFormatting
             AddHandler _dgv.ColumnHeaderMouseClick, AddressOf DgvHeaderClick
             AddHandler _dgv.DataBindingComplete, Sub() ApplyGroupLayout()
@@ -720,6 +708,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler GridControl.Footer.Paint, AddressOf FooterPaint
             AddHandler GridControl.FindBox.TextChanged, Sub() ApplyFind()
             AddHandler GridControl.NewRowLink.LinkClicked, Sub() AddNewRow()
+            AddHandler _dgv.Leave, Sub()
+                                       PostEditor()
+                                       DropPendingRow()
+                                   End Sub
             ApplyOptions()
             BindSource()
         End Sub
@@ -767,7 +759,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub ViewListChanged(sender As Object, e As ListChangedEventArgs)
             If GridControl IsNot Nothing Then GridControl.Footer.Invalidate()
-            If _groups.Count > 0 AndAlso e.ListChangedType <> ListChangedType.ItemChanged Then RebuildGroups()
+            If _groups.Count > 0 AndAlso e.ListChangedType <> ListChangedType.ItemChanged Then
+                If _dgv.IsHandleCreated Then _dgv.BeginInvoke(New MethodInvoker(AddressOf RebuildGroups)) Else RebuildGroups()
+            End If
         End Sub
 
         Private Sub AddColumnsFrom(table As DataTable)
@@ -895,6 +889,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _dgv.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
             _dgv.MultiSelect = OptionsSelection.MultiSelect
             GridControl.Footer.Visible = OptionsView.ShowFooter
+            GridControl.GroupPanel.Visible = OptionsView.ShowGroupPanel
             ApplyColumns()
         End Sub
 
@@ -940,18 +935,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ApplySort()
         End Sub
 
-        Public Sub ClearSorting()
-            For Each c In Columns.ToList()
-                c.SetSortOrderSilently(ColumnSortOrder.None)
-            Next
-            ApplySort()
-        End Sub
 
-        Public Sub ClearGrouping()
-            For Each c In Columns.ToList()
-                c.GroupIndex = -1
-            Next
-        End Sub
 
         Private Sub RebuildGroups()
             _groups.Clear()
@@ -1029,15 +1013,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return If(g Is Nothing, "", g.Column.GetCaption() & ": " & g.Column.TextOf(g.Value))
         End Function
 
-        Public Function GetGroupRowValue(rowHandle As Integer) As Object
-            Dim g = GroupOf(rowHandle)
-            Return If(g Is Nothing, Nothing, g.Value)
-        End Function
 
-        Public Function GetChildRowCount(rowHandle As Integer) As Integer
-            Dim g = GroupOf(rowHandle)
-            Return If(g Is Nothing, 0, g.LastRow - g.FirstRow + 1)
-        End Function
 
         ''' <summary>The value of each GroupSummary item over the group's rows, keyed by the item.</summary>
         Public Function GetGroupSummaryValues(rowHandle As Integer) As Hashtable
@@ -1170,19 +1146,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return r(fieldName)
         End Function
 
-        Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
-            Return GetRowCellValue(rowHandle, column.FieldName)
-        End Function
 
-        Public Function GetRowCellDisplayText(rowHandle As Integer, fieldName As String) As String
-            Dim c = Columns(fieldName)
-            Dim v = GetRowCellValue(rowHandle, fieldName)
-            Return If(c Is Nothing, If(v Is Nothing, "", Convert.ToString(v)), c.TextOf(v))
-        End Function
 
-        Public Function GetRowCellDisplayText(rowHandle As Integer, column As GridColumn) As String
-            Return GetRowCellDisplayText(rowHandle, column.FieldName)
-        End Function
 
         ''' <summary>Writes a cell of the bound row (Nothing or "" in a non-text field becomes DBNull) and raises CellValueChanged.</summary>
         Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
@@ -1200,9 +1165,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If c IsNot Nothing Then RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, c, value))
         End Sub
 
-        Public Sub SetRowCellValue(rowHandle As Integer, column As GridColumn, value As Object)
-            SetRowCellValue(rowHandle, column.FieldName, value)
-        End Sub
 
         Public Function GetDataRow(rowHandle As Integer) As DataRow
             Dim r = RowView(rowHandle)
@@ -1221,7 +1183,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return GroupOf(rowHandle) IsNot Nothing
         End Function
 
-        Public Function IsDataRow(rowHandle As Integer) As Boolean
+        Private Function IsDataRow(rowHandle As Integer) As Boolean
             Return rowHandle >= 0 AndAlso rowHandle < RowCount
         End Function
 
@@ -1271,15 +1233,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _dgv IsNot Nothing AndAlso _dgv.IsCurrentCellInEditMode Then _dgv.EndEdit()
         End Sub
 
-        Public Sub CloseEditor()
-            PostEditor()
-        End Sub
 
-        Public Sub UpdateCurrentRow()
-            PostEditor()
-            Dim r = RowView(FocusedRowHandle)
-            If r IsNot Nothing Then r.EndEdit()
-        End Sub
 
         ' ---------------------------------------------------------------- grid events
 
@@ -1302,11 +1256,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim row = If(_dgv.Rows(cell.RowIndex).IsNewRow, GridControl.NewItemRowHandle, cell.RowIndex)
             Dim col = TryCast(_dgv.Columns(cell.ColumnIndex).Tag, GridColumn)
             If row >= 0 Then _focused = row
-            DropPendingRow(GetDataRow(row))
             Dim oldRow = _prevRow, oldCol = _prevCol
             _prevRow = row : _prevCol = col
             If _busy Then Return
-            If row <> oldRow Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(oldRow, row))
             If col IsNot oldCol Then RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(oldCol, col))
         End Sub
 
@@ -1346,10 +1298,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ed.Focus()
         End Sub
 
-        ''' <summary>Adds an empty row and focuses it; it is dropped again if left with nothing entered.</summary>
+        ''' <summary>Adds an empty row and focuses it; it is dropped again if the grid is left with nothing entered in it.</summary>
         Public Sub AddNewRow()
             If _view Is Nothing Then Return
             PostEditor()
+            DropPendingRow()
             Dim row = _view.Table.NewRow()
             _view.Table.Rows.Add(row)
             _pendingRow = row
@@ -1358,13 +1311,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _dgv IsNot Nothing Then _dgv.Focus()
         End Sub
 
-        Private Sub DropPendingRow(current As DataRow)
+        Private Sub DropPendingRow()
             Dim p = _pendingRow
-            If p Is Nothing OrElse p Is current Then Return
             _pendingRow = Nothing
-            If p.RowState = DataRowState.Added AndAlso p.Table.Columns.Cast(Of DataColumn)().All(Function(c) Object.Equals(p(c), c.DefaultValue)) Then
-                _dgv.BeginInvoke(New MethodInvoker(Sub() If p.RowState = DataRowState.Added Then p.Delete()))
-            End If
+            If p IsNot Nothing AndAlso p.RowState = DataRowState.Added AndAlso p.Table.Columns.Cast(Of DataColumn)().All(Function(c) Object.Equals(p(c), c.DefaultValue)) Then p.Delete()
         End Sub
 
         Private Sub HideInplaceEditor()

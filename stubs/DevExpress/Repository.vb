@@ -152,8 +152,7 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class EditorButtonCollection
-        Implements IEnumerable
-        Private ReadOnly _list As New List(Of EditorButton)
+        Inherits System.Collections.ObjectModel.Collection(Of EditorButton)
         Private ReadOnly _owner As Repository.RepositoryItem
 
         Friend Sub New(owner As Repository.RepositoryItem)
@@ -164,51 +163,22 @@ Namespace DevExpress.XtraEditors.Controls
             _owner.OnChanged()
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _list.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(index As Integer) As EditorButton
-            Get
-                Return _list(index)
-            End Get
-        End Property
-
-        Public Function Add(button As EditorButton) As Integer
-            Insert(_list.Count, button)
-            Return _list.Count - 1
-        End Function
-
-        Public Sub Insert(index As Integer, button As EditorButton)
-            button.Collection = Me
-            _list.Insert(index, button)
-            Changed()
-        End Sub
-
         Public Sub AddRange(buttons() As EditorButton)
             For Each b In buttons
-                b.Collection = Me : _list.Add(b)
+                Add(b)
             Next
+        End Sub
+
+        Protected Overrides Sub InsertItem(index As Integer, item As EditorButton)
+            item.Collection = Me
+            MyBase.InsertItem(index, item)
             Changed()
         End Sub
 
-        Public Sub Remove(button As EditorButton)
-            _list.Remove(button) : Changed()
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            Changed()
         End Sub
-
-        Public Sub Clear()
-            _list.Clear() : Changed()
-        End Sub
-
-        Public Function IndexOf(button As EditorButton) As Integer
-            Return _list.IndexOf(button)
-        End Function
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _list.GetEnumerator()
-        End Function
     End Class
 
     Public Class ButtonPressedEventArgs
@@ -241,50 +211,28 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class ComboBoxItemCollection
-        Implements IEnumerable
-        Private ReadOnly _list As New List(Of Object)
+        Inherits System.Collections.ObjectModel.Collection(Of Object)
         Private ReadOnly _owner As Repository.RepositoryItem
 
         Friend Sub New(owner As Repository.RepositoryItem)
             _owner = owner
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _list.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(index As Integer) As Object
-            Get
-                Return _list(index)
-            End Get
-        End Property
-
-        Public Function Add(item As Object) As Integer
-            _list.Add(item) : _owner.OnChanged()
-            Return _list.Count - 1
-        End Function
-
         Public Sub AddRange(items() As Object)
-            _list.AddRange(items) : _owner.OnChanged()
+            For Each x In items
+                Add(x)
+            Next
         End Sub
 
-        Public Sub Clear()
-            _list.Clear() : _owner.OnChanged()
+        Protected Overrides Sub InsertItem(index As Integer, item As Object)
+            MyBase.InsertItem(index, item)
+            _owner.OnChanged()
         End Sub
 
-        Public Function Contains(item As Object) As Boolean
-            Return _list.Contains(item)
-        End Function
-
-        Friend Function ToArray() As Object()
-            Return _list.ToArray()
-        End Function
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _list.GetEnumerator()
-        End Function
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            _owner.OnChanged()
+        End Sub
     End Class
 
     Public Class LookUpColumnInfo
@@ -371,7 +319,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItem
         Private _passwordChar As Char = ChrW(0)
         Public Property Mask As New Mask.MaskProperties
-        Public Property MaxLength As Integer
         Public Property NullText As String = ""
         Public Property DisplayFormat As New FormatInfo
         Public Property EditFormat As New FormatInfo
@@ -449,9 +396,6 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemSpinEdit
         Inherits RepositoryItemButtonEdit
         Public Property IsFloatValue As Boolean = True
-        Public Property MinValue As Decimal
-        Public Property MaxValue As Decimal
-        Public Property Increment As Decimal = 1
 
         Public Overrides Function CreateEditor() As BaseEdit
             Return New TextEdit()
@@ -670,47 +614,19 @@ Namespace DevExpress.XtraEditors.Repository
     End Class
 
     Public Class RepositoryItemCollection
-        Implements IEnumerable
-        Private ReadOnly _list As New List(Of RepositoryItem)
+        Inherits System.Collections.ObjectModel.Collection(Of RepositoryItem)
 
-        Public ReadOnly Property Count As Integer
+        Default Public Overloads ReadOnly Property Item(name As String) As RepositoryItem
             Get
-                Return _list.Count
+                Return Me.FirstOrDefault(Function(r) r.Name = name)
             End Get
         End Property
-
-        Default Public ReadOnly Property Item(index As Integer) As RepositoryItem
-            Get
-                Return _list(index)
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(name As String) As RepositoryItem
-            Get
-                Return _list.FirstOrDefault(Function(r) r.Name = name)
-            End Get
-        End Property
-
-        Public Function Add(item As RepositoryItem) As Integer
-            _list.Add(item)
-            Return _list.Count - 1
-        End Function
 
         Public Sub AddRange(items() As RepositoryItem)
-            _list.AddRange(items)
+            For Each x In items
+                Add(x)
+            Next
         End Sub
-
-        Public Sub Remove(item As RepositoryItem)
-            _list.Remove(item)
-        End Sub
-
-        Public Sub Clear()
-            _list.Clear()
-        End Sub
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _list.GetEnumerator()
-        End Function
     End Class
 
 End Namespace

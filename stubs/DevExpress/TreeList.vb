@@ -92,20 +92,7 @@ Namespace DevExpress.XtraTreeList.Nodes
             End Get
         End Property
 
-        Public ReadOnly Property HasChildren As Boolean
-            Get
-                Return Nodes.Count > 0
-            End Get
-        End Property
 
-        Public Property Expanded As Boolean
-            Get
-                Return Node.IsExpanded
-            End Get
-            Set(value As Boolean)
-                If value Then Node.Expand() Else Node.Collapse()
-            End Set
-        End Property
 
         ''' <summary>Setting it makes this the focused (and only selected) node.</summary>
         Public Property Selected As Boolean
@@ -205,13 +192,12 @@ Namespace DevExpress.XtraTreeList
         Inherits UserControl
         Implements ISupportInitialize
         Private ReadOnly _tree As New TreeView With {.Dock = DockStyle.Fill, .HideSelection = False}
-        Private _nextId As Integer, _stylePending As Boolean, _updating As Integer
+        Private _nextId As Integer, _stylePending As Boolean
         Public ReadOnly Property Columns As New TreeListColumnCollection
         Public ReadOnly Property Nodes As TreeListNodes
         Public ReadOnly Property OptionsBehavior As New TreeListOptionsBehavior
         Public Event NodeCellStyle(sender As Object, e As GetCustomNodeCellStyleEventArgs)
         Public Event CellValueChanging(sender As Object, e As CellValueChangedEventArgs)
-        Public Event FocusedNodeChanged As EventHandler
 
         Public Sub New()
             Nodes = New TreeListNodes(Me, _tree.Nodes)
@@ -220,7 +206,6 @@ Namespace DevExpress.XtraTreeList
                                                  _tree.SelectedNode = e.Node
                                                  OnClick(EventArgs.Empty)
                                              End Sub
-            AddHandler _tree.AfterSelect, Sub() RaiseEvent FocusedNodeChanged(Me, EventArgs.Empty)
             AddHandler _tree.Paint, Sub(s, e) OnPaint(e)
             AddHandler HandleCreated, Sub() ScheduleStyles()
         End Sub
@@ -263,9 +248,6 @@ Namespace DevExpress.XtraTreeList
             Return AllNodes(Nodes).FirstOrDefault(Function(n) n.Id = id)
         End Function
 
-        Public Function FindNodeByFieldValue(fieldName As String, value As Object) As TreeListNode
-            Return AllNodes(Nodes).FirstOrDefault(Function(n) Object.Equals(n.GetValue(fieldName), value))
-        End Function
 
         Public Property FocusedNode As TreeListNode
             Get
@@ -290,16 +272,7 @@ Namespace DevExpress.XtraTreeList
             _tree.CollapseAll()
         End Sub
 
-        Public Sub BeginUpdate()
-            _updating += 1
-            _tree.BeginUpdate()
-        End Sub
 
-        Public Sub EndUpdate()
-            _updating -= 1
-            _tree.EndUpdate()
-            ScheduleStyles()
-        End Sub
 
         Friend Sub ScheduleStyles()
             If _stylePending OrElse Not IsHandleCreated Then Return

@@ -175,41 +175,11 @@ Namespace DevExpress.Utils
     End Class
 
     Public Class ImageCollectionImages
-        Implements IEnumerable
-        Private ReadOnly _images As New List(Of Image)
-        Private ReadOnly _keys As New List(Of String)
+        Inherits List(Of Image)
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _images.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(index As Integer) As Image
-            Get
-                Return _images(index)
-            End Get
-        End Property
-
-        Public Sub Add(image As Image)
-            _images.Add(image)
-        End Sub
-
-        Public Sub Clear()
-            _images.Clear() : _keys.Clear()
-        End Sub
-
-        ''' <summary>Names an image; a name may be given before its image arrives.</summary>
+        ''' <summary>Names an image; kept for the designer, the pictures are found by index.</summary>
         Public Sub SetKeyName(index As Integer, name As String)
-            While _keys.Count <= index
-                _keys.Add("")
-            End While
-            _keys(index) = name
         End Sub
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _images.GetEnumerator()
-        End Function
     End Class
 
     Public Class ImageCollection
@@ -319,9 +289,6 @@ Namespace DevExpress.Utils
             f.Location = location
         End Sub
 
-        Public Sub ShowHint(toolTip As String)
-            ShowHint(toolTip, Cursor.Position)
-        End Sub
 
         Public Sub HideHint()
             If _hint IsNot Nothing AndAlso Not _hint.IsDisposed Then _hint.Close()

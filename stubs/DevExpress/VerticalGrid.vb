@@ -25,7 +25,6 @@ Namespace DevExpress.XtraVerticalGrid.Rows
     Public Class RowProperties
         Private ReadOnly _row As BaseRow
         Private _value As Object, _edit As RepositoryItem, _caption As String = ""
-        Public Property FieldName As String = ""
 
         Friend Sub New(row As BaseRow)
             _row = row
@@ -66,7 +65,7 @@ Namespace DevExpress.XtraVerticalGrid.Rows
     End Class
 
     Public Class BaseRow
-        Private _enabled As Boolean = True, _visible As Boolean = True
+        Private _enabled As Boolean = True
         Friend Grid As VGridControl
         Friend Editor As BaseEdit
         Friend ParentRowValue As BaseRow
@@ -95,14 +94,6 @@ Namespace DevExpress.XtraVerticalGrid.Rows
             End Set
         End Property
 
-        Public Property Visible As Boolean
-            Get
-                Return _visible
-            End Get
-            Set(value As Boolean)
-                _visible = value : Changed(False)
-            End Set
-        End Property
 
         Friend Sub Changed(newEditor As Boolean)
             If newEditor AndAlso Editor IsNot Nothing Then Editor.Dispose() : Editor = Nothing
@@ -165,9 +156,6 @@ Namespace DevExpress.XtraVerticalGrid.Rows
             End Get
         End Property
 
-        Public Function GetRowByFieldName(fieldName As String) As BaseRow
-            Return Item(fieldName)
-        End Function
 
         Public Function Add(row As BaseRow) As Integer
             row.ParentRowValue = _owner
@@ -283,13 +271,7 @@ Namespace DevExpress.XtraVerticalGrid
             If FocusedRow IsNot Nothing AndAlso FocusedRow.Editor IsNot Nothing Then FocusedRow.Properties.SetValueFromEditor(FocusedRow.Editor.EditValue)
         End Sub
 
-        Public Sub PostEditor()
-            CloseEditor()
-        End Sub
 
-        Public Function GetRowByFieldName(fieldName As String) As BaseRow
-            Return Rows(fieldName)
-        End Function
 
         Friend Sub Attach(row As BaseRow)
             row.Grid = Me
@@ -300,7 +282,6 @@ Namespace DevExpress.XtraVerticalGrid
 
         Private Iterator Function VisibleRows(list As VGridRows) As IEnumerable(Of BaseRow)
             For Each r In list.ToList()
-                If Not r.Visible Then Continue For
                 Yield r
                 For Each c In VisibleRows(r.ChildRows)
                     Yield c
@@ -359,6 +340,7 @@ Namespace DevExpress.XtraVerticalGrid
                                           FocusedRow = row
                                           Dim args As New BaseContainerValidateEditorEventArgs(ed.EditValue)
                                           RaiseEvent ValidatingEditor(Me, args)
+                                          _errors.SetIconAlignment(ed, ErrorIconAlignment.MiddleLeft)
                                           _errors.SetError(ed, If(args.Valid, "", args.ErrorText))
                                           e.Cancel = Not args.Valid
                                       End Sub

@@ -4,15 +4,6 @@ Imports System.Windows.Forms
 
 Namespace DevExpress.XtraWizard
 
-    Public Class WizardCommandButtonClickEventArgs
-        Inherits EventArgs
-        Public ReadOnly Property Page As BaseWizardPage
-        Public Property Handled As Boolean
-        Public Sub New(page As BaseWizardPage)
-            Me.Page = page
-        End Sub
-    End Class
-
     Public Class BaseWizardPage
         Inherits Panel
 
@@ -110,8 +101,8 @@ Namespace DevExpress.XtraWizard
         Implements ISupportInitialize
         Private ReadOnly _header As New Panel With {.Dock = DockStyle.Top, .Height = 64, .BackColor = SystemColors.Window}
         Private ReadOnly _title As New Label With {.Left = 12, .Top = 10, .AutoSize = True}
-        Private ReadOnly _description As New Label With {.Left = 24, .Top = 34, .AutoSize = True}
-        Private ReadOnly _bar As New Panel With {.Dock = DockStyle.Bottom, .Height = 44}
+        Private ReadOnly _description As New Label With {.Left = 24, .Top = 30, .Width = 114, .Height = 32, .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right}
+        Private ReadOnly _bar As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 44, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(8)}
         Private ReadOnly _back As New Button With {.Text = "< Back", .Width = 80}
         Private ReadOnly _next As New Button With {.Text = "Next >", .Width = 80}
         Private ReadOnly _cancel As New Button With {.Text = "Cancel", .Width = 80}
@@ -122,28 +113,18 @@ Namespace DevExpress.XtraWizard
         Public ReadOnly Property Pages As WizardPageCollection
         Public Event FinishClick(sender As Object, e As CancelEventArgs)
         Public Event CancelClick(sender As Object, e As CancelEventArgs)
-        Public Event NextClick(sender As Object, e As WizardCommandButtonClickEventArgs)
-        Public Event PrevClick(sender As Object, e As WizardCommandButtonClickEventArgs)
-        Public Event SelectedPageChanged As EventHandler
 
         Public Sub New()
             Pages = New WizardPageCollection(Me)
             _title.Font = New Font(Font, FontStyle.Bold)
             _header.Controls.AddRange(New Control() {_title, _description})
-            _bar.Controls.AddRange(New Control() {_back, _next, _cancel})
+            _bar.Controls.AddRange(New Control() {_cancel, _next, _back})
             Controls.Add(_header)
             Controls.Add(_bar)
-            AddHandler _bar.Resize, Sub() PlaceButtons()
             AddHandler _back.Click, Sub() GoBack()
             AddHandler _next.Click, Sub() GoNext()
             AddHandler _cancel.Click, Sub() Cancel()
-            PlaceButtons()
-        End Sub
-
-        Private Sub PlaceButtons()
-            _cancel.Location = New Point(_bar.Width - 92, 10)
-            _next.Location = New Point(_cancel.Left - 92, 10)
-            _back.Location = New Point(_next.Left - 84, 10)
+            _cancel.Margin = New Padding(12, 3, 3, 3)
         End Sub
 
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
@@ -175,7 +156,6 @@ Namespace DevExpress.XtraWizard
 
         Friend Sub ShowPage(index As Integer)
             If index < 0 OrElse index >= Pages.Count Then Return
-            Dim changed = index <> _index
             _index = index
             For i As Integer = 0 To Pages.Count - 1
                 Pages(i).Visible = i = index
@@ -186,13 +166,10 @@ Namespace DevExpress.XtraWizard
             _description.Text = If(TypeOf page Is WizardPage, CType(page, WizardPage).DescriptionText, "")
             _back.Enabled = index > 0
             _next.Text = If(index = Pages.Count - 1, "Finish", "Next >")
-            If changed Then RaiseEvent SelectedPageChanged(Me, EventArgs.Empty)
         End Sub
 
         Private Sub GoBack()
-            Dim e As New WizardCommandButtonClickEventArgs(SelectedPage)
-            RaiseEvent PrevClick(Me, e)
-            If Not e.Handled Then ShowPage(_index - 1)
+            ShowPage(_index - 1)
         End Sub
 
         Private Sub GoNext()
@@ -202,9 +179,7 @@ Namespace DevExpress.XtraWizard
                 If Not args.Cancel Then CloseForm(DialogResult.OK)
                 Return
             End If
-            Dim e As New WizardCommandButtonClickEventArgs(SelectedPage)
-            RaiseEvent NextClick(Me, e)
-            If Not e.Handled Then ShowPage(_index + 1)
+            ShowPage(_index + 1)
         End Sub
 
         Private Sub Cancel()

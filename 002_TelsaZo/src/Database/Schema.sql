@@ -138,7 +138,7 @@ INSERT INTO Units VALUES ('Kg');
 INSERT INTO Units VALUES ('Litre');
 INSERT INTO Companies VALUES ('Others');
 INSERT INTO Categories VALUES ('General');
-INSERT INTO EmployeeManager (EmployeeCode, Name, Login, Password, Role, Salary, Allowances, Balance, IsActive) VALUES (1, 'Administrator', 'admin', 'admin', 'Admin', 0, 0, 0, 1);
+INSERT INTO EmployeeManager (EmployeeCode, Name, Login, Password, Role, Telephone, Mobile, Email, Address, City, Country, Salary, Allowances, Balance, IsActive) VALUES (1, 'Administrator', 'admin', 'admin', 'Admin', '', '', '', '', '', '', 0, 0, 0, 1);
 INSERT INTO HospitalInfo VALUES (1, 'Hospital Name', '', '', 1);
 INSERT INTO Accounts VALUES ('PettyCash', 0);
 INSERT INTO Accounts VALUES ('BankCash', 0);
