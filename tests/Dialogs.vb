@@ -36,6 +36,10 @@ Public Module Dialogs
         Using Watch As Timer = Watcher()
             Job()
         End Using
+        ' A closed dialog left to the finalizer makes Mono lay out its owner on that thread and fail.
+        For Each Shown As Form In Seen
+            If Not Shown.Visible Then Shown.Dispose()
+        Next
         Return Texts
     End Function
 

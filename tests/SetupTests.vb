@@ -265,13 +265,15 @@ Public Class SetupTests
 
                 Dim Printer As String = If(ConfigurationManager.AppSettings("PrinterOutputFolder"), Path.Combine(Path.GetTempPath(), "printer"))
                 Directory.CreateDirectory(Printer)
-                Dim Before = Directory.GetFiles(Printer, "XtraReportDynamic_*.png").Length
+                Dim Before = Directory.GetFiles(Printer, "XtraReportDynamic_*.png")
                 Answering(AddressOf Grid.btnPrintReport.PerformClick, OnDialog:=
                     Sub(Preview)
                         Preview.Controls.OfType(Of ToolStrip)().Single().Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Print").PerformClick()
                         Preview.Close()
                     End Sub)
-                Assert.True(Directory.GetFiles(Printer, "XtraReportDynamic_*.png").Length > Before)
+                Dim Printed = Directory.GetFiles(Printer, "XtraReportDynamic_*.png").Except(Before).ToList()
+                Assert.NotEmpty(Printed)
+                Printed.ForEach(AddressOf File.Delete)
 
                 Grid.GridView.Columns("Source").Visible = False
                 Grid.btnSaveSettings.PerformClick()

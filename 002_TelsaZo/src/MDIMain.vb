@@ -21,6 +21,7 @@ Public Class MDIMain
         g_SelectedCompanyCode = "1"
         LoginedUserName = Environment.UserName
         Utility.GlobalOptions.LoadOptions()
+        FillLinkedAccountsDataSet()
 
         Dim DB As New DBConn
         Dim WizardCompleted As Object = Nothing
