@@ -29,8 +29,8 @@ Public Class LabelsTests
         Return Reports
     End Function
 
-    ''' <summary>Runs Job and returns the page files it sends to the printer for the report.</summary>
-    Private Shared Function Printed(ByVal Report As String, ByVal Job As Action) As List(Of String)
+    ''' <summary>Runs Job and counts (and removes) the page files it sends to the printer for the report.</summary>
+    Private Shared Function Printed(ByVal Report As String, ByVal Job As Action) As Integer
         Dim Folder As String = If(ConfigurationManager.AppSettings("PrinterOutputFolder"), Path.Combine(Path.GetTempPath(), "printer"))
         Directory.CreateDirectory(Folder)
         Dim Before = Directory.GetFiles(Folder)
@@ -41,7 +41,9 @@ Public Class LabelsTests
                 Dialog.Close()
             End Sub))
         Assert.Equal(0, Previews)
-        Return Directory.GetFiles(Folder).Except(Before).Select(Function(f) Path.GetFileName(f)).Where(Function(f) f.StartsWith(Report & "_2")).OrderBy(Function(f) f).ToList()
+        Dim Pages = Directory.GetFiles(Folder).Except(Before).Where(Function(f) Path.GetFileName(f).StartsWith(Report & "_2")).ToList()
+        Pages.ForEach(AddressOf File.Delete)
+        Return Pages.Count
     End Function
 
     Private Shared ReadOnly Property Price As String
@@ -62,7 +64,7 @@ Public Class LabelsTests
             Assert.Equal("12345678901", Report.BarCodeControl.Text)
 
             Screen.txtCopies.Text = "2"
-            Assert.Equal(2, Printed("BarcodeXtraReport", AddressOf Screen.btnPrint.PerformClick).Count)
+            Assert.Equal(2, Printed("BarcodeXtraReport", AddressOf Screen.btnPrint.PerformClick))
         End Using
     End Sub
 
@@ -75,7 +77,7 @@ Public Class LabelsTests
             Assert.Equal(Price, Report.lblPrice.Text)
             Assert.Equal("12345678901", Report.BarCodeControl.Text)
 
-            Assert.Equal(1, Printed("BarcodeXtraReport_Price", AddressOf Screen.btnPrint.PerformClick).Count)
+            Assert.Equal(1, Printed("BarcodeXtraReport_Price", AddressOf Screen.btnPrint.PerformClick))
         End Using
     End Sub
 
@@ -94,7 +96,7 @@ Public Class LabelsTests
             Assert.False(Report.Detail.Controls("lblDescription2").Visible)
             Assert.False(Report.Detail.Controls("BarCodeControl2").Visible)
 
-            Assert.Equal(1, Printed("BarcodeXtraReport_Stickers", AddressOf Screen.btnPrint.PerformClick).Count)
+            Assert.Equal(1, Printed("BarcodeXtraReport_Stickers", AddressOf Screen.btnPrint.PerformClick))
         End Using
     End Sub
 
@@ -119,7 +121,7 @@ Public Class LabelsTests
             Assert.Equal("Green Tea", Sheets(1).Controls("lblDescription4").Text)
             Assert.False(Sheets(1).Controls("BarCodeControl5").Visible)
 
-            Assert.Equal(2, Printed("BarcodeXtraReport_StickersfournewFenlavik", AddressOf Screen.btnPrint.PerformClick).Count)
+            Assert.Equal(2, Printed("BarcodeXtraReport_StickersfournewFenlavik", AddressOf Screen.btnPrint.PerformClick))
         End Using
     End Sub
 

@@ -5,10 +5,7 @@ Imports TelsaZo
 
 Public Class ProductsTests
 
-    Private Shared Function Find(Of T As Control)(ByVal Parent As Control, Optional ByVal Text As String = Nothing) As T
-        Return Parent.Controls.Cast(Of Control)().Select(Function(c) If(TypeOf c Is T AndAlso (Text Is Nothing OrElse c.Text.Replace("&", "") = Text), DirectCast(c, T), Find(Of T)(c, Text))).FirstOrDefault(Function(c) c IsNot Nothing)
-    End Function
-
+    ''' <summary>Every control inside Parent, at any depth.</summary>
     Private Shared Function All(ByVal Parent As Control) As IEnumerable(Of Control)
         Return Parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(All(c)))
     End Function
@@ -16,17 +13,22 @@ Public Class ProductsTests
     ''' <summary>The text of the toast (hint window) now showing.</summary>
     Private Shared Function Toast() As String
         Dim Hint = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = "HintForm")
-        Return If(Hint Is Nothing, "", Find(Of Label)(Hint).Text)
+        Return If(Hint Is Nothing, "", All(Hint).OfType(Of Label)().First().Text)
     End Function
 
     ''' <summary>Answers VB's InputBox (a modal form with a text box and an OK button) with Text.</summary>
     Private Shared Function InputBoxAnswer(ByVal Text As String) As Action(Of Form)
         Return Sub(Dialog)
-                   Find(Of TextBox)(Dialog).Text = Text
-                   Find(Of Button)(Dialog, "OK").PerformClick()
+                   All(Dialog).OfType(Of TextBox)().First().Text = Text
+                   Pressed(Dialog, "OK")
                End Sub
     End Function
 
+    Private Shared Sub Pressed(ByVal Dialog As Form, ByVal Caption As String)
+        All(Dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = Caption).PerformClick()
+    End Sub
+
+    ''' <summary>A key released in Box, as typing raises it.</summary>
     Private Shared Sub KeyUp(ByVal Box As Control)
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, {New KeyEventArgs(Keys.A)})
     End Sub
@@ -57,7 +59,7 @@ Public Class ProductsTests
             Answering(AddressOf Screen.btnBrowsePicture.PerformClick, OnDialog:=
                 Sub(Dialog)
                     All(Dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Picture
-                    Find(Of Button)(Dialog, "Open").PerformClick()
+                    Pressed(Dialog, "Open")
                 End Sub)
             Assert.NotNull(Screen.PictureEditLogo.Image)
             Assert.Empty(Answering(AddressOf Screen.btnAdd.PerformClick))
@@ -164,6 +166,8 @@ Public Class ProductsTests
             Assert.Equal(1L, CLng(Program.Scalar("Select Count(*) From Companies Where Name='Acme'")))
             Assert.Equal(1L, CLng(Program.Scalar("Select Count(*) From Categories Where Name='Snacks'")))
             Assert.Equal(1L, CLng(Program.Scalar("Select Count(*) From Units Where Name='Dozen'")))
+            Answering(AddressOf Screen.Button3.PerformClick, OnDialog:=InputBoxAnswer("Acme"))
+            Assert.Equal("Company already exists.", Toast())
         End Using
     End Sub
 

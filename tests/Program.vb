@@ -13,7 +13,8 @@ Public Class Program
         Directory.CreateDirectory(Path.GetDirectoryName(DBConn.DatabaseFile))
         DBConn.EnsureDatabase()
         If WizardDone Then Execute("Update Options Set Value='1' Where Name='WizardCompleted'")
-        Main = New MDIMain
+        ' The program's own main window, MDIMain's default instance, as PurchaseOrder reaches it.
+        Main = TelsaZo.My.MyProject.Forms.MDIMain
         If WizardDone Then Main.Show()
     End Sub
 

@@ -63,24 +63,21 @@ Public Class PurchasesTests
             AddSupplierAndProduct()
             Program.Execute("Insert Into PurchasesOrder Values (3, '2024-05-01', 1, 'INV-9', 120, 0, 0, 120, 0, 1, 'clerk', 0)")
             Program.Execute("Insert Into PurchasesOrderDetail Values (3, 1, 1, 2, 80, 60, 0, 0, 120, 'Loose', '', Null, 1, 0)")
-            ' The bill opens in the program's own main window, MDIMain's default instance.
-            Dim Main = TelsaZo.My.MyProject.Forms.MDIMain
-            Try
-                Main.Show()
-                Dim Order As New PurchaseOrder With {.bViewMode = True, .PurchaseOrderID = 3, .MdiParent = Main}
-                Order.Show()
-                Order.btnConvertToPurchase.PerformClick()
-                Application.DoEvents()
-                Dim Bill = Main.MdiChildren.OfType(Of PurchaseBill)().Single()
-                Assert.Equal(1, Bill.dgvPurchase.Rows.Count)
-                Assert.Equal("1", Bill.lkpSuppliers.EditValue.ToString)
-                Assert.Empty(Answering(AddressOf Bill.Button2.PerformClick))
-                Assert.Equal(1L, Program.Scalar("Select Converted From PurchasesOrder Where POID=3"))
-                Assert.Equal("INV-9|120", Row("Select SupplierInvoiceNo, TotalAmount From PurchaseBill Where POID=1"))
-                Assert.Equal(12.0, Program.Scalar("Select CurrentStockLoose From ProductsManager"))
-            Finally
-                Main.Dispose()
-            End Try
+            Answering(AddressOf App.Main.mnuViewPurchaseOrder.PerformClick, OnDialog:=
+                Sub(Ask)
+                    Ask.Controls.OfType(Of TextBox)().Single().Text = "3"
+                    Ask.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                End Sub)
+            Dim Order = App.Main.MdiChildren.OfType(Of PurchaseOrder)().Single()
+            Order.btnConvertToPurchase.PerformClick()
+            Application.DoEvents()
+            Dim Bill = App.Main.MdiChildren.OfType(Of PurchaseBill)().Single()
+            Assert.Equal(1, Bill.dgvPurchase.Rows.Count)
+            Assert.Equal("1", Bill.lkpSuppliers.EditValue.ToString)
+            Assert.Empty(Answering(AddressOf Bill.Button2.PerformClick))
+            Assert.Equal(1L, Program.Scalar("Select Converted From PurchasesOrder Where POID=3"))
+            Assert.Equal("INV-9|120", Row("Select SupplierInvoiceNo, TotalAmount From PurchaseBill Where POID=1"))
+            Assert.Equal(12.0, Program.Scalar("Select CurrentStockLoose From ProductsManager"))
         End Using
     End Sub
 
@@ -148,9 +145,8 @@ Public Class PurchasesTests
             Dim Bill = EnterBill(App, "3", "40")
             Bill.txtFreight.Text = "0"
             Dim Shown As DataTable = Nothing, Totals As String() = Nothing
-            ' The button is hidden in the designer (and Load only ever hides it), so its Click is raised directly.
-            Dim ClickVoucher As Action = Sub() GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Bill.btnShowVoucher, {EventArgs.Empty})
-            Assert.Empty(Answering(ClickVoucher, OnDialog:=
+            Assert.True(Bill.btnShowVoucher.Visible)
+            Assert.Empty(Answering(AddressOf Bill.btnShowVoucher.PerformClick, OnDialog:=
                 Sub(Dialog)
                     Dim Voucher = DirectCast(Dialog, JournalVoucher)
                     Shown = DirectCast(Voucher.GridControl1.DataSource, DataTable)
@@ -179,17 +175,18 @@ Public Class PurchasesTests
                 Utility.GlobalOptions.LoadOptions()
                 Dim Before = Directory.GetFiles(Printer)
                 Assert.Empty(Answering(AddressOf Bill.btnPrintBarcodes.PerformClick))
-                Dim Printed = Directory.GetFiles(Printer).Except(Before).Select(AddressOf Path.GetFileName).OrderBy(Function(f) f).ToArray()
+                Dim Printed = Directory.GetFiles(Printer).Except(Before)
 
-                ' 7 labels go out as 3 copies; each copy shows the product's name, price and bar code.
+                ' 7 labels go out as 3 copies of the product's name, price and bar code (found by their
+                ' picture, as other programs may print into the same folder).
                 Dim Expected As DevExpress.XtraReports.UI.XtraReport = If(Kind = "ThreeStickers", New BarcodeXtraReport_Stickers With {.Label = "Blue Pen", .Price = "80", .BarcodeData = "012345678905"}, New BarcodeXtraReport With {.Label = "Blue Pen", .Price = "80", .BarcodeData = "012345678905"})
-                Assert.Equal({"_c1_p1.png", "_c2_p1.png", "_c3_p1.png"}, Printed.Select(Function(f) f.Substring(f.LastIndexOf("_c"))).ToArray())
-                Assert.True(Printed.All(Function(f) f.StartsWith(Expected.GetType().Name & "_2")), String.Join(", ", Printed))
                 Expected.CreateDocument()
-                Using Page = Expected.PrintingSystem.Pages(0).Render(3), Stream As New MemoryStream
-                    Page.Save(Stream, Drawing.Imaging.ImageFormat.Png)
-                    Assert.Equal(Stream.ToArray(), File.ReadAllBytes(Path.Combine(Printer, Printed(0))))
-                End Using
+                Dim Picture As New MemoryStream
+                Expected.PrintingSystem.Pages(0).Render(3).Save(Picture, Drawing.Imaging.ImageFormat.Png)
+                Dim Labels = Printed.Where(Function(f) File.ReadAllBytes(f).SequenceEqual(Picture.ToArray())).Select(AddressOf Path.GetFileName).OrderBy(Function(f) f).ToList()
+                Dim Job As String = Labels.First().Substring(0, Labels.First().LastIndexOf("_c"))
+                Assert.StartsWith(Expected.GetType().Name & "_2", Job)
+                Assert.Equal({Job & "_c1_p1.png", Job & "_c2_p1.png", Job & "_c3_p1.png"}, Labels)
             Next
         End Using
     End Sub

@@ -34,6 +34,7 @@ Partial Class MDIMain
         Me.mnuBillOfMaterial = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuPurchases = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuPurchaseOrder = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuViewPurchaseOrder = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuPurchaseBill = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSuppliers = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSales = New System.Windows.Forms.ToolStripMenuItem()
@@ -117,7 +118,7 @@ Partial Class MDIMain
         '
         'mnuPurchases
         '
-        Me.mnuPurchases.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuPurchaseOrder, Me.mnuPurchaseBill, Me.mnuSuppliers})
+        Me.mnuPurchases.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuPurchaseOrder, Me.mnuViewPurchaseOrder, Me.mnuPurchaseBill, Me.mnuSuppliers})
         Me.mnuPurchases.Name = "mnuPurchases"
         Me.mnuPurchases.Text = "&Purchases"
         '
@@ -125,6 +126,11 @@ Partial Class MDIMain
         '
         Me.mnuPurchaseOrder.Name = "mnuPurchaseOrder"
         Me.mnuPurchaseOrder.Text = "Purchase &Order"
+        '
+        'mnuViewPurchaseOrder
+        '
+        Me.mnuViewPurchaseOrder.Name = "mnuViewPurchaseOrder"
+        Me.mnuViewPurchaseOrder.Text = "&View Purchase Order..."
         '
         'mnuPurchaseBill
         '
@@ -271,6 +277,7 @@ Partial Class MDIMain
     Friend WithEvents mnuBillOfMaterial As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuPurchases As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuPurchaseOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewPurchaseOrder As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuPurchaseBill As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSuppliers As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSales As System.Windows.Forms.ToolStripMenuItem

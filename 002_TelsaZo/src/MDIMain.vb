@@ -138,6 +138,19 @@ Public Class MDIMain
         ShowChild(New PurchaseOrder)
     End Sub
 
+    ''' <summary>
+    ''' Asks for the number of a saved order and opens it read-only (PurchaseOrder's Load reads it
+    ''' through bViewMode and PurchaseOrderID), where it can be converted to a bill.
+    ''' </summary>
+    Private Sub mnuViewPurchaseOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuViewPurchaseOrder.Click
+        Dim POID As String = InputBox("Purchase Order No:", "View Purchase Order")
+        If Not IsNumeric(POID) Then Exit Sub
+        Dim F As New PurchaseOrder
+        F.bViewMode = True
+        F.PurchaseOrderID = CLng(POID)
+        ShowChild(F)
+    End Sub
+
     Private Sub mnuPurchaseBill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPurchaseBill.Click
         ShowChild(New PurchaseBill)
     End Sub

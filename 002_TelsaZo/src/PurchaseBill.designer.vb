@@ -675,7 +675,6 @@ Partial Class PurchaseBill
         Me.btnShowVoucher.TabIndex = 7
         Me.btnShowVoucher.Text = "Save && Show Voucher"
         Me.btnShowVoucher.UseVisualStyleBackColor = True
-        Me.btnShowVoucher.Visible = False
         '
         'GroupControlItemAttributes
         '

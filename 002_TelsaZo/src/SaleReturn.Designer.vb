@@ -505,7 +505,6 @@ Partial Class SaleReturn
         Me.btnShowVoucher.TabIndex = 3
         Me.btnShowVoucher.Text = "Save && Show Voucher"
         Me.btnShowVoucher.UseVisualStyleBackColor = True
-        Me.btnShowVoucher.Visible = False
         '
         'GroupControlItemAttributes
         '
