@@ -266,11 +266,17 @@ Public Class SetupTests
                 Dim Printer As String = If(ConfigurationManager.AppSettings("PrinterOutputFolder"), Path.Combine(Path.GetTempPath(), "printer"))
                 Directory.CreateDirectory(Printer)
                 Dim Before = Directory.GetFiles(Printer, "XtraReportDynamic_*.png")
+                Dim Shown As String() = Nothing
                 Answering(AddressOf Grid.btnPrintReport.PerformClick, OnDialog:=
                     Sub(Preview)
+                        Dim Report = DirectCast(Preview.GetType().GetField("_report", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Preview), DevExpress.XtraReports.UI.XtraReport)
+                        Shown = {Report.Bands("ReportHeader").Controls("lblTitle").Text, String.Join(",", Report.Bands("PageHeader").Controls.Cast(Of DevExpress.XtraReports.UI.XRControl)().Select(Function(c) c.Text)), CStr(DirectCast(Report.DataSource, DataSet).Tables(0).Rows(1)("Source"))}
                         Preview.Controls.OfType(Of ToolStrip)().Single().Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Print").PerformClick()
                         Preview.Close()
                     End Sub)
+                Assert.Equal("Inventory Ledger", Shown(0))
+                Assert.Contains("Source", Shown(1))
+                Assert.Equal("Sale Return", Shown(2))
                 Dim Printed = Directory.GetFiles(Printer, "XtraReportDynamic_*.png").Except(Before).ToList()
                 Assert.NotEmpty(Printed)
                 Printed.ForEach(AddressOf File.Delete)
