@@ -11,12 +11,6 @@ Imports DevExpress.XtraGrid.Columns
 ''' </summary>
 Public Module XtraSuiteFunctions
 
-    ''' <summary>Comma list split and trimmed; "" gives no entries.</summary>
-    Private Function Items(ByVal List As String) As String()
-        If List Is Nothing OrElse List.Trim = "" Then Return New String() {}
-        Return List.Split(","c).Select(Function(s) s.Trim).ToArray
-    End Function
-
     ''' <summary>The table's rows as filtered and sorted for a lookup's list.</summary>
     Private Function ListSource(ByVal dt As DataTable, ByVal SortField As String, ByVal Filter As String) As DataView
         Return New DataView(dt, If(Filter, ""), If(SortField, ""), DataViewRowState.CurrentRows)
@@ -39,7 +33,7 @@ Public Module XtraSuiteFunctions
         Item.DropDownRows = DropDownRows
         Item.PopupWidth = PopupWidth
         Item.View.Columns.Clear()
-        Dim ColumnList() As String = Items(Columns), WidthList() As String = Items(Widths), CaptionList() As String = Items(Captions)
+        Dim ColumnList() As String = SplitList(Columns), WidthList() As String = SplitList(Widths), CaptionList() As String = SplitList(Captions)
         For i As Integer = 0 To ColumnList.Length - 1
             Dim Column As GridColumn = Item.View.Columns.AddVisible(ColumnList(i), If(i < CaptionList.Length, CaptionList(i), ColumnList(i)))
             If i < WidthList.Length Then Column.Width = CInt(WidthList(i))
@@ -61,7 +55,7 @@ Public Module XtraSuiteFunctions
         Item.DropDownRows = DropDownRows
         If PopupWidth > 0 Then Item.PopupWidth = PopupWidth
         Item.Columns.Clear()
-        Dim FieldList() As String = Items(Fields), WidthList() As String = Items(Widths), CaptionList() As String = Items(Captions)
+        Dim FieldList() As String = SplitList(Fields), WidthList() As String = SplitList(Widths), CaptionList() As String = SplitList(Captions)
         For i As Integer = 0 To FieldList.Length - 1
             Dim Column As New LookUpColumnInfo(FieldList(i), If(i < CaptionList.Length, CaptionList(i), FieldList(i)))
             If i < WidthList.Length Then Column.Width = CInt(WidthList(i))

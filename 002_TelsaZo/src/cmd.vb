@@ -217,14 +217,6 @@ Public Module cmd
         Return Command("Delete From EmployeeManager Where Name = @p0", Text(Name))
     End Function
 
-    Public Function GetCommand_EmployeeExpenseTypes_Insert(ByVal ExpenseType As Object) As SqlCeCommand
-        Return Insert("EmployeeExpenseTypes", "ExpenseType", Text(ExpenseType))
-    End Function
-
-    Public Function GetCommand_EmployeeExpenseTypes_Delete(ByVal ExpenseType As Object) As SqlCeCommand
-        Return Command("Delete From EmployeeExpenseTypes Where ExpenseType = @p0", Text(ExpenseType))
-    End Function
-
     ''' <summary>One line of the Accounts cash book: Credit is what the caller takes off the account's value, Debit what it adds.</summary>
     Public Function GetCommand_Transactions_Insert(ByVal TransactionID As Object, ByVal TransactionDate As Object, ByVal AccountName As Object, ByVal Source As Object, ByVal SourceID As Object, ByVal Description As Object, ByVal Credit As Object, ByVal Debit As Object) As SqlCeCommand
         Return Insert("Transactions", "TransactionID, TransactionDate, AccountName, Source, SourceID, Description, Credit, Debit",

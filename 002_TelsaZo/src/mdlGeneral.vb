@@ -716,7 +716,7 @@ Public Module mdlGeneral
     End Sub
 
     ''' <summary>Comma list split and trimmed; "" gives no entries.</summary>
-    Private Function SplitList(ByVal List As String) As String()
+    Friend Function SplitList(ByVal List As String) As String()
         If List Is Nothing OrElse List.Trim = "" Then Return New String() {}
         Return List.Split(","c).Select(Function(s) s.Trim).ToArray
     End Function

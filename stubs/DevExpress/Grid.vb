@@ -86,13 +86,6 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
-        Public Sub ForceInitialize()
-        End Sub
-
-        Public Sub RefreshDataSource()
-            If _mainView IsNot Nothing Then _mainView.RefreshData()
-        End Sub
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
@@ -1215,12 +1208,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Sub ExpandAllGroups()
             RebuildGroups()
-        End Sub
-
-        Public Sub BestFitColumns()
-            For Each c In VisibleOrder.ToList()
-                c.BestFit()
-            Next
         End Sub
 
         Public Overrides Sub RefreshData()

@@ -25,7 +25,6 @@ Namespace DevExpress.XtraReports.UI
         Private ReadOnly _bands As New BandCollection()
         Private ReadOnly _ps As New DevExpress.XtraPrinting.PrintingSystem()
         Private _paperKind As PaperKind = PaperKind.Letter
-        Private _current As DataRow
 
         Public Event BeforePrint As PrintEventHandler
 
@@ -88,12 +87,6 @@ Namespace DevExpress.XtraReports.UI
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
-        ''' <summary>Value of the column in the detail row being laid out (Nothing outside the detail band).</summary>
-        Public Function GetCurrentColumnValue(ByVal columnName As String) As Object
-            If _current Is Nothing OrElse Not _current.Table.Columns.Contains(columnName) Then Return Nothing
-            Return _current(columnName)
-        End Function
-
         ''' <summary>Raises BeforePrint and lays the bands out on pages (PrintingSystem.Pages).</summary>
         Public Sub CreateDocument()
             RaiseEvent BeforePrint(Me, New PrintEventArgs())
@@ -144,7 +137,6 @@ Namespace DevExpress.XtraReports.UI
             put(footer, Nothing)
             If page Is Nothing Then startPage()
             EndPage(page, pageFooter, bottomBand, limit, h)
-            _current = Nothing
             _ps.Pages.Clear()
             _ps.Pages.AddRange(pages)
             _ps.HasDocument = True
@@ -170,7 +162,6 @@ Namespace DevExpress.XtraReports.UI
         ''' visible controls on the page at height y. Returns the height the band takes.</summary>
         Private Function PlaceBand(ByVal page As Page, ByVal band As Band, ByVal y As Single, ByVal row As DataRow) As Single
             If Not IsShown(band) Then Return 0
-            _current = row
             ApplyBindings(band, row)
             If Not band.OnBeforePrint() Then Return 0
             For Each c As XRControl In band.Controls
@@ -232,21 +223,11 @@ Namespace DevExpress.XtraReports.UI
             End Using
         End Sub
 
-        Public Sub ShowRibbonPreview()
-            ShowPreview()
-        End Sub
-
         Public Sub ShowRibbonPreviewDialog()
             ShowPreviewDialog()
         End Sub
 
         ''' <summary>The end-user designer is a host program of its own; its stand-in shows the preview.</summary>
-        Public Sub ShowDesigner()
-            EnsureDocument()
-            Dim f As New UserDesigner.XRDesignFormEx(Me)
-            f.Show()
-        End Sub
-
         Public Sub ShowRibbonDesignerDialog()
             EnsureDocument()
             Using f As New UserDesigner.XRDesignFormEx(Me)
@@ -262,8 +243,6 @@ Namespace DevExpress.XtraReports.UI
 
     Public Class PrinterSettingsUsing
         Public Property UseMargins As Boolean
-        Public Property UsePaperKind As Boolean
-        Public Property UseLandscape As Boolean
     End Class
 
     ''' <summary>A list of report items that also finds an item by its Name.</summary>
@@ -429,7 +408,6 @@ Namespace DevExpress.XtraReports.UI
 
     Public Class StylePriority
         Public Property UseBackColor As Boolean = True
-        Public Property UseBorderColor As Boolean = True
         Public Property UseBorders As Boolean = True
         Public Property UseBorderWidth As Boolean = True
         Public Property UseFont As Boolean = True

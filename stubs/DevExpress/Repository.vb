@@ -15,7 +15,6 @@ Namespace DevExpress.XtraEditors.Mask
     End Enum
 
     Public Class MaskProperties
-        Public Property EditMask As String = ""
         Public Property MaskType As MaskType
         Public Property UseMaskAsDisplayFormat As Boolean
     End Class
@@ -481,7 +480,6 @@ Namespace DevExpress.XtraEditors.Repository
         Private _source As Object, _valueMember As String = "", _displayMember As String = ""
         Public Property PopupWidth As Integer
         Public Property DropDownRows As Integer = 7
-        Public Property ShowHeader As Boolean = True
 
         Public Property DataSource As Object
             Get
@@ -598,10 +596,6 @@ Namespace DevExpress.XtraEditors.Repository
                 OnChanged()
             End Set
         End Property
-
-        Public Sub PopulateViewColumns()
-            If _view IsNot Nothing Then _view.PopulateColumns(DataSource)
-        End Sub
 
         Friend Overrides Function PopupColumns() As List(Of KeyValuePair(Of String, Integer))
             If _view Is Nothing Then Return MyBase.PopupColumns()

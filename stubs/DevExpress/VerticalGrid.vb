@@ -68,7 +68,6 @@ Namespace DevExpress.XtraVerticalGrid.Rows
         Private _enabled As Boolean = True
         Friend Grid As VGridControl
         Friend Editor As BaseEdit
-        Friend ParentRowValue As BaseRow
         Public Property Name As String = ""
         Public ReadOnly Property Properties As RowProperties
         Public ReadOnly Property ChildRows As VGridRows
@@ -78,12 +77,6 @@ Namespace DevExpress.XtraVerticalGrid.Rows
             Properties = New RowProperties(Me)
             ChildRows = New VGridRows(Nothing, Me)
         End Sub
-
-        Public ReadOnly Property ParentRow As BaseRow
-            Get
-                Return ParentRowValue
-            End Get
-        End Property
 
         Public Property Enabled As Boolean
             Get
@@ -158,7 +151,6 @@ Namespace DevExpress.XtraVerticalGrid.Rows
 
 
         Public Function Add(row As BaseRow) As Integer
-            row.ParentRowValue = _owner
             _list.Add(row)
             If Grid IsNot Nothing Then Grid.Attach(row) : Grid.LayoutRows()
             Return _list.Count - 1

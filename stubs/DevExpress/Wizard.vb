@@ -145,15 +145,6 @@ Namespace DevExpress.XtraWizard
             End Set
         End Property
 
-        Public Property SelectedPage As BaseWizardPage
-            Get
-                Return If(_index >= 0 AndAlso _index < Pages.Count, Pages(_index), Nothing)
-            End Get
-            Set(value As BaseWizardPage)
-                ShowPage(Pages.IndexOf(value))
-            End Set
-        End Property
-
         Friend Sub ShowPage(index As Integer)
             If index < 0 OrElse index >= Pages.Count Then Return
             _index = index

@@ -18,12 +18,6 @@ Namespace System.Data.SqlServerCe
 
     Public NotInheritable Class SqlCeParameterCollection
         Inherits Collection(Of SqlCeParameter)
-
-        Public Function AddWithValue(ByVal parameterName As String, ByVal value As Object) As SqlCeParameter
-            Dim parameter As New SqlCeParameter(parameterName, value)
-            Add(parameter)
-            Return parameter
-        End Function
     End Class
 
     Public NotInheritable Class SqlCeCommand
@@ -33,9 +27,6 @@ Namespace System.Data.SqlServerCe
         Public Property Connection As SqlCeConnection
         Public Property Transaction As SqlCeTransaction
         Public ReadOnly Property Parameters As New SqlCeParameterCollection
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal commandText As String)
             Me.CommandText = commandText

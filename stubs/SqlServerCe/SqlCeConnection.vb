@@ -41,12 +41,6 @@ Namespace System.Data.SqlServerCe
             End Get
         End Property
 
-        Public ReadOnly Property State As ConnectionState
-            Get
-                Return If(m_Link Is Nothing, ConnectionState.Closed, ConnectionState.Open)
-            End Get
-        End Property
-
         Friend ReadOnly Property Sqlite As SqliteConnection
             Get
                 If m_Link Is Nothing Then Throw New InvalidOperationException("The connection is not open.")
@@ -117,12 +111,6 @@ Namespace System.Data.SqlServerCe
             m_Connection = connection
             m_Transaction = transaction
         End Sub
-
-        Public ReadOnly Property Connection As SqlCeConnection
-            Get
-                Return m_Connection
-            End Get
-        End Property
 
         Public Sub Commit()
             Finish(True)

@@ -23,7 +23,6 @@ CREATE TABLE Companies_Medicines (Name NVARCHAR(100) COLLATE NOCASE PRIMARY KEY)
 CREATE TABLE Categories_Medicines (Name NVARCHAR(100) COLLATE NOCASE PRIMARY KEY);
 CREATE TABLE ItemAttributes (Name NVARCHAR(100) COLLATE NOCASE, Value NVARCHAR(100) COLLATE NOCASE, ListBox NVARCHAR(20) COLLATE NOCASE);
 CREATE TABLE ServicesCatigory (ServicesCatigories NVARCHAR(100) COLLATE NOCASE PRIMARY KEY);
-CREATE TABLE EmployeeExpenseTypes (ExpenseType NVARCHAR(100) COLLATE NOCASE PRIMARY KEY);
 
 -- Accounts -------------------------------------------------------------------------------------------
 -- AccountCode is a dash path: roots have 3 characters ("100"), each level adds "-" and 3 digits; level 3
