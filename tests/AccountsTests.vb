@@ -81,22 +81,40 @@ Public Class AccountsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Opens System Accounts from the menu, sets the accounts of the functions given by ID and saves;
+    ''' returns what the account column shows for each of ShownCodes ("" for one it does not list).
+    ''' </summary>
+    Private Shared Function LinkAndSave(ByVal App As Program, ByVal Links As Dictionary(Of Integer, String), ParamArray ShownCodes As String()) As String()
+        Dim Shown As String() = Nothing
+        Answering(AddressOf App.Main.mnuLinkAccounts.PerformClick, OnDialog:=
+            Sub(Dialog)
+                Dim Link = DirectCast(Dialog, LinkAccounts)
+                Dim RowOf = Function(ID As Integer) Enumerable.Range(0, Link.GridView1.RowCount).First(Function(i) CInt(Link.GridView1.GetRowCellValue(i, "ID")) = ID)
+                Shown = ShownCodes.Select(AddressOf Link.GridView1.Columns("AccountCode").ColumnEdit.GetDisplayText).ToArray()
+                For Each Pair In Links
+                    Link.GridView1.SetRowCellValue(RowOf(Pair.Key), "AccountCode", Pair.Value)
+                Next
+                Link.btnSave.PerformClick()
+                Link.Close()
+            End Sub)
+        Return Shown
+    End Function
+
     <Fact>
     Public Sub LinkAccountsSavesALinkButNoLeafForAHeaderFunction()
         Using App = StartWithAccounting()
             Assert.Equal("500-001-002-001", GetDefaultFreightPaidAccount())
-            Answering(AddressOf App.Main.mnuLinkAccounts.PerformClick, OnDialog:=
-                Sub(Dialog)
-                    Dim Link = DirectCast(Dialog, LinkAccounts)
-                    Dim RowOf = Function(ID As Integer) Enumerable.Range(0, Link.GridView1.RowCount).First(Function(i) CInt(Link.GridView1.GetRowCellValue(i, "ID")) = ID)
-                    Link.GridView1.SetRowCellValue(RowOf(9), "AccountCode", "500-002-001-001")
-                    Link.GridView1.SetRowCellValue(RowOf(17), "AccountCode", "400-001-001-001")
-                    Link.btnSave.PerformClick()
-                    Link.Close()
-                End Sub)
+            ' Header accounts (Sales Header's seeded 400-001-001) are listed, roots (400) are not.
+            Assert.Equal({"400-001-001 - Product Sales", ""},
+                         LinkAndSave(App, New Dictionary(Of Integer, String) From {{9, "500-002-001-001"}, {17, "400-001-001-001"}}, "400-001-001", "400"))
             Assert.Equal("500-002-001-001", Program.Scalar("Select CodeLinkedAccount From LinkedAccounts Where ID=9"))
             Assert.Equal("400-001-001", Program.Scalar("Select CodeLinkedAccount From LinkedAccounts Where ID=17"))
             Assert.Equal("500-002-001-001", GetDefaultFreightPaidAccount())
+
+            ' Sales Header takes a level-2 account and Petty Cash a last-level one; both are kept.
+            LinkAndSave(App, New Dictionary(Of Integer, String) From {{17, "400-002-001"}, {8, "100-001-001-002"}})
+            Assert.Equal({"100-001-001-002", "400-002-001"}, Program.Query("Select CodeLinkedAccount From LinkedAccounts Where ID In (8, 17) Order By ID").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
         End Using
     End Sub
 

@@ -142,8 +142,12 @@ Public Class PurchasesTests
             AddSupplierAndProduct()
             Program.Execute("Update Options Set Value='1' Where Name='EnableAccounting'")
             Utility.GlobalOptions.LoadOptions()
+            ' On an empty bill the button stops at Save's checks; no voucher opens and nothing is saved.
+            Dim Empty = App.Open(Of PurchaseBill)(App.Main.mnuPurchaseBill)
+            Assert.Equal("Please select some supplier.", Toast(Sub() Answering(AddressOf Empty.btnShowVoucher.PerformClick, OnDialog:=Sub(Dialog) Dialog.Close())))
+            Assert.Equal(0L, Program.Scalar("Select Count(*) From PurchaseBill"))
+            ' The freight box is left empty, as Save turns it into 0.00.
             Dim Bill = EnterBill(App, "3", "40")
-            Bill.txtFreight.Text = "0"
             Dim Shown As DataTable = Nothing, Totals As String() = Nothing
             Assert.True(Bill.btnShowVoucher.Visible)
             Assert.Empty(Answering(AddressOf Bill.btnShowVoucher.PerformClick, OnDialog:=

@@ -179,7 +179,7 @@ Public Class StockTests
             F.GridViewOutput.FocusedRowHandle = 0
             F.GridViewOutput.SetRowCellValue(0, "Item", "2")
             F.GridViewOutput.SetRowCellValue(0, "Quantity", 4)
-            F.GridViewOutput.SetRowCellValue(0, "UnitPrice", 20)
+            F.GridViewOutput.SetRowCellValue(0, "UnitPrice", 12.5)
             F.GridViewOutput.SetRowCellValue(0, "InventoryDebitAccount", "100-001-002-001")
             Assert.Empty(Answering(AddressOf F.btSave.PerformClick))
             Assert.Equal("Output Material Processed.", Toast())
@@ -188,7 +188,7 @@ Public Class StockTests
             Dim Master = Rows("Select BillID, LocationCode, Remarks From BillOfMaterial_Master").Single()
             Assert.Equal({"1", "2", "Baking"}, Master.ItemArray.Select(Function(v) CStr(v)).ToArray())
             Assert.Equal("1 4 20", Rows("Select ProductCode, Quantity, Amount From BillOfMaterial_Input Where BillID=1").Select(Function(r) r(0) & " " & r(1) & " " & r(2)).Single())
-            Assert.Equal("2 4 80", Rows("Select ProductCode, Quantity, Amount From BillOfMaterial_Output Where BillID=1").Select(Function(r) r(0) & " " & r(1) & " " & r(2)).Single())
+            Assert.Equal("2 4 12.5 50", Rows("Select ProductCode, Quantity, SalePrice, Amount From BillOfMaterial_Output Where BillID=1").Select(Function(r) r(0) & " " & r(1) & " " & r(2) & " " & r(3)).Single())
             Assert.Equal({"1: 6/30", "2: 4/20"}, Rows("Select Code, CurrentStockLoose, CurrentValue From ProductsManager Order By Code").Select(Function(r) r(0) & ": " & r(1) & "/" & r(2)).ToArray())
             Assert.Equal({"2 1 2", "2 2 4"}, Rows("Select LocationCode, ProductCode, Stock From StockByLocation Order By ProductCode").Select(Function(r) r(0) & " " & r(1) & " " & r(2)).ToArray())
             Assert.Equal({"1: 10-6 50-30", "2: 0-4 0-20"}, Rows("Select ProductCode, OpeningStock, ClosingStock, OpeningValue, ClosingValue From InventoryLedger Where Source='Bill Of Material' Order By ProductCode").Select(Function(r) r(0) & ": " & r(1) & "-" & r(2) & " " & r(3) & "-" & r(4)).ToArray())

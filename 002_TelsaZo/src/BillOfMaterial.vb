@@ -734,10 +734,9 @@ P1:
 
                     strProductCode = GridViewOutput.GetRowCellValue(i, "Item")
                     dblQuantity = If(IsDBNull(GridViewOutput.GetRowCellValue(i, "Quantity")), 0, GridViewOutput.GetRowCellValue(i, "Quantity"))
-                    ' The UnitPrice Object is converted implicitly to Int32, which rounds to the
-                    ' nearest whole number, with halves going to the even number. For example,
-                    ' 12.5 is stored as 12 and 13.5 as 14.
-                    Dim nUnitPrice As Int32 = If(IsDBNull(GridViewOutput.GetRowCellValue(i, "UnitPrice")), 0, GridViewOutput.GetRowCellValue(i, "UnitPrice"))
+                    ' The UnitPrice Object is converted implicitly to Double, so a price such as
+                    ' 12.5 is stored as it is.
+                    Dim nUnitPrice As Double = If(IsDBNull(GridViewOutput.GetRowCellValue(i, "UnitPrice")), 0, GridViewOutput.GetRowCellValue(i, "UnitPrice"))
 
 
                     ' Zero or negative quantities stop the save here, after inputs have already

@@ -29,6 +29,10 @@ Public Class JournalVoucher
         Next
 
         Me.GridControl1.DataSource = dt
+        For Each FieldName As String In New String() {"Debit", "Credit"}
+            Me.GridView1.Columns(FieldName).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+            Me.GridView1.Columns(FieldName).DisplayFormat.FormatString = "0.00"
+        Next
         Me.GridView1.OptionsBehavior.Editable = Not bViewMode
         Me.txtTotalDebit.Text = Format(TotalDebit, "0.00")
         Me.txtTotalCredit.Text = Format(TotalCredit, "0.00")

@@ -330,8 +330,9 @@ Partial Public Class PurchaseBill
     End Sub
 
     Private Sub btnShowVoucher_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowVoucher.Click
-        ' SaveBill's return value is not checked here. The voucher form opens in view mode either
-        ' way, with whatever VoucherID holds after the call.
+        ' The same checks as Save run first. SaveBill's return value is not checked here; the
+        ' voucher form opens in view mode with whatever VoucherID holds after the call.
+        If VerifySave() = False OrElse ValidateGrid() = False Then Exit Sub
         Call SaveBill()
 
         Dim FormObj As New JournalVoucher

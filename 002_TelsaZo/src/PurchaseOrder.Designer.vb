@@ -675,6 +675,7 @@ Partial Class PurchaseOrder
         Me.btnShowVoucher.TabIndex = 7
         Me.btnShowVoucher.Text = "Save && Show Voucher"
         Me.btnShowVoucher.UseVisualStyleBackColor = True
+        Me.btnShowVoucher.Visible = False
         '
         'GroupControlItemAttributes
         '

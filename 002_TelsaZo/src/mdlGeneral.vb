@@ -201,14 +201,14 @@ Public Module mdlGeneral
     End Function
 
     ''' <summary>
-    ''' Accounts that can take postings: those no account of the company has as its parent. The
-    ''' table has AccountCode, AccountCodeName ("code - name", the lookups' display), AccountName
-    ''' and AccountType. Header Nothing lists every type.
+    ''' Accounts of one type that can take postings: those no account of the company has as its
+    ''' parent. The table has AccountCode, AccountCodeName ("code - name", the lookups' display),
+    ''' AccountName and AccountType. Header Nothing lists every account but the roots (level 0),
+    ''' headers included, since LinkAccounts links header functions to accounts above the last level.
     ''' </summary>
     Private Function GetLeafAccounts(ByVal CompanyCode As String, ByVal Header As Object) As DataTable
         Dim SQL As String = "Select AccountCode, Name as AccountName, AccountType From ChartOfAccounts Where CompanyCode=@p0 " & _
-                            "And AccountCode Not In (Select ParentAccountCode From ChartOfAccounts Where CompanyCode=@p0 And ParentAccountCode Is Not Null)"
-        If Header IsNot Nothing Then SQL &= " And AccountType=@p1"
+                            If(Header Is Nothing, "And DepthLevel > 0", "And AccountCode Not In (Select ParentAccountCode From ChartOfAccounts Where CompanyCode=@p0 And ParentAccountCode Is Not Null) And AccountType=@p1")
         Dim dt As DataTable = TableP(Nothing, SQL & " Order By AccountCode", CompanyCode, If(Header Is Nothing, Nothing, Header.ToString))
         dt.Columns.Add("AccountCodeName", GetType(String), "AccountCode + ' - ' + AccountName")
         Return dt
@@ -746,8 +746,9 @@ Public Module mdlGeneral
     ''' A report grid of a query: SummaryColumns get sums in the footer and in group rows,
     ''' FixedColumns stay at the left, and with bHasAttributesColumn the Attributes text is split
     ''' into a column per attribute. The rows are also put in ds (when given) for the Excel export.
+    ''' The group panel stays as the grid's designer set it.
     ''' </summary>
-    Public Sub FillDevexGrid(ByVal Grid As GridControl, ByVal View As GridView, ByVal SQL As String, ByVal SummaryColumns As String, ByVal FixedColumns As String, ByVal bShowGroupPanel As Boolean, ByVal bHasAttributesColumn As Boolean, ByVal ds As DataSet)
+    Public Sub FillDevexGrid(ByVal Grid As GridControl, ByVal View As GridView, ByVal SQL As String, ByVal SummaryColumns As String, ByVal FixedColumns As String, ByVal bShowAutoFilterRow As Boolean, ByVal bHasAttributesColumn As Boolean, ByVal ds As DataSet)
         Dim dt As DataTable = ExecuteDataTable(SQL)
         If bHasAttributesColumn Then SplitAttributesInDataTable(dt)
         If ds IsNot Nothing Then
@@ -758,7 +759,7 @@ Public Module mdlGeneral
         View.GroupSummary.Clear()
         Grid.DataSource = dt
         View.PopulateColumns()
-        View.OptionsView.ShowGroupPanel = bShowGroupPanel
+        View.OptionsView.ShowAutoFilterRow = bShowAutoFilterRow
         For Each Column As GridColumn In View.Columns
             If SplitList(SummaryColumns).Contains(Column.FieldName, StringComparer.OrdinalIgnoreCase) Then
                 Column.SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
