@@ -71,7 +71,8 @@ Public Class StockTests
             Product(1, "Soap", 10, 50, 8)
             Program.Execute("Insert Into Customers (Code, Name, IsActive) Values (1, 'Ali', 1)")
             Program.Execute("Insert Into SaleReturn Values (7, 24, 0, 24, 24, '2024-05-01', 1, 1, 'clerk')")
-            Program.Execute("Insert Into SaleReturnDetail Values (7, 1, 1, 'Loose', 8, 3, 0, 24, 15, 9, '', 1, 0)")
+            ' The saved total is kept as it is, though the price shown (8.33) times 3 gives 24.99.
+            Program.Execute("Insert Into SaleReturnDetail Values (7, 1, 1, 'Loose', 8.333, 3, 0, 25, 15, 9, '', 1, 0)")
             Answering(AddressOf App.Main.mnuViewSaleReturn.PerformClick, OnDialog:=
                 Sub(Ask)
                     Ask.Controls.OfType(Of TextBox)().Single().Text = "7"
@@ -85,7 +86,7 @@ Public Class StockTests
             Assert.Equal("24.00", F.txtTotalAmount.Text)
             Assert.Equal(New Date(2024, 5, 1), F.dtpDate.Value.Date)
             Dim Line = F.dgvSR.Rows.Cast(Of DataGridViewRow)().Single()
-            Assert.Equal({"Soap", "3", "24"}, {CStr(Line.Cells("ProductName").Value), CStr(Line.Cells("Quantity").Value), CDbl(Line.Cells("LineTotal").Value).ToString})
+            Assert.Equal({"Soap", "3", "25"}, {CStr(Line.Cells("ProductName").Value), CStr(Line.Cells("Quantity").Value), CDbl(Line.Cells("LineTotal").Value).ToString})
         End Using
     End Sub
 

@@ -31,7 +31,7 @@ Public Class BarcodeXtraReport
         Me.Detail = New DetailBand With {.Name = "Detail", .HeightF = 90}
         Me.lblDescription = New XRLabel With {.Name = "lblDescription", .LocationFloat = New PointFloat(0, 0), .SizeF = New SizeF(190, 16), .Font = New Font("Arial", 8, FontStyle.Bold), .TextAlignment = TextAlignment.MiddleCenter, .WordWrap = False}
         Me.lblColorSize = New XRLabel With {.Name = "lblColorSize", .LocationFloat = New PointFloat(0, 16), .SizeF = New SizeF(190, 12), .Font = New Font("Arial", 7), .TextAlignment = TextAlignment.MiddleCenter, .WordWrap = False}
-        Me.BarCodeControl = New XRBarCode With {.Name = "BarCodeControl", .LocationFloat = New PointFloat(0, 28), .SizeF = New SizeF(190, 45), .Font = New Font("Arial", 6), .Symbology = New BarCode.UPCAGenerator, .AutoModule = True, .ShowText = True}
+        Me.BarCodeControl = New XRBarCode With {.Name = "BarCodeControl", .LocationFloat = New PointFloat(20, 28), .SizeF = New SizeF(150, 45), .Font = New Font("Arial", 6), .Symbology = New BarCode.UPCAGenerator, .AutoModule = True, .ShowText = True}
         Me.lblPrice = New XRLabel With {.Name = "lblPrice", .LocationFloat = New PointFloat(0, 73), .SizeF = New SizeF(190, 16), .Font = New Font("Arial", 9, FontStyle.Bold), .TextAlignment = TextAlignment.MiddleCenter}
         Me.Detail.Controls.AddRange(New XRControl() {Me.lblDescription, Me.lblColorSize, Me.BarCodeControl, Me.lblPrice})
         Me.Bands.AddRange(New Band() {Me.Detail})

@@ -457,7 +457,6 @@ Partial Class PurchaseBill
         '
         Me.cmbType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbType.FormattingEnabled = True
-        Me.cmbType.ItemHeight = 13
         Me.cmbType.Items.AddRange(New Object() {"Pack", "Loose"})
         Me.cmbType.Location = New System.Drawing.Point(525, 45)
         Me.cmbType.Name = "cmbType"

@@ -421,7 +421,6 @@ Partial Class SaleReturn
         '
         Me.cmbType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbType.FormattingEnabled = True
-        Me.cmbType.ItemHeight = 13
         Me.cmbType.Items.AddRange(New Object() {"Pack", "Loose"})
         Me.cmbType.Location = New System.Drawing.Point(128, 482)
         Me.cmbType.Name = "cmbType"

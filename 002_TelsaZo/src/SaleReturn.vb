@@ -310,6 +310,9 @@ Public Class SaleReturn
             Query += " Order By SR.RowID"
 
             Dim DT As DataTable = dbCon.ExecuteDataTable(Query)
+            ' Mono raises CellValueChanged for the values that Rows.Add writes, where .NET does not;
+            ' the saved line totals stay as they are, so the line-total handler is off while adding.
+            RemoveHandler dgvSR.CellValueChanged, AddressOf dgvPurchase_CellValueChanged
             For Each DR As DataRow In DT.Rows
                 ' Each Add raises RowsAdded, which reruns UpdateTotals over the rows loaded so
                 ' far. The header loop below then sets the saved figures in place of those running
@@ -317,6 +320,7 @@ Public Class SaleReturn
                 dgvSR.Rows.Add(DR("RowID"), DR("Barcode"), DR("ProductCode"), DR("Name"), DR("PackQuantity"), DR("Type"), CDbl(DR("ReturnPrice")).ToString("N2"), _
                                 DR("Quantity"), DR("Bonus"), CDbl(DR("Discount%")).ToString("N2"), CDbl(DR("Discount")).ToString("N2"), CDbl(DR("LineTotal")).ToString("N2"), DR("BatchNo"), DR("Attributes"))
             Next
+            AddHandler dgvSR.CellValueChanged, AddressOf dgvPurchase_CellValueChanged
 
             ' The customer is left-joined, so a return saved without a customer (stored as "-1")
             ' still loads, with a null name.

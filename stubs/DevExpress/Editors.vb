@@ -431,7 +431,9 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             _combo = CType(Inner, ComboBox)
-            AddHandler _combo.SelectionChangeCommitted, Sub() If _combo.SelectedItem IsNot Nothing Then SetValueFromUser(LookupItem.KeyOf(CType(_combo.SelectedItem, Entry).Row))
+            ' Mono raises no SelectionChangeCommitted for a pick with the keys, so a change of the
+            ' selection is the user's while the list is open or the box has the focus.
+            AddHandler _combo.SelectedIndexChanged, Sub() If (_combo.DroppedDown OrElse _combo.ContainsFocus) AndAlso _combo.SelectedItem IsNot Nothing Then SetValueFromUser(LookupItem.KeyOf(CType(_combo.SelectedItem, Entry).Row))
             AddHandler _combo.DrawItem, AddressOf DrawEntry
             ApplyItem()
         End Sub
@@ -616,7 +618,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             _combo = CType(Inner, ComboBox)
-            AddHandler _combo.SelectionChangeCommitted, Sub() SetValueFromUser(_combo.SelectedItem)
+            AddHandler _combo.SelectedIndexChanged, Sub() If (_combo.DroppedDown OrElse _combo.ContainsFocus) AndAlso _combo.SelectedItem IsNot Nothing Then SetValueFromUser(_combo.SelectedItem)
             AddHandler _combo.TextChanged, Sub() If _combo.DropDownStyle = ComboBoxStyle.DropDown Then SetValueFromUser(_combo.Text)
             ApplyItem()
         End Sub

@@ -639,7 +639,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _focused As Integer = 0
         Private _prevRow As Integer = GridControl.InvalidRowHandle
         Private _prevCol As GridColumn
-        Private _busy As Boolean, _hadGroups As Boolean
+        Private _busy As Boolean, _hadGroups As Boolean, _sizing As Boolean
         Private _inplace As XtraEditors.BaseEdit, _pendingRow As DataRow
         Private ReadOnly _groups As New List(Of GroupInfo)
         Friend ReadOnly VisibleOrder As New List(Of GridColumn)
@@ -697,6 +697,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler _dgv.ColumnWidthChanged, Sub()
                                                     HideInplaceEditor()
                                                     GridControl.Footer.Invalidate()
+                                                    ' A border the user dragged: each visible column keeps the width it shows.
+                                                    If _sizing Then Return
+                                                    For Each shown In VisibleOrder.Where(Function(c) c.DgvColumn IsNot Nothing).ToDictionary(Function(c) c, Function(c) c.DgvColumn.Width)
+                                                        shown.Key.Width = shown.Value
+                                                    Next
                                                 End Sub
             AddHandler GridControl.Footer.Paint, AddressOf FooterPaint
             AddHandler GridControl.FindBox.TextChanged, Sub() ApplyFind()
@@ -839,7 +844,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 dc.HeaderText = c.GetCaption()
                 dc.Visible = VisibleOrder.Contains(c)
                 dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
-                If Not auto Then dc.Width = Math.Max(5, c.Width)
+                If Not auto Then _sizing = True : dc.Width = Math.Max(5, c.Width) : _sizing = False
             Next
             If auto Then FitColumns()
             If _dgv.CurrentCell IsNot Nothing AndAlso Not _dgv.Columns(_dgv.CurrentCell.ColumnIndex).Visible Then
@@ -869,7 +874,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim avail = _dgv.ClientSize.Width - bar - 3
             If total = 0 OrElse avail <= 0 Then Return
             For Each c In cols
-                c.DgvColumn.Width = Math.Max(10, CInt(avail * Math.Max(1, c.Width) / total))
+                _sizing = True : c.DgvColumn.Width = Math.Max(10, CInt(avail * Math.Max(1, c.Width) / total)) : _sizing = False
             Next
         End Sub
 
