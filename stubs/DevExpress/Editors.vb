@@ -380,6 +380,23 @@ Namespace DevExpress.XtraEditors
             End Select
         End Function
 
+        ''' <summary>
+        ''' Takes the user's picks from a drop-down list: a change of the selection while the list is closed and
+        ''' the box has the focus, or the item the list closes on with Enter or a click. Mono moves the selection
+        ''' at each arrow step in the open list and keeps it on Escape, so those steps are not picks and a list
+        ''' closed otherwise shows the value again. Mono gives no keys to a box clicked after a window such as
+        ''' a hint has shown, so a click focuses the box.
+        ''' </summary>
+        Protected Sub TakePicks(combo As ComboBox, pick As Action)
+            Dim picked As Boolean
+            AddHandler combo.DropDown, Sub() picked = False
+            AddHandler combo.PreviewKeyDown, Sub(s, e) If combo.DroppedDown AndAlso e.KeyCode = Keys.Enter Then picked = True
+            AddHandler combo.SelectionChangeCommitted, Sub() picked = combo.DroppedDown
+            AddHandler combo.SelectedIndexChanged, Sub() If Not combo.DroppedDown AndAlso combo.ContainsFocus AndAlso combo.SelectedItem IsNot Nothing Then pick()
+            AddHandler combo.DropDownClosed, Sub() If picked AndAlso combo.SelectedItem IsNot Nothing Then pick() Else EditValue = _value
+            AddHandler combo.MouseDown, Sub() If Not combo.Focused Then combo.Focus()
+        End Sub
+
         ''' <summary>Raises ButtonClick for the button, on the editor and on its Properties (sender is the editor).</summary>
         Public Sub PerformClick(button As EditorButton)
             Dim e As New ButtonPressedEventArgs(button)
@@ -431,9 +448,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             _combo = CType(Inner, ComboBox)
-            ' Mono raises no SelectionChangeCommitted for a pick with the keys, so a change of the
-            ' selection is the user's while the list is open or the box has the focus.
-            AddHandler _combo.SelectedIndexChanged, Sub() If (_combo.DroppedDown OrElse _combo.ContainsFocus) AndAlso _combo.SelectedItem IsNot Nothing Then SetValueFromUser(LookupItem.KeyOf(CType(_combo.SelectedItem, Entry).Row))
+            TakePicks(_combo, Sub() SetValueFromUser(LookupItem.KeyOf(CType(_combo.SelectedItem, Entry).Row)))
             AddHandler _combo.DrawItem, AddressOf DrawEntry
             ApplyItem()
         End Sub
@@ -618,8 +633,8 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             _combo = CType(Inner, ComboBox)
-            AddHandler _combo.SelectedIndexChanged, Sub() If (_combo.DroppedDown OrElse _combo.ContainsFocus) AndAlso _combo.SelectedItem IsNot Nothing Then SetValueFromUser(_combo.SelectedItem)
-            AddHandler _combo.TextChanged, Sub() If _combo.DropDownStyle = ComboBoxStyle.DropDown Then SetValueFromUser(_combo.Text)
+            TakePicks(_combo, Sub() SetValueFromUser(_combo.SelectedItem))
+            AddHandler _combo.TextChanged, Sub() If _combo.DropDownStyle = ComboBoxStyle.DropDown AndAlso Not _combo.DroppedDown Then SetValueFromUser(_combo.Text)
             ApplyItem()
         End Sub
 
