@@ -842,7 +842,7 @@ Public Module mdlGeneral
     Public Sub FillDevexRepositoryLookupEdit(ByVal Item As RepositoryItem, ByVal TableName As String, ByVal ValueMember As String, ByVal DisplayMember As String)
         Dim Fields As String = If(ValueMember = DisplayMember, ValueMember, ValueMember & "," & DisplayMember)
         Dim dt As DataTable = ExecuteDataTable("Select Distinct [" & String.Join("], [", SplitList(Fields)) & "] From [" & TableName & "]")
-        XtraSuiteFunctions.RepositoryItemLookupEdit_Load(CType(Item, RepositoryItemLookUpEdit), dt, ValueMember, DisplayMember, Fields, Fields, "", 0, 10, DisplayMember, "")
+        XtraSuiteFunctions.RepositoryItemLookupEdit_Load(CType(Item, RepositoryItemLookUpEdit), dt, ValueMember, DisplayMember, Fields, Fields, "120,180", 300, 10, DisplayMember, "")
     End Sub
 #End Region
 
