@@ -34,10 +34,11 @@ Public Class AccountsTests
         Using App = StartWithAccounting()
             Dim Chart = App.Open(Of ChartOfAccounts)(App.Main.mnuChartOfAccounts)
             ClickAccount(Chart, "500-002-001")
-            Dim Results As New List(Of DialogResult), Refused As List(Of String) = Nothing
+            Dim Results As New List(Of DialogResult), Refused As List(Of String) = Nothing, Parent As String = Nothing
             Answering(AddressOf Chart.btnNew.PerformClick, OnDialog:=
                 Sub(Dialog)
                     Dim Add = DirectCast(Dialog, AddNewAccount)
+                    Parent = Add.txtParentAccount.Text
                     Add.btnSave.PerformClick()
                     Results.Add(Add.DialogResult)
                     Refused = Toasts()
@@ -49,6 +50,7 @@ Public Class AccountsTests
                 End Sub)
             Assert.Equal("None OK", String.Join(" ", Results))
             Assert.Contains("Please enter Account Name", Refused)
+            Assert.Equal("500-002-001 - Salaries and Wages", Parent)
             Dim Row = Program.Query("Select * From ChartOfAccounts Where Name='Overtime'").Rows.Cast(Of DataRow).Single()
             Assert.Equal({"500-002-001-002", "500-002-001", "Expenses", "Debitor", "Extra hours"}, {Row("AccountCode"), Row("ParentAccountCode"), Row("AccountType"), Row("DebitorOrCreditor"), Row("Description")})
             Assert.Equal({3L, 1L}, {CLng(Row("DepthLevel")), CLng(Row("LeafNode"))})
@@ -57,6 +59,11 @@ Public Class AccountsTests
             Chart.txtAccountName.Text = "Overtime Pay"
             Chart.btnUpdate.PerformClick()
             Assert.Equal("Overtime Pay", Program.Scalar("Select Name From ChartOfAccounts Where AccountCode='500-002-001-002'"))
+            ' A colon in the name leaves the other fields of the node in their places.
+            Chart.txtAccountName.Text = "Pay: Overtime"
+            Chart.btnUpdate.PerformClick()
+            ClickAccount(Chart, "500-002-001-002")
+            Assert.Equal({"Pay: Overtime", "Extra hours"}, {Chart.txtAccountName.Text, Chart.txtDescription.Text})
 
             ClickAccount(Chart, "500-002-001-002")
             Chart.btnDelete.PerformClick()

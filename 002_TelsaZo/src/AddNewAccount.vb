@@ -22,7 +22,7 @@ Public Class AddNewAccount
 
     Private Sub AddNewAccount_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The parent's name is the fifth field of its node's Tag.
-        Me.txtParentAccount.Text = ParentAccountCode & " - " & SelectedNode.Tag.ToString().Split(New Char() {":"c})(4)
+        Me.txtParentAccount.Text = ParentAccountCode & " - " & System.Uri.UnescapeDataString(SelectedNode.Tag.ToString().Split(New Char() {":"c})(4))
         Me.txtAccountType.Text = AccountType & " (" & DebitorOrCreditor.ToString() & ")"
     End Sub
 

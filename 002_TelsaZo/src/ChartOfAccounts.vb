@@ -25,6 +25,7 @@ Public Class ChartOfAccounts
     Private DebitorOrCreditor As mdlGeneral.AccountTypes
     Private LeafNode As String
     Private bFirstTime As Boolean = True
+    Private BoldFont As Font
     ''' <summary>
     ''' One row per account of the selected company, keyed on AccountCode so the balance helpers can
     ''' use Rows.Find.
@@ -61,10 +62,11 @@ Public Class ChartOfAccounts
                 parentNode.SetValue("name", AccountCodeStr(AccountCodeStr.Length() - 1) & " - " & rootLevelRow("Name"))
                 ' Packs the whole row into a colon-separated Tag with the fields level, type,
                 ' parent code, code, name, leaf flag, description, opening balance and
-                ' debitor/creditor. SetClickedNode and coatree_NodeCellStyle read these fields by
+                ' debitor/creditor, the name and description URI-escaped so a colon in them stays
+                ' in its field. SetClickedNode and coatree_NodeCellStyle read these fields by
                 ' position, so this order must stay the same.
                 parentNode.Tag = "0:" & rootLevelRow("AccountType") & _
-                    ":" & rootLevelRow("ParentAccountCode") & ":" & rootLevelRow("AccountCode") & ":" & rootLevelRow("Name") & ":" & rootLevelRow("LeafNode") & ":" & rootLevelRow("Description") & ":" & rootLevelRow("OpeningBalance") & ":" & rootLevelRow("DebitorOrCreditor")
+                    ":" & rootLevelRow("ParentAccountCode") & ":" & rootLevelRow("AccountCode") & ":" & System.Uri.EscapeDataString(rootLevelRow("Name").ToString()) & ":" & rootLevelRow("LeafNode") & ":" & System.Uri.EscapeDataString(rootLevelRow("Description").ToString()) & ":" & rootLevelRow("OpeningBalance") & ":" & rootLevelRow("DebitorOrCreditor")
 
                 ' Each level is found by filtering the full table again, with the parent's code
                 ' and type quoted as text in the filter expression.
@@ -74,7 +76,7 @@ Public Class ChartOfAccounts
                     level1Node = coatree.AppendNode(level1Node, parentNode)
                     AccountCodeStr = level1Row("AccountCode").ToString().Split(New Char() {"-"c})
                     level1Node.SetValue("name", AccountCodeStr(AccountCodeStr.Length() - 1) & " - " & level1Row("Name"))
-                    level1Node.Tag = "1:" & level1Row("AccountType") & ":" & level1Row("ParentAccountCode") & ":" & level1Row("AccountCode") & ":" & level1Row("Name") & ":" & level1Row("LeafNode") & ":" & level1Row("Description") & ":" & level1Row("OpeningBalance") & ":" & level1Row("DebitorOrCreditor")
+                    level1Node.Tag = "1:" & level1Row("AccountType") & ":" & level1Row("ParentAccountCode") & ":" & level1Row("AccountCode") & ":" & System.Uri.EscapeDataString(level1Row("Name").ToString()) & ":" & level1Row("LeafNode") & ":" & System.Uri.EscapeDataString(level1Row("Description").ToString()) & ":" & level1Row("OpeningBalance") & ":" & level1Row("DebitorOrCreditor")
 
                     Dim level2Rows As DataRow() = dataTable.Select("DepthLevel=2 AND ParentAccountCode='" & level1Row("AccountCode") & "' AND AccountType='" & level1Row("AccountType") & "'")
                     For Each level2Row As DataRow In level2Rows
@@ -82,7 +84,7 @@ Public Class ChartOfAccounts
                         level2Node = coatree.AppendNode(level2Node, level1Node)
                         AccountCodeStr = level2Row("AccountCode").ToString().Split(New Char() {"-"c})
                         level2Node.SetValue("name", AccountCodeStr(AccountCodeStr.Length() - 1) & " - " & level2Row("Name"))
-                        level2Node.Tag = "2:" & level2Row("AccountType") & ":" & level2Row("ParentAccountCode") & ":" & level2Row("AccountCode") & ":" & level2Row("Name") & ":" & level2Row("LeafNode") & ":" & level2Row("Description") & ":" & level2Row("OpeningBalance") & ":" & level2Row("DebitorOrCreditor")
+                        level2Node.Tag = "2:" & level2Row("AccountType") & ":" & level2Row("ParentAccountCode") & ":" & level2Row("AccountCode") & ":" & System.Uri.EscapeDataString(level2Row("Name").ToString()) & ":" & level2Row("LeafNode") & ":" & System.Uri.EscapeDataString(level2Row("Description").ToString()) & ":" & level2Row("OpeningBalance") & ":" & level2Row("DebitorOrCreditor")
 
                         Dim level3Rows As DataRow() = dataTable.Select("DepthLevel=3 AND ParentAccountCode='" & level2Row("AccountCode") & "' AND AccountType='" & level2Row("AccountType") & "'")
                         For Each level3Row As DataRow In level3Rows
@@ -90,7 +92,7 @@ Public Class ChartOfAccounts
                             level3Node = coatree.AppendNode(level3Node, level2Node)
                             AccountCodeStr = level3Row("AccountCode").ToString().Split(New Char() {"-"c})
                             level3Node.SetValue("name", AccountCodeStr(AccountCodeStr.Length() - 1) & " - " & level3Row("Name"))
-                            level3Node.Tag = "3:" & level3Row("AccountType") & ":" & level3Row("ParentAccountCode") & ":" & level3Row("AccountCode") & ":" & level3Row("Name") & ":" & level3Row("LeafNode") & ":" & level3Row("Description") & ":" & level3Row("OpeningBalance") & ":" & level3Row("DebitorOrCreditor")
+                            level3Node.Tag = "3:" & level3Row("AccountType") & ":" & level3Row("ParentAccountCode") & ":" & level3Row("AccountCode") & ":" & System.Uri.EscapeDataString(level3Row("Name").ToString()) & ":" & level3Row("LeafNode") & ":" & System.Uri.EscapeDataString(level3Row("Description").ToString()) & ":" & level3Row("OpeningBalance") & ":" & level3Row("DebitorOrCreditor")
 
                             Dim level4Rows As DataRow() = dataTable.Select("DepthLevel=4 AND ParentAccountCode='" & level3Row("AccountCode") & "' AND AccountType='" & level3Row("AccountType") & "'")
                             For Each level4Row As DataRow In level4Rows
@@ -98,7 +100,7 @@ Public Class ChartOfAccounts
                                 level4Node = coatree.AppendNode(level4Node, level3Node)
                                 AccountCodeStr = level4Row("AccountCode").ToString().Split(New Char() {"-"c})
                                 level4Node.SetValue("name", AccountCodeStr(AccountCodeStr.Length() - 1) & " - " & level4Row("Name"))
-                                level4Node.Tag = "4:" & level4Row("AccountType") & ":" & level4Row("ParentAccountCode") & ":" & level4Row("AccountCode") & ":" & level4Row("Name") & ":" & level4Row("LeafNode") & ":" & level4Row("Description") & ":" & level4Row("OpeningBalance") & ":" & level4Row("DebitorOrCreditor")
+                                level4Node.Tag = "4:" & level4Row("AccountType") & ":" & level4Row("ParentAccountCode") & ":" & level4Row("AccountCode") & ":" & System.Uri.EscapeDataString(level4Row("Name").ToString()) & ":" & level4Row("LeafNode") & ":" & System.Uri.EscapeDataString(level4Row("Description").ToString()) & ":" & level4Row("OpeningBalance") & ":" & level4Row("DebitorOrCreditor")
                             Next
                         Next
                     Next
@@ -227,12 +229,13 @@ Public Class ChartOfAccounts
     End Sub
 
     ''' <summary>
-    ''' Expects at least one selected node, because it reads Selection item 0. It copies the Tag
+    ''' Does nothing when no node is selected; otherwise it reads Selection item 0. It copies the Tag
     ''' fields into the private fields and the detail controls, then decides which fields the user
     ''' may edit.
     ''' </summary>
     Public Sub SetClickedNode()
         Dim clickedNode As TreeListMultiSelection = coatree.Selection
+        If clickedNode.Count = 0 Then Exit Sub
         Dim TagArr() As String = clickedNode.Item(0).Tag.ToString().Split(New Char() {":"c})
         Me.AccountLevel = TagArr(0)
         Me.AccountType = TagArr(1)
@@ -246,8 +249,8 @@ Public Class ChartOfAccounts
         Me.txtAccountCode.Text = Me.AccountCode
         Dim PathArr() As String = Me.AccountCode.Split(New Char() {"-"c})
         Dim len As Integer = PathArr.Length
-        Me.txtAccountName.Text = TagArr(4)
-        Me.txtDescription.Text = TagArr(6)
+        Me.txtAccountName.Text = System.Uri.UnescapeDataString(TagArr(4))
+        Me.txtDescription.Text = System.Uri.UnescapeDataString(TagArr(6))
         Me.txtAccountBalance.Text = TagArr(7)
         If DebitorOrCreditor = mdlGeneral.AccountTypes.Debitor Then rdDebitor.Checked = True Else rdCreditor.Checked = True
 
@@ -383,7 +386,8 @@ Public Class ChartOfAccounts
                 Dim DepthLevel As Integer = CInt(TagArr(0))
                 If DepthLevel = 0 Then
                     Dim fnt As Font = e.Appearance.Font
-                    e.Appearance.Font = New Font(fnt, FontStyle.Bold)
+                    If BoldFont Is Nothing Then BoldFont = New Font(fnt, FontStyle.Bold)
+                    e.Appearance.Font = BoldFont
                 End If
             End If
         Catch ex As Exception
@@ -425,6 +429,7 @@ Public Class ChartOfAccounts
         End If
 
         Delete_ChartOfAccounts(AccountCode, g_SelectedCompanyCode)
+        SelectedNode = Nothing
         PopulateTree()
         mdlGeneral.ShowMessageToast(Me, "Account Deleted.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
     End Sub
