@@ -295,12 +295,16 @@ Public Class EmployeeManager
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As System.EventArgs) Handles Button5.Click
+        If ListEmployees.SelectedIndex = -1 Then
+            ShowMessageToast(Me, "Please select some employee", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
+            Exit Sub
+        End If
         If cmbAccounts.SelectedIndex = -1 Then
             ShowMessageToast(Me, "Please select some account", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             cmbAccounts.Focus()
             Exit Sub
         End If
-        If txtAmount.Text = "" OrElse CType(txtAmount.Text, Double) = 0 Then
+        If txtAmount.Text = "" OrElse Not IsNumeric(txtAmount.Text) OrElse CType(txtAmount.Text, Double) = 0 Then
             ShowMessageToast(Me, "Please enter amount", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             Exit Sub
         End If
@@ -313,21 +317,21 @@ Public Class EmployeeManager
             db.ExecuteNonQuery("Update EmployeeManager Set Balance=Balance+" + CType(txtAmount.Text, Double).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where Name='" + Replace(CStr(ListEmployees.SelectedItem), "'", "''") + "'")
             Dim TransactionID As Long = GetNewTransactionID(db)
             db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, cmbAccounts.SelectedItem, GetSourceName(Sources.Employee_Payments), -1, GetSourceName(Sources.Employee_Payments), CType(txtAmount.Text, Double), 0), True)
-            db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + CStr(CType(txtAmount.Text, Double)) + " Where AccountName='" + cmbAccounts.SelectedItem + "'")
+            db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + CType(txtAmount.Text, Double).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='" + Replace(CStr(cmbAccounts.SelectedItem), "'", "''") + "'")
             If PreviousVal >= 0 Then
                 ' Previous amount was positive and we lost it.
                 db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, "Receivables", GetSourceName(Sources.Employee_Payments), -1, GetSourceName(Sources.Employee_Payments), 0, CType(txtAmount.Text, Double)), True)
-                db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + CStr(CType(txtAmount.Text, Double)) + " Where AccountName='Receivables'")
+                db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + CType(txtAmount.Text, Double).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='Receivables'")
             Else
                 'previous amount was negative, we get it
                 If PreviousVal < 0 And CType(txtAmount.Text, Double) < (-1 * PreviousVal) Then
                     db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, "Payables", GetSourceName(Sources.Employee_Payments), -1, GetSourceName(Sources.Employee_Payments), CType(txtAmount.Text, Double), 0), True)
-                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + CStr(CType(txtAmount.Text, Double)) + " Where AccountName='Payables'")
+                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + CType(txtAmount.Text, Double).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='Payables'")
                 Else
                     db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, "Payables", GetSourceName(Sources.Employee_Payments), -1, GetSourceName(Sources.Employee_Payments), -1 * PreviousVal, 0), True)
-                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + CStr(-1 * PreviousVal) + " Where AccountName='Payables'")
+                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + (-1 * PreviousVal).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='Payables'")
                     db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, "Receivables", GetSourceName(Sources.Employee_Payments), -1, GetSourceName(Sources.Employee_Payments), 0, CType(txtAmount.Text, Double) - (-1 * PreviousVal)), True)
-                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + CStr(CType(txtAmount.Text, Double) - ((-1 * PreviousVal))) + " Where AccountName='Receivables'")
+                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + (CType(txtAmount.Text, Double) - ((-1 * PreviousVal))).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='Receivables'")
                 End If
             End If
             db.CommitTransaction()
@@ -342,12 +346,16 @@ Public Class EmployeeManager
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As System.EventArgs) Handles Button6.Click
+        If ListEmployees.SelectedIndex = -1 Then
+            ShowMessageToast(Me, "Please select some employee", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
+            Exit Sub
+        End If
         If cmbAccounts.SelectedIndex = -1 Then
             ShowMessageToast(Me, "Please select some account", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             cmbAccounts.Focus()
             Exit Sub
         End If
-        If txtAmount.Text = "" OrElse CType(txtAmount.Text, Double) = 0 Then
+        If txtAmount.Text = "" OrElse Not IsNumeric(txtAmount.Text) OrElse CType(txtAmount.Text, Double) = 0 Then
             ShowMessageToast(Me, "Please enter amount", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             Exit Sub
         End If
@@ -359,23 +367,23 @@ Public Class EmployeeManager
             db.ExecuteNonQuery("Update EmployeeManager Set Balance=Balance-" + CType(txtAmount.Text, Double).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where Name='" + Replace(CStr(ListEmployees.SelectedItem), "'", "''") + "'")
             Dim TransactionID As Long = GetNewTransactionID(db)
             db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, cmbAccounts.SelectedItem, GetSourceName(Sources.Receive_Employee), -1, GetSourceName(Sources.Receive_Employee), 0, CType(txtAmount.Text, Double)), True)
-            db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + CStr(CType(txtAmount.Text, Double)) + " Where AccountName='" + cmbAccounts.SelectedItem + "'")
+            db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + CType(txtAmount.Text, Double).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='" + Replace(CStr(cmbAccounts.SelectedItem), "'", "''") + "'")
             If PreviousVal <= 0 Then
                 ' Previous amount was negative and we gave to employee.
                 ' Show Account Payable amount.
                 db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, "Payables", GetSourceName(Sources.Receive_Employee), -1, GetSourceName(Sources.Receive_Employee), 0, CType(txtAmount.Text, Double)), True)
-                db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + CStr(CType(txtAmount.Text, Double)) + " Where AccountName='Payables'")
+                db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + CType(txtAmount.Text, Double).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='Payables'")
             Else
                 'previous amount was positive, we receive it
                 ' Show Account Receivable amount
                 If PreviousVal > 0 And CType(txtAmount.Text, Double) < PreviousVal Then
                     db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, "Receivables", GetSourceName(Sources.Receive_Employee), -1, GetSourceName(Sources.Receive_Employee), CType(txtAmount.Text, Double), 0), True)
-                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + CStr(CType(txtAmount.Text, Double)) + " Where AccountName='Receivables'")
+                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + CType(txtAmount.Text, Double).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='Receivables'")
                 Else
                     db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, "Payables", GetSourceName(Sources.Receive_Employee), -1, GetSourceName(Sources.Receive_Employee), 0, CType(txtAmount.Text, Double) - PreviousVal), True)
-                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + CStr(CType(txtAmount.Text, Double) - PreviousVal) + " Where AccountName='Payables'")
+                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" + (CType(txtAmount.Text, Double) - PreviousVal).ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='Payables'")
                     db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, "Receivables", GetSourceName(Sources.Receive_Employee), -1, GetSourceName(Sources.Receive_Employee), PreviousVal, 0), True)
-                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + CStr(PreviousVal) + " Where AccountName='Receivables'")
+                    db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + PreviousVal.ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='Receivables'")
                 End If
             End If
             db.CommitTransaction()
@@ -407,7 +415,7 @@ Public Class EmployeeManager
             Dim Amount As Double = Salary + Allowance
             Dim TransactionID As Long = GetNewTransactionID(db)
             db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(TransactionID, Now, cmbAccounts.SelectedItem, GetSourceName(Sources.Monthly_Salaries), -1, GetSourceName(Sources.Monthly_Salaries), Amount, 0), True)
-            db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + CStr(Amount) + " Where AccountName='" + cmbAccounts.SelectedItem + "'")
+            db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" + Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) + " Where AccountName='" + Replace(CStr(cmbAccounts.SelectedItem), "'", "''") + "'")
             db.CommitTransaction()
             ShowMessageToast(Me, "Salary Paid.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
         Catch ex As Exception
