@@ -141,9 +141,9 @@ Public Class SetupTests
         End Using
     End Sub
 
-    ''' <summary>Opens Options from the menu and its Flush Database dialog, signs in as User and answers Yes.</summary>
-    Private Shared Sub Flush(ByVal App As Program, ByVal User As String, ByVal Password As String)
-        Answering(AddressOf App.Main.mnuOptions.PerformClick, DialogResult.Yes,
+    ''' <summary>Opens Options from the menu and its Flush Database dialog, signs in as User and gives Answer (Yes unless told).</summary>
+    Private Shared Sub Flush(ByVal App As Program, ByVal User As String, ByVal Password As String, Optional ByVal Answer As DialogResult = DialogResult.Yes)
+        Answering(AddressOf App.Main.mnuOptions.PerformClick, Answer,
             Sub(Dialog)
                 If TypeOf Dialog Is Options Then
                     DirectCast(Dialog, Options).Button1.PerformClick()
@@ -169,6 +169,9 @@ Public Class SetupTests
             Flush(App, "admin", "wrong")
             Assert.Contains("You are not Authorized.", Toasts())
             Assert.Equal(1L, CLng(Program.Scalar("Select Count(*) From Suppliers")))
+            Flush(App, "admin", "admin", DialogResult.No)
+            Assert.Equal(1L, CLng(Program.Scalar("Select Count(*) From Suppliers")))
+            Assert.NotEmpty(App.Main.MdiChildren)
 
             Flush(App, "admin", "admin")
             Assert.Equal(0L, CLng(Program.Scalar("Select Count(*) From Suppliers")))

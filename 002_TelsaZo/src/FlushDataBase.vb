@@ -95,6 +95,9 @@ Public Class FlushDataBase
 
                 ShowMessageToast(Me, "Database Flushed.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, ToastIcon.Information)
 
+            Else
+                dbConn.RollbackTransaction()
+                Return
             End If
             dbConn.CommitTransaction()
 
@@ -115,9 +118,6 @@ Public Class FlushDataBase
         Dim dbConn As New DBConn
         Dim strSQL As String = ""
 
-        If UserName = "admin" And Password = "YOUR_MASTER_PASSWORD" Then
-            Return True
-        End If
         Try
             dbConn.Open()
 
