@@ -231,6 +231,14 @@ Public Class StockTests
             Issue.btnAdd.PerformClick()
             Assert.Equal("The selected quantity for [Soap] exceeds its available stock.", Toast())
             Assert.Equal(0, Issue.dgvIssueStock.Rows.Count)
+            ' Two entries of 4 fit one by one, but not on one line together.
+            Issue.txtQuantity.Text = "4"
+            Issue.btnAdd.PerformClick()
+            Issue.SearchLookUpEditProducts.EditValue = 1L
+            Issue.txtQuantity.Text = "4"
+            Issue.btnAdd.PerformClick()
+            Assert.Equal("The selected quantity for [Soap] exceeds its available stock.", Toast())
+            Assert.Equal(4.0, CDbl(Issue.dgvIssueStock.Rows(0).Cells("Quantity").Value))
 
             ' Receive: more than the product's stock is refused at save.
             Dim Receive = App.Open(Of RecieveStock)(App.Main.mnuRecieveStock)

@@ -115,7 +115,7 @@ Public Class IssueStock
     ''' <summary>
     ''' A product for which GetStockForProduct returns 0 is dropped with no message. When the code
     ''' already has a row, its quantity grows by the new amount, so 3 plus 2 becomes 5, and no row
-    ''' is added.
+    ''' is added; a sum above the available stock is refused with the same toast as a single entry.
     ''' </summary>
     Sub AddToGridView()
         If Not ValidateControls() Then Exit Sub
@@ -124,8 +124,12 @@ Public Class IssueStock
         Dim bAlready As Boolean = False
         Dim dgvr As DataGridViewRow
         For Each dgvr In dgvIssueStock.Rows
-            If dgvr.Cells("ProductCode").Value And txtProductCode.Text.Trim <> String.Empty Then
+            If Not String.IsNullOrEmpty(Convert.ToString(dgvr.Cells("ProductCode").Value)) AndAlso txtProductCode.Text.Trim <> String.Empty Then
                 If dgvr.Cells("ProductCode").Value = txtProductCode.Text Then
+                    If CDbl(dgvr.Cells("Quantity").Value) + CDbl(txtQuantity.Text) > GetStockForProduct(txtProductCode.Text) - GetStockForProductBySalesMan(txtProductCode.Text) Then
+                        ShowMessageToast(Me, "The selected quantity for [" + SearchLookUpEditProducts.Properties.GetDisplayTextByKeyValue(SearchLookUpEditProducts.EditValue) + "] exceeds its available stock.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
+                        Exit Sub
+                    End If
                     dgvr.Cells("Quantity").Value = CDbl(dgvr.Cells("Quantity").Value) + CDbl(txtQuantity.Text)
                     bAlready = True
                 End If
