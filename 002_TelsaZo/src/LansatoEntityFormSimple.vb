@@ -222,12 +222,17 @@ Public Class LansatoEntityFormSimple
             End If
             ' The token is saved and the grid reloaded before printing, so the report query below
             ' reads the row as it stands in the database.
-            mdlGeneral.SaveVerticalGridRecord(VGridControlDetails, EntityList, DBTableName, DBKeyColumnName, mdlGeneral.GetVerticalGridColumnValue(VGridControlDetails, DBKeyColumnName))
+            If (mdlGeneral.SaveVerticalGridRecord(VGridControlDetails, EntityList, DBTableName, DBKeyColumnName, mdlGeneral.GetVerticalGridColumnValue(VGridControlDetails, DBKeyColumnName)) = False) Then
+                Exit Sub
+            End If
             mdlGeneral.FillDevexGrid(GridControlMain, GridViewMain, DBTableName, EntityList)
             Dim DS As New DSToken
             ' VisitID is read from the details row named "VisitID", so the Tokens entity list must
             ' include that column.
             FillTokensDataset(DS, VGridControlDetails.Rows("VisitID").Properties.Value.ToString)
+            If DS Is Nothing Then
+                Exit Sub
+            End If
             Dim Rpt As New XtraReportToken
             Rpt.DataSource = DS
             Rpt.ShowPreview()
@@ -236,8 +241,8 @@ Public Class LansatoEntityFormSimple
 
     ''' <summary>
     ''' Fills the typed DSToken passed in with one hospital header row and the token rows joined to
-    ''' patient and doctor for the visit. Any error is shown in a message box and leaves DS partly
-    ''' filled. The connection is always closed in Finally.
+    ''' patient and doctor for the visit. Any error is shown in a message box and sets DS to
+    ''' Nothing. The connection is always closed in Finally.
     ''' </summary>
     Sub FillTokensDataset(ByRef DS As DSToken, ByVal VisitID As String)
         Dim Conn As New DBConn
@@ -263,6 +268,7 @@ Public Class LansatoEntityFormSimple
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
+            DS = Nothing
         Finally
             Conn.Close()
         End Try
@@ -366,6 +372,7 @@ Public Class LansatoEntityFormSimple
         ' view.
         Dim frm As Form = New FindPanelOptions(GridViewMain)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Shared Sub AddComboBoxItems(ByVal cb As RepositoryItemComboBox, ByVal s() As String)
@@ -591,7 +598,7 @@ Public Class LansatoEntityFormSimple
                                 ' A date only has to be present. Other NotEmpty fields also fail
                                 ' on an empty string: for example, First_Name left as "" gives
                                 ' "The [First Name] can't be empty."
-                                If Child.Properties.Value Is Nothing Then
+                                If Child.Properties.Value Is Nothing OrElse Child.Properties.Value Is DBNull.Value Then
                                     ShowMessageToast("The [" & Entity.ColumnDisplayName & "] can't be empty.", ToastPosition.CurrentMousePosition, ToastIcon.ErrorIcon)
                                     Return False
                                 End If
