@@ -635,7 +635,7 @@ Public Class Options
         ' rather than re-encoded.
         PictureEditLogo.Image.Save(ms, PictureEditLogo.Image.RawFormat) ' Save PicBox.image to ms with the same format as PicBox.image
 
-        Dim b As Byte() = ms.GetBuffer()
+        Dim b As Byte() = ms.ToArray()
         '===================================
         'SAVING
         ms.Close()
@@ -786,16 +786,19 @@ Public Class Options
     End Sub
     ''' <summary>
     ''' Returns True when the EmployeeManager query yields a Name from any row. An empty table makes
-    ''' the scalar Nothing and the result False. The connection is opened and closed here with no
-    ''' Try block.
+    ''' the scalar Nothing and the result False. The connection is opened here and closed in a
+    ''' Finally block.
     ''' </summary>
     Function CheckLoginInfo() As Boolean
 
         Dim db As New DBConn
         db.Open()
-        Dim object1 As String
-        object1 = db.ExecuteScalar("Select Name From EmployeeManager")
-        db.Close()
+        Dim object1 As String = Nothing
+        Try
+            object1 = db.ExecuteScalar("Select Name From EmployeeManager")
+        Finally
+            db.Close()
+        End Try
 
         If Not object1 Is Nothing Then
             Return True
