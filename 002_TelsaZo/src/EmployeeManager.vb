@@ -50,6 +50,7 @@ Public Class EmployeeManager
         ElseIf e.Button.Caption = "Add" Then
             Dim frm As New ChartOfAccounts
             frm.ShowDialog()
+            frm.Dispose()
             Me.PopulateAccountsCombo()
         End If
     End Sub

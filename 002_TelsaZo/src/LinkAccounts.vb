@@ -60,6 +60,7 @@ Public Class LinkAccounts
             ' The list is rebuilt after the dialog closes, so accounts added there become
             ' selectable.
             frmAdd.ShowDialog()
+            frmAdd.Dispose()
             PopulateAccountsLookupEdit()
         End If
     End Sub

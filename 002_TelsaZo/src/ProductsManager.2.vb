@@ -216,6 +216,7 @@ Partial Public Class ProductsManager
             ' ShowDialog blocks until the chart of accounts closes. The reload then runs however
             ' the dialog was closed, so any newly created asset account appears in the lookup.
             frm.ShowDialog()
+            frm.Dispose()
             PopulateInventoryAccountsCombo()
         End If
     End Sub
@@ -229,6 +230,7 @@ Partial Public Class ProductsManager
         ElseIf e.Button.Caption = "Add" Then
             Dim frm As ChartOfAccounts : frm = New ChartOfAccounts
             frm.ShowDialog()
+            frm.Dispose()
             ' Reloads after the chart of accounts dialog closes, so a newly created expense
             ' account becomes selectable.
             PopulateCOGSAccountsCombo()
@@ -243,6 +245,7 @@ Partial Public Class ProductsManager
         ElseIf e.Button.Caption = "Add" Then
             Dim frm As ChartOfAccounts : frm = New ChartOfAccounts
             frm.ShowDialog()
+            frm.Dispose()
             ' Reloads after the dialog closes, so a newly created income account appears in the
             ' lookup.
             PopulateIncomeAccountsCombo()
