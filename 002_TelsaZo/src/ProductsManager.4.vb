@@ -61,6 +61,7 @@ Partial Public Class ProductsManager
             If SearchLookUpEdit10.EditValue IsNot Nothing Then
                 cnLocal.ExecuteNonQuery("Insert into ProductAttributes Values(" & productCode & ",'" & Convert.ToString(SearchLookUpEdit10.EditValue).Replace("'", "''") & "',' SearchLookUpEdit10 ')")
             End If
+            cnLocal.CommitTransaction()
 
         Catch ex As Exception
             cnLocal.RollbackTransaction()
