@@ -64,12 +64,12 @@ Partial Public Class PurchaseBill
 
     End Sub
     ''' <summary>
-    ''' The bonus becomes "0" whether or not the line was accepted, and it replaces the blank that
-    ''' AddToGridView leaves in the field.
+    ''' The bonus becomes "0" only when the field is blank, which replaces the blank that
+    ''' AddToGridView leaves in the field, so a rejected line keeps the typed bonus.
     ''' </summary>
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         AddToGridView()
-        txtBonus.Text = "0"
+        If txtBonus.Text = String.Empty Then txtBonus.Text = "0"
     End Sub
 
     ''' <summary>

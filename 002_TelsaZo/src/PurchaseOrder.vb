@@ -709,7 +709,7 @@ Public Class PurchaseOrder
     ''' </summary>
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         AddToGridView()
-        txtBonus.Text = "0"
+        If txtBonus.Text = String.Empty Then txtBonus.Text = "0"
     End Sub
 
     ''' <summary>

@@ -1109,7 +1109,7 @@ Public Class SaleReturn
     ''' </summary>
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         AddToGridView()
-        txtBonus.Text = "0"
+        If txtBonus.Text = String.Empty Then txtBonus.Text = "0"
     End Sub
 
     ''' <summary>
