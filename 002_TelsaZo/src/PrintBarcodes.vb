@@ -795,6 +795,7 @@ Public Class PrintBarcodes
         Else
             Report.Print()
         End If
+        Report.Dispose()
     End Sub
 
     ''' <summary>

@@ -46,6 +46,8 @@ Partial Public Class PurchaseBill
         ' margins warning interrupts the user.
         report.CreateDocument()
         report.Print()
+        RemoveHandler report.PrintingSystem.StartPrint, AddressOf XtraReport1_PrintingSystem_StartPrint
+        report.Dispose()
     End Sub
 
     Private Sub PurchaseBill_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp

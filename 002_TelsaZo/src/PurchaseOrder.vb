@@ -1407,6 +1407,7 @@ Public Class PurchaseOrder
         xtraReport.ShowPrintMarginsWarning = False
         xtraReport.CreateDocument()
         xtraReport.Print()
+        xtraReport.Dispose()
     End Sub
 
     ''' <summary>
