@@ -157,8 +157,7 @@ Public Class IssueStock
     ''' <summary>
     ''' Checks run in order: code, selected product, numeric quantity, then quantity against the
     ''' same available figure shown in the stock box. The first failure shows a toast, focuses its
-    ''' field where one is set and returns False. CLng rounds a fractional quantity before
-    ''' comparing.
+    ''' field where one is set and returns False.
     ''' </summary>
     Function ValidateControls() As Boolean
         If txtProductCode.Text = "" Then
@@ -173,7 +172,7 @@ Public Class IssueStock
             ShowMessageToast(Me, "Please enter Quantity in proper format", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             txtQuantity.Focus()
             Return False
-        ElseIf CLng(txtQuantity.Text) > GetStockForProduct(txtProductCode.Text) - GetStockForProductBySalesMan(txtProductCode.Text) Then
+        ElseIf CDbl(txtQuantity.Text) > GetStockForProduct(txtProductCode.Text) - GetStockForProductBySalesMan(txtProductCode.Text) Then
             ShowMessageToast(Me, "The selected quantity for [" + SearchLookUpEditProducts.Properties.GetDisplayTextByKeyValue(SearchLookUpEditProducts.EditValue) + "] exceeds its available stock.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             Return False
         Else : Return True
@@ -224,7 +223,7 @@ Public Class IssueStock
             End If
             If Not IsService(dgvr.Cells("ProductCode").Value) Then
                 If Not Utility.GlobalOptions.bItemAttributes Then
-                    If CLng(dgvr.Cells("Quantity").Value) > GetStockForProduct(dgvr.Cells("ProductCode").Value) Then
+                    If CDbl(dgvr.Cells("Quantity").Value) > GetStockForProduct(dgvr.Cells("ProductCode").Value) Then
                         ShowMessageToast(Me, "The selected quantity for [" + dgvr.Cells("ProductName").Value + "] exceeds its available stock.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
                         Return False
                     End If

@@ -146,7 +146,7 @@ Public Class RecieveStock
             ' quantity of 5 against a stock of 3 is rejected, while 3 against 3 passes.
             If IsService(row.Cells("ProductCode").Value) = False Then
                 If Utility.GlobalOptions.bItemAttributes = False Then
-                    If CLng(row.Cells("Quantity").Value) > GetStockForProduct(row.Cells("ProductCode").Value, Nothing) Then
+                    If CDbl(row.Cells("Quantity").Value) > GetStockForProduct(row.Cells("ProductCode").Value, Nothing) Then
                         ShowMessageToast(Me, "The selected quantity for [" + row.Cells("ProductName").Value + "] exceeds its available stock.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
                         Return False
                     End If
