@@ -120,6 +120,7 @@ Public Class SettingsWizard
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            e.Cancel = True
         Finally
             cn.Close()
         End Try
@@ -133,7 +134,7 @@ Public Class SettingsWizard
         ' The image is encoded in its own RawFormat, so the bytes keep the format it was loaded
         ' in.
         PictureEditLogo.Image.Save(MemoryStream, PictureEditLogo.Image.RawFormat)
-        Dim picInBytes() As Byte = MemoryStream.GetBuffer()
+        Dim picInBytes() As Byte = MemoryStream.ToArray()
         MemoryStream.Close()
 
         Dim cn As New DBConn
