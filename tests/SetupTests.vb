@@ -270,16 +270,18 @@ Public Class SetupTests
                 Directory.CreateDirectory(Printer)
                 Dim Before = Directory.GetFiles(Printer, "XtraReportDynamic_*.png")
                 Dim Shown As String() = Nothing
+                Grid.rdLandscape.Checked = True
                 Answering(AddressOf Grid.btnPrintReport.PerformClick, OnDialog:=
                     Sub(Preview)
                         Dim Report = DirectCast(Preview.GetType().GetField("_report", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Preview), DevExpress.XtraReports.UI.XtraReport)
-                        Shown = {Report.Bands("ReportHeader").Controls("lblTitle").Text, String.Join(",", Report.Bands("PageHeader").Controls.Cast(Of DevExpress.XtraReports.UI.XRControl)().Select(Function(c) c.Text)), CStr(DirectCast(Report.DataSource, DataSet).Tables(0).Rows(1)("Source"))}
+                        Shown = {Report.Bands("ReportHeader").Controls("lblTitle").Text, String.Join(",", Report.Bands("PageHeader").Controls.Cast(Of DevExpress.XtraReports.UI.XRControl)().Select(Function(c) c.Text)), CStr(DirectCast(Report.DataSource, DataSet).Tables(0).Rows(1)("Source")), CStr(Report.Landscape)}
                         Preview.Controls.OfType(Of ToolStrip)().Single().Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Print").PerformClick()
                         Preview.Close()
                     End Sub)
                 Assert.Equal("Inventory Ledger", Shown(0))
                 Assert.Contains("Source", Shown(1))
                 Assert.Equal("Sale Return", Shown(2))
+                Assert.Equal("True", Shown(3))
                 Dim Printed = Directory.GetFiles(Printer, "XtraReportDynamic_*.png").Except(Before).ToList()
                 Assert.NotEmpty(Printed)
                 Printed.ForEach(AddressOf File.Delete)

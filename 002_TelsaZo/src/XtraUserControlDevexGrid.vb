@@ -234,7 +234,9 @@ Public Class XtraUserControlDevexGrid
         AddHandler report.PrintingSystem.PageSettingsChanged, AddressOf PrintingSystem_PageSettingsChanged
 
         If rdLandscape.Checked Then
+            report.Landscape = True
         Else
+            report.Landscape = False
         End If
 
         report.DefaultPrinterSettingsUsing.UseMargins = False
