@@ -423,56 +423,56 @@ Public Class SaleReturn
         If txtProductCode.Text = "" Then
             ShowMessageToast(Me, "Please enter Product Code", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             txtProductCode.Focus()
-            Return CType(False, Boolean)
+            Return False
         End If
 
         If SearchLookUpEditProducts.EditValue Is Nothing Then
             ShowMessageToast(Me, "Please enter Product Name", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             SearchLookUpEditProducts.Focus()
-            Return CType(False, Boolean)
+            Return False
         End If
 
         If cmbType.SelectedIndex = -1 Then
             ShowMessageToast(Me, "Please select Type", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             cmbType.Focus()
-            Return CType(False, Boolean)
+            Return False
         End If
         If txtReturnPrice.Text = "" Or Not IsNumeric(txtReturnPrice.Text) Then
             ShowMessageToast(Me, "Please enter Return Price in proper format", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             txtReturnPrice.Focus()
-            Return CType(False, Boolean)
+            Return False
         End If
         If txtQuantity.Text = "" Or Not IsNumeric(txtQuantity.Text) Then
             ShowMessageToast(Me, "Please enter Quantity in proper format", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             txtQuantity.Focus()
-            Return CType(False, Boolean)
+            Return False
         End If
         If txtBonus.Text <> "" And Not IsNumeric(txtBonus.Text) Then
             ShowMessageToast(Me, "Please enter Bonus in proper format", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             txtBonus.Focus()
-            Return CType(False, Boolean)
+            Return False
         End If
         If Expires(txtProductCode.Text) = True And cmbBatchNo.SelectedIndex = -1 Then
             ShowMessageToast(Me, "Please enter Batch No.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             cmbBatchNo.Focus()
-            Return CType(False, Boolean)
+            Return False
         End If
         ' Two separate checks on the attributes grid under the same condition. The first requires
         ' all attributes or none; the second requires the remaining non-attribute values.
         If Utility.GlobalOptions.bItemAttributes And Not g_AttributesCategory = "Item Level Attributes" Then
             If Not ValidateGridForAttributes(GridViewAttributes) Then
                 ShowMessageToast(Me, "Please provide all attributes or no attributes for the selected product", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
-                Return CType(False, Boolean)
+                Return False
             End If
         End If
         If Utility.GlobalOptions.bItemAttributes And Not g_AttributesCategory = "Item Level Attributes" Then
             If Not ValidateGridForNonItemAttributes(GridViewAttributes) Then
                 ShowMessageToast(Me, "Please provide all required values for the selected product", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
-                Return CType(False, Boolean)
+                Return False
             End If
         End If
 
-        Return CType(True, Boolean)
+        Return True
     End Function
 
     Private Sub txtProductCode_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtProductCode.KeyUp
@@ -1081,7 +1081,7 @@ Public Class SaleReturn
                 If dbCon.ExecuteScalar("Select Name from ProductsManager Where BarCode like '" & SqlText(GetBarcodeCorrect(txtBarcode.Text)) & "%'") Is Nothing Then
                     SetFocusWithTextSelected(txtBarcode)
                     ShowMessageToast(Me, "Barcode not found...", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
-                    Return CType(False, Boolean)
+                    Return False
                 Else
                     txtProductCode.Text = dbCon.ExecuteScalar("Select Code from ProductsManager Where BarCode like '" & SqlText(GetBarcodeCorrect(txtBarcode.Text)) & "%'")
                     SearchLookUpEditProducts.EditValue = txtProductCode.Text
@@ -1093,15 +1093,15 @@ Public Class SaleReturn
                     PopulateBatchNos()
                 End If
             Else
-                Return CType(False, Boolean)
+                Return False
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, Nothing)
-            Return CType(False, Boolean)
+            Return False
         Finally
             dbCon.Close()
         End Try
-        Return CType(True, Boolean)
+        Return True
     End Function
 
     ''' <summary>
