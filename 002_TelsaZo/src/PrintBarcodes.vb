@@ -583,7 +583,7 @@ Public Class PrintBarcodes
     ''' Reads the StickerSize option and sets which layout-specific controls are visible, then fills
     ''' the product list whether or not the option read succeeded.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PrintBarcodes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Conn As New DBConn
         Dim SQL As String = ""
         Try

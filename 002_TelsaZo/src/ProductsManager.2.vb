@@ -6,7 +6,7 @@ Imports System.Data
 Partial Public Class ProductsManager
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ProductsManager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Lets pending window messages be handled before the run of blocking database queries
         ' below starts on the UI thread.
         Application.DoEvents()

@@ -66,7 +66,7 @@ Partial Public Class PurchaseBill
     ''' options, lookup buttons, suppliers and attributes, then mode-specific loading. Columns must
     ''' exist before anything refers to them by name or index.
     ''' </summary>
-    Private Sub PurchaseOrder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PurchaseBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If g_bShowVoucherButtons = False Or bViewMode = True Then
             btnShowVoucher.Visible = False
         End If

@@ -76,7 +76,7 @@ Public Class SaleReturn
     ''' hidden by BusinessType and by global options, so one form serves retail (barcode), pharmacy
     ''' (pack quantity, type) and distribution (bonus) layouts.
     ''' </summary>
-    Private Sub NewSale_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub SaleReturn_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not g_bShowVoucherButtons Or bViewMode = True Then btnShowVoucher.Visible = False
 
         ' Labels the invoice amount-discount field with the currency, so the caption reads
