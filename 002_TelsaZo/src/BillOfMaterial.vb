@@ -52,7 +52,7 @@ Public Class BillOfMaterial
         Form_Status = "NEW"
         btClose.Enabled = False
 
-        ' lkpLocations_ButtonClick reacts to a button captioned "Refresh", which is how the
+        ' lkpLocation_ButtonClick reacts to a button captioned "Refresh", which is how the
         ' location list can be reloaded after this call.
         XtraSuiteFunctions.LookupEdit_AddRefreshButton(lkpLocation)
 
@@ -98,7 +98,7 @@ Public Class BillOfMaterial
     ''' Only a button captioned "Refresh" does anything: it re-queries the active locations. Other
     ''' buttons pass through untouched.
     ''' </summary>
-    Private Sub lkpLocations_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lkpLocation.ButtonClick
+    Private Sub lkpLocation_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lkpLocation.ButtonClick
         If e.Button.Caption = "Refresh" Then
             PopulateLocations()
         End If

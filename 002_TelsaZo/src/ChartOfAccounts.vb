@@ -12,7 +12,7 @@ Public Class ChartOfAccounts
     ''' </summary>
     Private SelectedNode As DevExpress.XtraTreeList.Nodes.TreeListNode
     ''' <summary>
-    ''' The depth taken from the Tag's first field, kept as text. btnAdd_Click adds 1 to it, which
+    ''' The depth taken from the Tag's first field, kept as text. btnNew_Click adds 1 to it, which
     ''' VB converts to a number, so "2" becomes 3.
     ''' </summary>
     Private AccountLevel As String
@@ -292,7 +292,7 @@ Public Class ChartOfAccounts
     ''' (unless custom setup is on), and its closing balance must be zero. Only then does it open
     ''' the add dialog with the child's depth, parent code, type and side.
     ''' </summary>
-    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
+    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         If SelectedNode Is Nothing Then
             mdlGeneral.ShowMessageToast(Me, "Please select some account under which you want to create new account.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
             Exit Sub

@@ -4,7 +4,7 @@ Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.Utils
 
 Public Class EmployeeManager
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBalance.TextChanged
+    Private Sub txtBalance_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBalance.TextChanged
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -44,7 +44,7 @@ Public Class EmployeeManager
             "AccountCode", "AccountCode <> ''")
     End Sub
 
-    Private Sub cmbPayablesAccount_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles lkpPayablesAccount.ButtonClick
+    Private Sub lkpPayablesAccount_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles lkpPayablesAccount.ButtonClick
         If e.Button.Caption = "Refresh" Then
             Me.PopulateAccountsCombo()
         ElseIf e.Button.Caption = "Add" Then

@@ -295,7 +295,7 @@ Public Class Options
     ''' connection with no enclosing transaction. If a statement throws, settings written before it
     ''' stay saved and later ones keep their old stored values.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim DB As New DBConn
         Dim strSQL As String = ""
 
@@ -721,7 +721,7 @@ Public Class Options
     ''' refilled from their *_Medicines tables, all inside one transaction so that any failure
     ''' restores the old rows.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadMedicines.Click
+    Private Sub btnLoadMedicines_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadMedicines.Click
         Dim DB As New DBConn
         Dim strSQL As String = ""
         Try

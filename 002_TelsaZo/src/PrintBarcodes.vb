@@ -664,7 +664,7 @@ Public Class PrintBarcodes
     ''' Preview button handler: validates the inputs, stores the copy count, then previews with the
     ''' report for the current LabelPrinterType.
     ''' </summary>
-    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPreview.Click
+    Private Sub btnPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPreview.Click
         ' The starting-position checks below run for every layout, including those where that box
         ' is hidden, so its value must be from 1 to 40 even for thermal printing.
         If Not IsNumericGreaterThanZero(txtCopies.Text) Then
@@ -991,7 +991,7 @@ Public Class PrintBarcodes
     ''' Print button handler: same copy and starting-position checks as the preview handler except
     ''' the 1 to 40 range check, then sends the chosen layout straight to the printer.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         If Not IsNumericGreaterThanZero(txtCopies.Text) Then
             ShowMessageToast(Me, "Copies count should numeric and greater than zero.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
         ElseIf Not IsNumericGreaterThanZero(txtStartingPosition.Text) Then

@@ -206,7 +206,7 @@ Partial Public Class ProductsManager
     End Sub
 
 
-    Private Sub cmbInventoryAccount_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lkpInventoryAccount.ButtonClick
+    Private Sub lkpInventoryAccount_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lkpInventoryAccount.ButtonClick
         ' Buttons are identified by caption text, so renaming a caption silently disables its
         ' action here.
         If e.Button.Caption = "Refresh" Then
@@ -222,7 +222,7 @@ Partial Public Class ProductsManager
     End Sub
 
 
-    Private Sub cmbCOGSAccount_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lkpCOGSAccount.ButtonClick
+    Private Sub lkpCOGSAccount_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lkpCOGSAccount.ButtonClick
 
         ' Same Refresh and Add pattern as the inventory lookup, reloading only the COGS list.
         If e.Button.Caption = "Refresh" Then
@@ -237,7 +237,7 @@ Partial Public Class ProductsManager
         End If
 
     End Sub
-    Private Sub cmbIncomeAccount_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lkpIncomeAccount.ButtonClick
+    Private Sub lkpIncomeAccount_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles lkpIncomeAccount.ButtonClick
 
         ' Same Refresh and Add pattern, reloading only the income account list.
         If e.Button.Caption = "Refresh" Then

@@ -50,7 +50,7 @@ Partial Public Class PurchaseBill
     ''' Refresh and Add pattern as the supplier lookup, reloading products after the modal
     ''' ProductsManager closes.
     ''' </summary>
-    Private Sub lkpProducts_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles SearchLookUpEditProducts.ButtonClick
+    Private Sub SearchLookUpEditProducts_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles SearchLookUpEditProducts.ButtonClick
         If e.Button.Caption = "Refresh" Then
             PopulateProductsSearchLookupEdit()
         ElseIf e.Button.Caption = "Add" Then

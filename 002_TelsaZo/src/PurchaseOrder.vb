@@ -55,7 +55,7 @@ Public Class PurchaseOrder
     ''' <summary>
     ''' Cell positions of dgvPurchaseOrder. The order must match the Columns.Add calls in Load
     ''' (BarCode = 0 through COGSAccountCode = 18, for example Attributes = 15). SaveBill,
-    ''' dgvPurchase_CellValueChanged and btnPrintBarcodes_Click also use bare numbers such as 8, 9
+    ''' dgvPurchaseOrder_CellValueChanged and btnPrintBarcodes_Click also use bare numbers such as 8, 9
     ''' and 12 for the same positions. Inserting a column means updating all of them.
     ''' </summary>
     Private Enum GridColumns
@@ -121,7 +121,7 @@ Public Class PurchaseOrder
     ''' Same caption-driven handling for the product lookup. Reloading after ProductsManager closes
     ''' makes a product created there selectable.
     ''' </summary>
-    Private Sub lkpProducts_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles SearchLookUpEditProducts.ButtonClick
+    Private Sub SearchLookUpEditProducts_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles SearchLookUpEditProducts.ButtonClick
         If e.Button.Caption = "Refresh" Then
             PopulateProductsSearchLookupEdit()
         ElseIf e.Button.Caption = "Add" Then
@@ -205,7 +205,7 @@ Public Class PurchaseOrder
 
         ' The columns not listed stay editable in the grid: PackQuantity, Type, Quantity, Bonus,
         ' PurchasePrice, SalePrice and ExtraDiscount. Every edit goes through
-        ' dgvPurchase_CellValueChanged, which recomputes the line total.
+        ' dgvPurchaseOrder_CellValueChanged, which recomputes the line total.
         dgvPurchaseOrder.Columns("BarCode").ReadOnly = True
         dgvPurchaseOrder.Columns("ProductCode").ReadOnly = True
         dgvPurchaseOrder.Columns("ProductName").ReadOnly = True
@@ -694,7 +694,7 @@ Public Class PurchaseOrder
         txtBarcode.Focus()
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
 
@@ -1025,11 +1025,11 @@ Public Class PurchaseOrder
     ''' Every row added or removed, including those added by PopulateGrid and removed by
     ''' ResetControls, refreshes the totals.
     ''' </summary>
-    Private Sub dgvPurchase_RowsAdded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvPurchaseOrder.RowsAdded
+    Private Sub dgvPurchaseOrder_RowsAdded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvPurchaseOrder.RowsAdded
         UpdateTotals()
     End Sub
 
-    Private Sub dgvPurchase_RowsRemoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvPurchaseOrder.RowsRemoved
+    Private Sub dgvPurchaseOrder_RowsRemoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvPurchaseOrder.RowsRemoved
         UpdateTotals()
     End Sub
 
@@ -1192,7 +1192,7 @@ Public Class PurchaseOrder
     ''' this event again for cells 5 and 12. Outside pharmacy the row's profit percentage is
     ''' refreshed too. Errors, such as a non-numeric edit, leave the line unchanged.
     ''' </summary>
-    Private Sub dgvPurchase_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPurchaseOrder.CellValueChanged
+    Private Sub dgvPurchaseOrder_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPurchaseOrder.CellValueChanged
         ' Mono raises CellValueChanged again for every write, even of an equal value, where .NET stops
         ' once the value is the same; the writes below would then call this without end.
         Static bRecalculating As Boolean

@@ -312,7 +312,7 @@ Public Class SaleReturn
             Dim DT As DataTable = dbCon.ExecuteDataTable(Query)
             ' Mono raises CellValueChanged for the values that Rows.Add writes, where .NET does not;
             ' the saved line totals stay as they are, so the line-total handler is off while adding.
-            RemoveHandler dgvSR.CellValueChanged, AddressOf dgvPurchase_CellValueChanged
+            RemoveHandler dgvSR.CellValueChanged, AddressOf dgvSR_CellValueChanged
             For Each DR As DataRow In DT.Rows
                 ' Each Add raises RowsAdded, which reruns UpdateTotals over the rows loaded so
                 ' far. The header loop below then sets the saved figures in place of those running
@@ -320,7 +320,7 @@ Public Class SaleReturn
                 dgvSR.Rows.Add(DR("RowID"), DR("Barcode"), DR("ProductCode"), DR("Name"), DR("PackQuantity"), DR("Type"), CDbl(DR("ReturnPrice")).ToString("N2"), _
                                 DR("Quantity"), DR("Bonus"), CDbl(DR("Discount%")).ToString("N2"), CDbl(DR("Discount")).ToString("N2"), CDbl(DR("LineTotal")).ToString("N2"), DR("BatchNo"), DR("Attributes"))
             Next
-            AddHandler dgvSR.CellValueChanged, AddressOf dgvPurchase_CellValueChanged
+            AddHandler dgvSR.CellValueChanged, AddressOf dgvSR_CellValueChanged
 
             ' The customer is left-joined, so a return saved without a customer (stored as "-1")
             ' still loads, with a null name.
@@ -533,7 +533,7 @@ Public Class SaleReturn
     ''' 3 in grid order, so SR# matches position; AddToGridView inserts a blank SR# for this loop to
     ''' fill.
     ''' </summary>
-    Private Sub dgvPurchase_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvSR.RowsAdded
+    Private Sub dgvSR_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvSR.RowsAdded
         UpdateTotals()
 
         If Not bViewMode Then
@@ -552,7 +552,7 @@ Public Class SaleReturn
     ''' work on the text boxes through VB's implicit number conversion. Outside view mode the
     ''' remaining rows are renumbered from 1.
     ''' </summary>
-    Private Sub dgvPurchase_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvSR.RowsRemoved
+    Private Sub dgvSR_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvSR.RowsRemoved
         If bViewMode Then
             If txtDiscountRs.Text > 0 Then
                 txtDiscountPercentage.Text = (txtDiscountRs.Text / txtSubTotal.Text * 100).ToString("N2")
@@ -1184,7 +1184,7 @@ Public Class SaleReturn
     ''' refresh. Writing LineTotal raises this event again for that cell, which repeats the same
     ''' calculation. Conversion errors are swallowed and leave the row as it was.
     ''' </summary>
-    Private Sub dgvPurchase_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSR.CellValueChanged
+    Private Sub dgvSR_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSR.CellValueChanged
         ' Mono raises CellValueChanged again for every write, even of an equal value, where .NET stops
         ' once the value is the same; the writes below would then call this without end.
         Static bRecalculating As Boolean

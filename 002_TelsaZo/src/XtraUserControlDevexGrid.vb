@@ -139,14 +139,14 @@ Public Class XtraUserControlDevexGrid
 
     End Sub
 
-    Private Sub GridView1_CustomColumnSort(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnSortEventArgs) Handles GridView.CustomColumnSort
+    Private Sub GridView_CustomColumnSort(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnSortEventArgs) Handles GridView.CustomColumnSort
     End Sub
 
     ''' <summary>
     ''' Exports dsReport, not the grid, so filtering, sorting and hidden columns in the view are not
     ''' reflected in the file.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExportToExcel.Click
+    Private Sub btnExportToExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExportToExcel.Click
 
         Dim savedialog As New SaveFileDialog()
         savedialog.Filter = "Excel Files (*.xls)|*.xls|All files (*.*)|*.*"
@@ -179,7 +179,7 @@ Public Class XtraUserControlDevexGrid
     ''' Only FillGrid runs here, not ApplyGridSettings, so after a refresh the saved layout is not
     ''' applied again.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRefresh.Click
+    Private Sub btnRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRefresh.Click
         FillGrid()
 
         RaiseEvent CustomEventRefreshButtonClicked()
