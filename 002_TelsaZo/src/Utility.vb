@@ -1,6 +1,6 @@
 ''' <summary>
 ''' A Module, so that GlobalOptions and AccountInfoForVoucher can also be named without the
-''' Utility prefix (PurchaseBill.5 and .6).
+''' Utility prefix (PurchaseBill.Lines and PurchaseBill.TotalsAndLabels).
 ''' </summary>
 Public Module Utility
 

@@ -62,7 +62,7 @@ CREATE TABLE PurchaseBill (POID INT PRIMARY KEY, PurchaseDate DATETIME, Supplier
 CREATE TABLE PurchaseBillDetail (POID INT, RowID INT, ProductCode INT, Quantity FLOAT, RetailPrice FLOAT, TradePrice FLOAT, FixedDiscount FLOAT, ExtraDiscount FLOAT, Amount FLOAT, Type NVARCHAR(10) COLLATE NOCASE, BatchNo NVARCHAR(50) COLLATE NOCASE, ExpiryDate DATETIME, CompanyCode INT, Bonus FLOAT, PRIMARY KEY (POID, RowID));
 CREATE TABLE SaleReturn (SaleID INT PRIMARY KEY, SubTotal FLOAT, Discount FLOAT, TotalAmount FLOAT, PaidAmount FLOAT, SaleDate DATETIME, CustomerCode INT, CompanyCode INT, UserName NVARCHAR(100) COLLATE NOCASE);
 CREATE TABLE SaleReturnDetail (SaleID INT, RowID INT, ProductCode INT, Type NVARCHAR(10) COLLATE NOCASE, RetailPrice FLOAT, Quantity FLOAT, Discount FLOAT, Amount FLOAT, CostAmount FLOAT, Profit FLOAT, BatchNo NVARCHAR(50) COLLATE NOCASE, CompanyCode INT, Bonus FLOAT, PRIMARY KEY (SaleID, RowID));
--- Read by PurchaseBill.7 as Retaila.dbo.tempBills (bills handed over by another program).
+-- Read by PurchaseBill.KeysAndColumns as Retaila.dbo.tempBills (bills handed over by another program).
 CREATE TABLE tempBills (barcode NVARCHAR(50) COLLATE NOCASE, code INT, name NVARCHAR(100) COLLATE NOCASE, quantity FLOAT, Purchaseprice FLOAT, LastSalePriceLoose FLOAT, profit FLOAT, LineTotal FLOAT);
 
 -- Salesman stock -------------------------------------------------------------------------------------
