@@ -128,10 +128,10 @@ Partial Public Class PurchaseBill
         ' LineTotal.
         For Each row As DataGridViewRow In dgvPurchase.Rows
             If row.Cells("ProductCode").Value = txtProductCode.Text.Trim And
-                row.Cells(4).Value = If(cmbType.SelectedIndex = -1, "Loose", cmbType.SelectedItem.ToString) And
-                row.Cells(15).Value.ToString = sAttributes And
-                row.Cells(13).Value = txtBatchNo.Text And txtProductCode.Text.Trim <> String.Empty Then
-                row.Cells(5).Value = CType(row.Cells(5).Value, Integer) + CType(txtQuantity.Text, Integer)
+                row.Cells(GridColumns.Type).Value = If(cmbType.SelectedIndex = -1, "Loose", cmbType.SelectedItem.ToString) And
+                row.Cells(GridColumns.Attributes).Value.ToString = sAttributes And
+                row.Cells(GridColumns.BatchNo).Value = txtBatchNo.Text And txtProductCode.Text.Trim <> String.Empty Then
+                row.Cells(GridColumns.Quantity).Value = CType(row.Cells(GridColumns.Quantity).Value, Integer) + CType(txtQuantity.Text, Integer)
                 updated = True
             End If
         Next

@@ -79,53 +79,53 @@ Partial Public Class PurchaseBill
 
                 ' A missing attribute value becomes an empty string, so the attribute and location
                 ' lookups below compare against '' instead of NULL.
-                Dim Attributes As String = If(r.Cells(15).Value Is System.DBNull.Value Or r.Cells(15).Value Is Nothing, "", r.Cells(15).Value)
+                Dim Attributes As String = If(r.Cells(GridColumns.Attributes).Value Is System.DBNull.Value Or r.Cells(GridColumns.Attributes).Value Is Nothing, "", r.Cells(GridColumns.Attributes).Value)
                 ' Detail lines are numbered from 1 in grid order. An empty expiry cell is passed
                 ' as Nothing.
-                conn.ExecuteNonQuery(cmd.GetCommand_PurchaseBillDetail_Insert(Me.txtPONo.Text, i + 1, r.Cells(1).Value, r.Cells(5).Value, r.Cells(9).Value, r.Cells(8).Value, r.Cells(10).Value, 0, r.Cells(12).Value, r.Cells(4).Value.ToString, r.Cells(13).Value, IIf(r.Cells(14).Value.ToString = String.Empty, Nothing, r.Cells(14).Value), g_SelectedCompanyCode, r.Cells(6).Value), True)
+                conn.ExecuteNonQuery(cmd.GetCommand_PurchaseBillDetail_Insert(Me.txtPONo.Text, i + 1, r.Cells(GridColumns.ProductCode).Value, r.Cells(GridColumns.Quantity).Value, r.Cells(GridColumns.SalePrice).Value, r.Cells(GridColumns.PurchasePrice).Value, r.Cells(GridColumns.Profit).Value, 0, r.Cells(GridColumns.LineTotal).Value, r.Cells(GridColumns.Type).Value.ToString, r.Cells(GridColumns.BatchNo).Value, IIf(r.Cells(GridColumns.ExpiryDate).Value.ToString = String.Empty, Nothing, r.Cells(GridColumns.ExpiryDate).Value), g_SelectedCompanyCode, r.Cells(GridColumns.Bonus).Value), True)
 
                 Dim sep As Char() = {"x"c, "X"c}
 
                 ' The pack cell must hold two integers joined by x or X. For example, "12x10"
                 ' gives TrueQty 120. Without a separator, Split returns one element, index 1
                 ' throws, and the whole bill rolls back.
-                Dim TrueQty As Integer = CInt(r.Cells(3).Value.ToString.Split(sep)(0)) * CInt(r.Cells(3).Value.ToString.Split(sep)(1))
+                Dim TrueQty As Integer = CInt(r.Cells(GridColumns.PackQuantity).Value.ToString.Split(sep)(0)) * CInt(r.Cells(GridColumns.PackQuantity).Value.ToString.Split(sep)(1))
 
 
                 ' Prices are kept both per loose unit and per pack. For a PACK row with TrueQty
                 ' 120, purchase price 600 and sale price 720, the loose prices are 5 and 6 and the
                 ' pack prices stay 600 and 720. For a loose row priced 5, the pack price is 5 ×
                 ' 120 = 600.
-                Dim LastPurchasePriceLoose As Double = IIf(r.Cells(4).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(8).Value) / TrueQty, CDbl(r.Cells(8).Value))
-                Dim LastSalePriceLoose As Double = IIf(r.Cells(4).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(9).Value) / TrueQty, CDbl(r.Cells(9).Value))
+                Dim LastPurchasePriceLoose As Double = IIf(r.Cells(GridColumns.Type).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(GridColumns.PurchasePrice).Value) / TrueQty, CDbl(r.Cells(GridColumns.PurchasePrice).Value))
+                Dim LastSalePriceLoose As Double = IIf(r.Cells(GridColumns.Type).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(GridColumns.SalePrice).Value) / TrueQty, CDbl(r.Cells(GridColumns.SalePrice).Value))
 
-                Dim LastPurchasePricePack As Double = IIf(r.Cells(4).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(8).Value), CDbl(r.Cells(8).Value) * TrueQty)
-                Dim LastSalePricePack As Double = IIf(r.Cells(4).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(9).Value), CDbl(r.Cells(9).Value) * TrueQty)
+                Dim LastPurchasePricePack As Double = IIf(r.Cells(GridColumns.Type).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(GridColumns.PurchasePrice).Value), CDbl(r.Cells(GridColumns.PurchasePrice).Value) * TrueQty)
+                Dim LastSalePricePack As Double = IIf(r.Cells(GridColumns.Type).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(GridColumns.SalePrice).Value), CDbl(r.Cells(GridColumns.SalePrice).Value) * TrueQty)
 
 
                 ' Stock is always held in loose units. Two packs of "12x10" add 240, while a loose
                 ' row adds its quantity unchanged.
-                Dim LooseStock As Double = IIf(r.Cells(4).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(5).Value) * TrueQty, CDbl(r.Cells(5).Value))
+                Dim LooseStock As Double = IIf(r.Cells(GridColumns.Type).Value.ToString.ToUpper = "PACK", CDbl(r.Cells(GridColumns.Quantity).Value) * TrueQty, CDbl(r.Cells(GridColumns.Quantity).Value))
 
                 ' The previous stock is read inside the transaction, before the UPDATE below
                 ' changes it, so the ledger can record before and after figures.
-                Dim PrevStockLoose As Double = GetStockForProduct(r.Cells(1).Value, conn)
+                Dim PrevStockLoose As Double = GetStockForProduct(r.Cells(GridColumns.ProductCode).Value, conn)
 
                 Dim NewStockLoose As Double = LooseStock + PrevStockLoose
 
 
                 ' A blank bonus is written back into the grid cell itself, so the batch calls
                 ' further down also receive "0" and not an empty string.
-                If r.Cells(6).Value.ToString = "" Then r.Cells(6).Value = "0"
-                Dim LooseBonus As Double = r.Cells(6).Value
-                Dim PrevStockLooseBonus As Double = GetBonusForProduct(r.Cells(1).Value, conn)
+                If r.Cells(GridColumns.Bonus).Value.ToString = "" Then r.Cells(GridColumns.Bonus).Value = "0"
+                Dim LooseBonus As Double = r.Cells(GridColumns.Bonus).Value
+                Dim PrevStockLooseBonus As Double = GetBonusForProduct(r.Cells(GridColumns.ProductCode).Value, conn)
                 Dim NewStockLooseBonus As Double = LooseBonus + PrevStockLooseBonus
 
                 Dim Query As String
 
-                Dim PrevStockValue As Double = GetCurrentValueForProduct(r.Cells(1).Value, conn)
+                Dim PrevStockValue As Double = GetCurrentValueForProduct(r.Cells(GridColumns.ProductCode).Value, conn)
 
-                Dim RowValue As Double = CDbl(r.Cells(12).Value)
+                Dim RowValue As Double = CDbl(r.Cells(GridColumns.LineTotal).Value)
 
                 Dim NewStockValue As Double = PrevStockValue + RowValue
 
@@ -137,10 +137,10 @@ Partial Public Class PurchaseBill
                         "LastSalePriceLoose=" & LastSalePriceLoose & ", " & _
                                               "LastPurchasePricePack=" & LastPurchasePricePack & ", " & _
                         "LastSalePricePack=" & LastSalePricePack & ", " & _
-                        "CurrentValue = CurrentValue + " & CDbl(r.Cells(12).Value) & ", " & _
+                        "CurrentValue = CurrentValue + " & CDbl(r.Cells(GridColumns.LineTotal).Value) & ", " & _
                                                 "CurrentStockLoose = CurrentStockLoose + " & LooseStock & ", " & _
                         "Bonus = Bonus + " & LooseBonus & " " & _
-                        "WHERE Code='" & Replace(CStr(r.Cells(1).Value), "'", "''") & "'"
+                        "WHERE Code='" & Replace(CStr(r.Cells(GridColumns.ProductCode).Value), "'", "''") & "'"
 
                 conn.ExecuteNonQuery(Query)
 
@@ -148,36 +148,36 @@ Partial Public Class PurchaseBill
                 ' The product-level ledger line records the previous and new figures computed
                 ' above for stock, bonus and value, tagged with the bill number and its
                 ' attributes.
-                conn.ExecuteNonQuery(cmd.GetCommand_InventoryLedger_Insert(dtpDate.Value, r.Cells(1).Value, txtPONo.Text, GetSourceName(Sources.Purchase_Bill), PrevStockLoose, NewStockLoose, PrevStockValue, NewStockValue, g_SelectedCompanyCode, PrevStockLooseBonus, NewStockLooseBonus, Attributes), True)
+                conn.ExecuteNonQuery(cmd.GetCommand_InventoryLedger_Insert(dtpDate.Value, r.Cells(GridColumns.ProductCode).Value, txtPONo.Text, GetSourceName(Sources.Purchase_Bill), PrevStockLoose, NewStockLoose, PrevStockValue, NewStockValue, g_SelectedCompanyCode, PrevStockLooseBonus, NewStockLooseBonus, Attributes), True)
 
 
                 'Track Batches and Expiries
-                If Expires(CStr(r.Cells(1).Value), conn) Then
+                If Expires(CStr(r.Cells(GridColumns.ProductCode).Value), conn) Then
                     ' Only for products that track expiry: an existing row for this product and
                     ' batch number gets its stock and bonus incremented, otherwise a new batch row
                     ' is created with the expiry cell.
-                    If conn.ExecuteScalar("Select 1 From ExpiryManager Where ProductCode='" & Replace(CStr(r.Cells(1).Value), "'", "''") & "'" & " And BatchNo='" & Replace(CStr(r.Cells(13).Value), "'", "''") & "'") IsNot Nothing Then
-                        conn.ExecuteNonQuery(cmd.GetCommand_ExpiryManager_Update_IncrementStock(r.Cells(1).Value, r.Cells(13).Value, LooseStock, r.Cells(6).Value), True)
+                    If conn.ExecuteScalar("Select 1 From ExpiryManager Where ProductCode='" & Replace(CStr(r.Cells(GridColumns.ProductCode).Value), "'", "''") & "'" & " And BatchNo='" & Replace(CStr(r.Cells(GridColumns.BatchNo).Value), "'", "''") & "'") IsNot Nothing Then
+                        conn.ExecuteNonQuery(cmd.GetCommand_ExpiryManager_Update_IncrementStock(r.Cells(GridColumns.ProductCode).Value, r.Cells(GridColumns.BatchNo).Value, LooseStock, r.Cells(GridColumns.Bonus).Value), True)
                     Else
-                        conn.ExecuteNonQuery(cmd.GetCommand_ExpiryManager_Insert(r.Cells(1).Value, r.Cells(13).Value, LooseStock, r.Cells(14).Value, r.Cells(6).Value, g_SelectedCompanyCode), True)
+                        conn.ExecuteNonQuery(cmd.GetCommand_ExpiryManager_Insert(r.Cells(GridColumns.ProductCode).Value, r.Cells(GridColumns.BatchNo).Value, LooseStock, r.Cells(GridColumns.ExpiryDate).Value, r.Cells(GridColumns.Bonus).Value, g_SelectedCompanyCode), True)
                     End If
                 End If
 
-                Dim Color As String = r.Cells(16).Value
-                Dim Size As String = r.Cells(17).Value
-                Dim Model As String = r.Cells(18).Value
+                Dim Color As String = r.Cells(GridColumns.InventoryAccountCode).Value
+                Dim Size As String = r.Cells(GridColumns.IncomeAccountCode).Value
+                Dim Model As String = r.Cells(GridColumns.COGSAccountCode).Value
 
 
-                PrevStockLoose = GetStockForProductAttributes(r.Cells(1).Value, Attributes, conn)
+                PrevStockLoose = GetStockForProductAttributes(r.Cells(GridColumns.ProductCode).Value, Attributes, conn)
 
                 NewStockLoose = LooseStock + PrevStockLoose
 
-                PrevStockValue = GetCurrentValueForProductAttributes(r.Cells(1).Value, Attributes, conn)
+                PrevStockValue = GetCurrentValueForProductAttributes(r.Cells(GridColumns.ProductCode).Value, Attributes, conn)
 
 
                 ' This row's value is added to both the attribute stock and the location stock
                 ' below.
-                RowValue = CDbl(r.Cells(12).Value)
+                RowValue = CDbl(r.Cells(GridColumns.LineTotal).Value)
                 NewStockValue = PrevStockValue + RowValue
 
 
@@ -185,28 +185,28 @@ Partial Public Class PurchaseBill
                 NewStockLooseBonus = 0
 
                 'Item Attributes Stock
-                conn.ExecuteNonQuery(cmd.GetCommand_ItemAttributesStockDetail_Insert(r.Cells(1).Value, i + 1, Attributes, CDec(Me.txtPONo.Text), GetSourceName(Sources.Purchase_Bill)), True)
+                conn.ExecuteNonQuery(cmd.GetCommand_ItemAttributesStockDetail_Insert(r.Cells(GridColumns.ProductCode).Value, i + 1, Attributes, CDec(Me.txtPONo.Text), GetSourceName(Sources.Purchase_Bill)), True)
 
                 ' Attribute stock is keyed by product code plus attribute string. A first purchase
                 ' inserts the row with colour, model and size. A later purchase increments stock
                 ' and value and then rewrites those three fields with this row's values.
-                If conn.ExecuteScalar("Select 1 From [ItemAttributesCurrentStock] Where ProductCode='" & Replace(CStr(r.Cells(1).Value), "'", "''") & "'" & " And Attributes='" & Replace(Attributes, "'", "''") & "'") Is Nothing Then
-                    conn.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_Insert(r.Cells(1).Value, Attributes, LooseStock, RowValue, Color, Model, Size), True)
+                If conn.ExecuteScalar("Select 1 From [ItemAttributesCurrentStock] Where ProductCode='" & Replace(CStr(r.Cells(GridColumns.ProductCode).Value), "'", "''") & "'" & " And Attributes='" & Replace(Attributes, "'", "''") & "'") Is Nothing Then
+                    conn.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_Insert(r.Cells(GridColumns.ProductCode).Value, Attributes, LooseStock, RowValue, Color, Model, Size), True)
                 Else
-                    conn.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_UpdateIncrementStock(r.Cells(1).Value, Attributes, LooseStock, RowValue), True)
-                    conn.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_UpdateAccounts(r.Cells(1).Value, Attributes, Color, Model, Size), True)
+                    conn.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_UpdateIncrementStock(r.Cells(GridColumns.ProductCode).Value, Attributes, LooseStock, RowValue), True)
+                    conn.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_UpdateAccounts(r.Cells(GridColumns.ProductCode).Value, Attributes, Color, Model, Size), True)
                 End If
 
-                Attributes = If(r.Cells(15).Value Is System.DBNull.Value Or r.Cells(15).Value Is Nothing, "", r.Cells(15).Value)
+                Attributes = If(r.Cells(GridColumns.Attributes).Value Is System.DBNull.Value Or r.Cells(GridColumns.Attributes).Value Is Nothing, "", r.Cells(GridColumns.Attributes).Value)
 
                 ' Purchased stock is always received into location 1, both in the transfer log and
                 ' in StockByLocation, which is inserted or incremented by product, attributes and
                 ' location.
-                conn.ExecuteNonQuery(cmd.GetCommand_StockTransfers_Insert(StockTransferID, i + 1, dtpDate.Value, GetSourceName(Sources.Purchase_Bill), 1, r.Cells(1).Value, Attributes, LooseStock, LoginedUserName), True)
-                If conn.ExecuteScalar("Select 1 From [StockByLocation] Where LocationCode='1' And ProductCode='" & Replace(CStr(r.Cells(1).Value), "'", "''") & "'" & " And Attributes='" & Replace(Attributes, "'", "''") & "'") Is Nothing Then
-                    conn.ExecuteNonQuery(cmd.GetCommand_StockByLocation_Insert(1, r.Cells(1).Value, Attributes, LooseStock, RowValue), True)
+                conn.ExecuteNonQuery(cmd.GetCommand_StockTransfers_Insert(StockTransferID, i + 1, dtpDate.Value, GetSourceName(Sources.Purchase_Bill), 1, r.Cells(GridColumns.ProductCode).Value, Attributes, LooseStock, LoginedUserName), True)
+                If conn.ExecuteScalar("Select 1 From [StockByLocation] Where LocationCode='1' And ProductCode='" & Replace(CStr(r.Cells(GridColumns.ProductCode).Value), "'", "''") & "'" & " And Attributes='" & Replace(Attributes, "'", "''") & "'") Is Nothing Then
+                    conn.ExecuteNonQuery(cmd.GetCommand_StockByLocation_Insert(1, r.Cells(GridColumns.ProductCode).Value, Attributes, LooseStock, RowValue), True)
                 Else
-                    conn.ExecuteNonQuery(cmd.GetCommand_StockByLocation_UpdateIncrementStock(1, r.Cells(1).Value, Attributes, LooseStock, RowValue), True)
+                    conn.ExecuteNonQuery(cmd.GetCommand_StockByLocation_UpdateIncrementStock(1, r.Cells(GridColumns.ProductCode).Value, Attributes, LooseStock, RowValue), True)
                 End If
             Next
 
@@ -340,23 +340,23 @@ Partial Public Class PurchaseBill
 
                 Dim sep As Char() = {"x"c, "X"c}
 
-                Dim TrueQty As Integer = CInt(dr.Cells(3).Value.ToString.Split(sep)(0)) * CInt(dr.Cells(3).Value.ToString.Split(sep)(1))
+                Dim TrueQty As Integer = CInt(dr.Cells(GridColumns.PackQuantity).Value.ToString.Split(sep)(0)) * CInt(dr.Cells(GridColumns.PackQuantity).Value.ToString.Split(sep)(1))
 
 
                 ' When item attributes are enabled and the category is not "Item Level
                 ' Attributes", the account code is taken from grid cell 16, the same cell read as
                 ' Color above. Otherwise it is the product's inventory account. IIf evaluates both
                 ' branches, so the inventory account lookup always runs.
-                _AccountCode = IIf(Utility.GlobalOptions.bItemAttributes And g_AttributesCategory <> "Item Level Attributes", dr.Cells(16).Value, GetProductInventoryAccount(dr.Cells(1).Value, True, conn))
-                Dim Attributes As String = If(dr.Cells(15).Value Is System.DBNull.Value Or dr.Cells(15).Value Is Nothing, "", dr.Cells(15).Value)
+                _AccountCode = IIf(Utility.GlobalOptions.bItemAttributes And g_AttributesCategory <> "Item Level Attributes", dr.Cells(GridColumns.InventoryAccountCode).Value, GetProductInventoryAccount(dr.Cells(GridColumns.ProductCode).Value, True, conn))
+                Dim Attributes As String = If(dr.Cells(GridColumns.Attributes).Value Is System.DBNull.Value Or dr.Cells(GridColumns.Attributes).Value Is Nothing, "", dr.Cells(GridColumns.Attributes).Value)
 
                 ' The product code is assigned to a Long, so a non-numeric code throws and rolls
                 ' back the bill.
-                _AccountID = dr.Cells(1).Value
+                _AccountID = dr.Cells(GridColumns.ProductCode).Value
                 ' _RateLoose carries the row's quantity in loose units, computed as in the first
                 ' pass. For example, 2 packs of "12x10" give 240.
-                _RateLoose = IIf(dr.Cells(4).Value.ToString.ToUpper = "PACK", CDbl(dr.Cells(5).Value) * TrueQty, CDbl(dr.Cells(5).Value))
-                _CreditAmount = dr.Cells(12).Value
+                _RateLoose = IIf(dr.Cells(GridColumns.Type).Value.ToString.ToUpper = "PACK", CDbl(dr.Cells(GridColumns.Quantity).Value) * TrueQty, CDbl(dr.Cells(GridColumns.Quantity).Value))
+                _CreditAmount = dr.Cells(GridColumns.LineTotal).Value
                 _DebitAmount = 0
                 _AccountType = AccountTypes.Debitor
                 g_AccountOpeningBalance = GetAccountClosingBalance(_AccountCode, g_SelectedCompanyCode, conn)

@@ -221,9 +221,9 @@ Partial Public Class PurchaseBill
             ' Columns are read by position here. Column 8 times the quantity gives the line total;
             ' for example, 50 times 3 gives 150 in column 12. Reordering the grid columns changes
             ' which values these indexes pick up.
-            Dim TotalAmount As Double = CDbl(dgvPurchase.Rows(e.RowIndex).Cells(8).Value) * NewQty
-            dgvPurchase.Rows(e.RowIndex).Cells(5).Value = NewQty
-            dgvPurchase.Rows(e.RowIndex).Cells(12).Value = TotalAmount
+            Dim TotalAmount As Double = CDbl(dgvPurchase.Rows(e.RowIndex).Cells(GridColumns.PurchasePrice).Value) * NewQty
+            dgvPurchase.Rows(e.RowIndex).Cells(GridColumns.Quantity).Value = NewQty
+            dgvPurchase.Rows(e.RowIndex).Cells(GridColumns.LineTotal).Value = TotalAmount
 
             Dim oSalePrice As Object = dgvPurchase.Rows(e.RowIndex).Cells("SalePrice").Value
             Dim oPurchasePrice As Object = dgvPurchase.Rows(e.RowIndex).Cells("PurchasePrice").Value
@@ -390,10 +390,10 @@ Partial Public Class PurchaseBill
                     Dim labeltextBoxVar As String
                     Dim copies As Integer
 
-                    labeltextBoxVar = row.Cells(2).Value
-                    pricetextBoxVar = row.Cells(9).Value
-                    copies = CInt(row.Cells(5).Value)
-                    barcodeTextBoxVar = GetBarcodeForProduct(row.Cells(1).Value)
+                    labeltextBoxVar = row.Cells(GridColumns.Name).Value
+                    pricetextBoxVar = row.Cells(GridColumns.SalePrice).Value
+                    copies = CInt(row.Cells(GridColumns.Quantity).Value)
+                    barcodeTextBoxVar = GetBarcodeForProduct(row.Cells(GridColumns.ProductCode).Value)
                     ' Only the first 13 characters of the barcode are kept for the label.
                     barcodeTextBoxVar = Microsoft.VisualBasic.Left(barcodeTextBoxVar, 13)
 
@@ -459,13 +459,13 @@ Partial Public Class PurchaseBill
                     Dim labeltextBoxVar As String
                     Dim copies As Short
 
-                    labeltextBoxVar = row.Cells(2).Value
-                    pricetextBoxVar = row.Cells(9).Value
+                    labeltextBoxVar = row.Cells(GridColumns.Name).Value
+                    pricetextBoxVar = row.Cells(GridColumns.SalePrice).Value
                     ' Other printers are sent one copy per row of three labels, so the quantity is
                     ' rounded up to a multiple of three. For example, a quantity of 7 gives 7 \ 3
                     ' + 1 = 3 copies, and a quantity of 6 gives 2.
-                    copies = IIf((CInt(row.Cells(5).Value) Mod 3) = 0, CShort(CInt(row.Cells(5).Value) \ 3), CShort((CInt(row.Cells(5).Value) \ 3) + 1))
-                    barcodeTextBoxVar = GetBarcodeForProduct(row.Cells(1).Value)
+                    copies = IIf((CInt(row.Cells(GridColumns.Quantity).Value) Mod 3) = 0, CShort(CInt(row.Cells(GridColumns.Quantity).Value) \ 3), CShort((CInt(row.Cells(GridColumns.Quantity).Value) \ 3) + 1))
+                    barcodeTextBoxVar = GetBarcodeForProduct(row.Cells(GridColumns.ProductCode).Value)
                     barcodeTextBoxVar = Microsoft.VisualBasic.Left(barcodeTextBoxVar, 13)
 
                     If barcodeTextBoxVar <> String.Empty Then

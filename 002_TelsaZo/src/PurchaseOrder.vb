@@ -54,9 +54,8 @@ Public Class PurchaseOrder
 
     ''' <summary>
     ''' Cell positions of dgvPurchaseOrder. The order must match the Columns.Add calls in Load
-    ''' (BarCode = 0 through COGSAccountCode = 18, for example Attributes = 15). SaveBill,
-    ''' dgvPurchaseOrder_CellValueChanged and btnPrintBarcodes_Click also use bare numbers such as 8, 9
-    ''' and 12 for the same positions. Inserting a column means updating all of them.
+    ''' (BarCode = 0 through COGSAccountCode = 18, for example Attributes = 15). The class indexes
+    ''' the grid's cells through these names, so inserting a column means updating this enum too.
     ''' </summary>
     Private Enum GridColumns
         BarCode
@@ -623,7 +622,7 @@ Public Class PurchaseOrder
             For i As Integer = 0 To dgvPurchaseOrder.Rows.Count - 1
                 r = dgvPurchaseOrder.Rows(i)
                 Dim Attributes As String = r.Cells(GridColumns.Attributes).Value.ToString()
-                Cn.ExecuteNonQuery(cmd.GetCommand_PurchasesOrderDetail_Insert(txtPONo.Text, CInt(i + 1), CStr(r.Cells(1).Value), CDbl(r.Cells(5).Value), CDbl(r.Cells(9).Value), CDbl(r.Cells(8).Value), CDbl(r.Cells(10).Value), 0, CDbl(r.Cells(12).Value), r.Cells(4).Value.ToString(), CStr(r.Cells(13).Value), CDate(IIf(r.Cells(14).Value.ToString = String.Empty, Nothing, r.Cells(14).Value)), g_SelectedCompanyCode, CDbl(r.Cells(6).Value)), True)
+                Cn.ExecuteNonQuery(cmd.GetCommand_PurchasesOrderDetail_Insert(txtPONo.Text, CInt(i + 1), CStr(r.Cells(GridColumns.ProductCode).Value), CDbl(r.Cells(GridColumns.Quantity).Value), CDbl(r.Cells(GridColumns.SalePrice).Value), CDbl(r.Cells(GridColumns.PurchasePrice).Value), CDbl(r.Cells(GridColumns.Profit).Value), 0, CDbl(r.Cells(GridColumns.LineTotal).Value), r.Cells(GridColumns.Type).Value.ToString(), CStr(r.Cells(GridColumns.BatchNo).Value), CDate(IIf(r.Cells(GridColumns.ExpiryDate).Value.ToString = String.Empty, Nothing, r.Cells(GridColumns.ExpiryDate).Value)), g_SelectedCompanyCode, CDbl(r.Cells(GridColumns.Bonus).Value)), True)
             Next
             Cn.CommitTransaction()
             ShowMessageToast(Me, "Purchase Order Saved.", ToastPosition.ScreenCenter, ToastIcon.Information)
@@ -1200,10 +1199,10 @@ Public Class PurchaseOrder
         bRecalculating = True
         Try
             Dim Qty As Double = CDbl(dgvPurchaseOrder.Rows(e.RowIndex).Cells("Quantity").Value)
-            Dim LineTotal As Double = CDbl(dgvPurchaseOrder.Rows(e.RowIndex).Cells(8).Value) * Qty
+            Dim LineTotal As Double = CDbl(dgvPurchaseOrder.Rows(e.RowIndex).Cells(GridColumns.PurchasePrice).Value) * Qty
 
-            dgvPurchaseOrder.Rows(e.RowIndex).Cells(5).Value = Qty
-            dgvPurchaseOrder.Rows(e.RowIndex).Cells(12).Value = LineTotal
+            dgvPurchaseOrder.Rows(e.RowIndex).Cells(GridColumns.Quantity).Value = Qty
+            dgvPurchaseOrder.Rows(e.RowIndex).Cells(GridColumns.LineTotal).Value = LineTotal
 
             Dim dblSalePrice As Object = dgvPurchaseOrder.Rows(e.RowIndex).Cells("SalePrice").Value
             Dim dblPurchasePrice As Object = dgvPurchaseOrder.Rows(e.RowIndex).Cells("PurchasePrice").Value
@@ -1342,10 +1341,10 @@ Public Class PurchaseOrder
     Private Sub btnPrintBarcodes_Click(sender As Object, e As EventArgs) Handles btnPrintBarcodes.Click
         For r As Integer = 0 To dgvPurchaseOrder.Rows.Count - 1
             Dim Row As DataGridViewRow = dgvPurchaseOrder.Rows(r)
-            Dim ProductName As String = CStr(Row.Cells(2).Value)
-            Dim Price As Double = CDbl(Row.Cells(9).Value)
-            Dim copies As Int16 = IIf(CInt(Row.Cells(5).Value) Mod 3 = 0, CShort(CInt(Row.Cells(5).Value) \ 3), CShort(CInt(Row.Cells(5).Value) \ 3 + 1))
-            Dim Barcode As String = GetBarcodeForProduct(Row.Cells(1).Value)
+            Dim ProductName As String = CStr(Row.Cells(GridColumns.Name).Value)
+            Dim Price As Double = CDbl(Row.Cells(GridColumns.SalePrice).Value)
+            Dim copies As Int16 = IIf(CInt(Row.Cells(GridColumns.Quantity).Value) Mod 3 = 0, CShort(CInt(Row.Cells(GridColumns.Quantity).Value) \ 3), CShort(CInt(Row.Cells(GridColumns.Quantity).Value) \ 3 + 1))
+            Dim Barcode As String = GetBarcodeForProduct(Row.Cells(GridColumns.ProductCode).Value)
             Barcode = Strings.Left(Barcode, 13)
             If Barcode <> String.Empty Then
                 If LabelPrinterType = LabelPrinters.Thermal Then

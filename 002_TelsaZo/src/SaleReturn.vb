@@ -15,9 +15,8 @@ Public Class SaleReturn
 
     ''' <summary>
     ''' Mirrors the order of the columns added to dgvSR in the Load handler. The rest of the class
-    ''' indexes cells with the same numbers written as literals (7 quantity, 11 line total, 13
-    ''' attributes, 14–16 account codes). Inserting or reordering a column in Load therefore shifts
-    ''' every literal index too, not just this enum.
+    ''' indexes cells through these names (7 quantity, 11 line total, 13 attributes, 14–16 account
+    ''' codes), so inserting or reordering a column in Load means updating this enum too.
     ''' </summary>
     Private Enum GridColumns
         SrNo = 0
@@ -540,7 +539,7 @@ Public Class SaleReturn
             Dim i As Integer
             For i = 0 To CType(dgvSR.Rows.Count - 1, Integer)
                 Dim R As DataGridViewRow = CType(dgvSR.Rows(i), DataGridViewRow)
-                R.Cells(0).Value = CType(i + 1, Integer).ToString
+                R.Cells(GridColumns.SrNo).Value = CType(i + 1, Integer).ToString
             Next i
         End If
 
@@ -564,7 +563,7 @@ Public Class SaleReturn
             Dim i As Integer
             For i = 0 To CType(dgvSR.Rows.Count - 1, Integer)
                 Dim R As DataGridViewRow = CType(dgvSR.Rows(i), DataGridViewRow)
-                R.Cells(0).Value = CType(i + 1, Integer).ToString
+                R.Cells(GridColumns.SrNo).Value = CType(i + 1, Integer).ToString
             Next i
         End If
 
@@ -672,19 +671,19 @@ Public Class SaleReturn
         Dim nAvailableStockForBatch As Double
         Dim R As DataGridViewRow
         For Each R In dgvSR.Rows
-            If IsNumeric(R.Cells(7).Value) = True Then
-                If R.Cells(7).Value > 0 Then
+            If IsNumeric(R.Cells(GridColumns.Quantity).Value) = True Then
+                If R.Cells(GridColumns.Quantity).Value > 0 Then
                     Dim dbCon As New DBConn
                     Try
                         dbCon.Open()
                         nAvailableStockForBatch = 0
-                        If Expires(R.Cells(2).Value, dbCon) Then
-                            nAvailableStockForBatch = GetStockForProductBatchNo(R.Cells(2).Value, R.Cells(12).Value)
+                        If Expires(R.Cells(GridColumns.ProductCode).Value, dbCon) Then
+                            nAvailableStockForBatch = GetStockForProductBatchNo(R.Cells(GridColumns.ProductCode).Value, R.Cells(GridColumns.BatchNo).Value)
                         Else
-                            nAvailableStockForBatch = GetStockForProduct(R.Cells(2).Value, Nothing)
+                            nAvailableStockForBatch = GetStockForProduct(R.Cells(GridColumns.ProductCode).Value, Nothing)
                         End If
 
-                        If R.Cells(7).Value > nAvailableStockForBatch Then
+                        If R.Cells(GridColumns.Quantity).Value > nAvailableStockForBatch Then
                             ShowMessageToast(Me, "Please enter quantities less than available stock for selected batch number", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
                             ValidateGrid = False
                             Exit Function
@@ -700,8 +699,8 @@ Public Class SaleReturn
 
                     ' Price × quantity with no discount term. CInt rounds the quantity half to
                     ' even, so 2.5 counts as 2.
-                    Dim nLineTotal As Double = CDbl(R.Cells(6).Value) * CInt(R.Cells(7).Value)
-                    R.Cells(11).Value = nLineTotal
+                    Dim nLineTotal As Double = CDbl(R.Cells(GridColumns.ReturnPrice).Value) * CInt(R.Cells(GridColumns.Quantity).Value)
+                    R.Cells(GridColumns.LineTotal).Value = nLineTotal
                     UpdateTotals()
                 Else
                     ShowMessageToast(Me, "Please enter Quantity greater than zero", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
@@ -766,15 +765,15 @@ Public Class SaleReturn
             ' detail insert uses the SR# in column 0, which the renumbering keeps equal to i + 1.
             For i As Integer = 0 To dgvSR.Rows.Count - 1
                 Dim R As DataGridViewRow = dgvSR.Rows(i)
-                Dim sProductAttributes As String = R.Cells(13).Value
+                Dim sProductAttributes As String = R.Cells(GridColumns.Attributes).Value
                 Dim nAverageCost As Double = 0
                 ' Average cost is taken before this row's stock update, so it reflects stock as it
                 ' stood before the return. Type is Pack or Loose as chosen on the hidden cmbType
                 ' when the row was added.
-                If R.Cells(5).Value.ToString.ToUpper = "PACK" Then
-                    nAverageCost = GetAverageCostForPack(R.Cells(2).Value.ToString, dbCon)
+                If R.Cells(GridColumns.Type).Value.ToString.ToUpper = "PACK" Then
+                    nAverageCost = GetAverageCostForPack(R.Cells(GridColumns.ProductCode).Value.ToString, dbCon)
                 Else
-                    nAverageCost = GetAverageCostForLoose(R.Cells(2).Value.ToString, dbCon)
+                    nAverageCost = GetAverageCostForLoose(R.Cells(GridColumns.ProductCode).Value.ToString, dbCon)
                 End If
 
                 Dim nReturns As Double
@@ -790,45 +789,45 @@ Public Class SaleReturn
                 ' Quantity in loose units. It drives the product stock, ledger, batch and transfer
                 ' increments, while the attribute and location stock commands below receive the
                 ' raw quantity from column 7.
-                Dim PackQuantityInLoose As Double = ConvertPackQuantityToLooseIfAny(R.Cells(5).Value.ToString, R.Cells(4).Value.ToString, R.Cells(7).Value.ToString)
+                Dim PackQuantityInLoose As Double = ConvertPackQuantityToLooseIfAny(R.Cells(GridColumns.Type).Value.ToString, R.Cells(GridColumns.PackQuantity).Value.ToString, R.Cells(GridColumns.Quantity).Value.ToString)
 
                 'This Calculates the new STOCK
-                nPrevReturns = GetStockForProduct(R.Cells(2).Value, Nothing)
+                nPrevReturns = GetStockForProduct(R.Cells(GridColumns.ProductCode).Value, Nothing)
                 ' Despite their names, nPrevReturns and nNewReturns hold the product's stock
                 ' before and after this return; the inventory ledger row records both.
                 nNewReturns = nPrevReturns + PackQuantityInLoose
 
                 'This Calculates the new BONUS
-                If R.Cells(8).Value.ToString = "" Then R.Cells(8).Value = "0" Else R.Cells(8).Value = R.Cells(8).Value
+                If R.Cells(GridColumns.Bonus).Value.ToString = "" Then R.Cells(GridColumns.Bonus).Value = "0" Else R.Cells(GridColumns.Bonus).Value = R.Cells(GridColumns.Bonus).Value
                 ' A blank bonus cell was set to "0" just above, so this conversion succeeds. The
                 ' new bonus total is written to ProductsManager as an absolute value, not as an
                 ' increment.
-                nBonus = CType(R.Cells(8).Value, Double)
-                nPrevBonus = GetBonusForProduct(R.Cells(2).Value, Nothing)
+                nBonus = CType(R.Cells(GridColumns.Bonus).Value, Double)
+                nPrevBonus = GetBonusForProduct(R.Cells(GridColumns.ProductCode).Value, Nothing)
                 nNewBonus = nPrevBonus + nBonus
 
                 'This Calculates the new VALUE
-                nPrevValue = GetCurrentValueForProduct(R.Cells(2).Value, Nothing)
+                nPrevValue = GetCurrentValueForProduct(R.Cells(GridColumns.ProductCode).Value, Nothing)
                 ' nReturns is the row at average cost and is added to CurrentValue. The ledger's
                 ' nNewValue adds the line total at return price instead, and nVal is the
                 ' difference. With price 12, cost 10 and quantity 3: line total 36, nReturns 30,
                 ' nVal 6.
-                nReturns = CType(nAverageCost * R.Cells(7).Value, Double)
-                nNewValue = nPrevValue + CType(R.Cells(11).Value, Double)
-                nVal = CType(R.Cells(11).Value, Double) - nReturns
+                nReturns = CType(nAverageCost * R.Cells(GridColumns.Quantity).Value, Double)
+                nNewValue = nPrevValue + CType(R.Cells(GridColumns.LineTotal).Value, Double)
+                nVal = CType(R.Cells(GridColumns.LineTotal).Value, Double) - nReturns
 
-                dbCon.ExecuteNonQuery(cmd.GetCommand_SaleReturnDetail_Insert(txtSRID.Text, CType(R.Cells(0).Value, Integer), R.Cells(2).Value.ToString, CType(R.Cells(5).Value, String), CType(R.Cells(6).Value, Double), CType(R.Cells(7).Value, Double), CType(IIf(R.Cells(9).Value.ToString = String.Empty, 0, R.Cells(9).Value.ToString), Double), CType(R.Cells(11).Value, Double), CType(nReturns, Double), CType(nVal, Double), CType(R.Cells(12).Value, String), g_SelectedCompanyCode, R.Cells(8).Value), True)
+                dbCon.ExecuteNonQuery(cmd.GetCommand_SaleReturnDetail_Insert(txtSRID.Text, CType(R.Cells(GridColumns.SrNo).Value, Integer), R.Cells(GridColumns.ProductCode).Value.ToString, CType(R.Cells(GridColumns.Type).Value, String), CType(R.Cells(GridColumns.ReturnPrice).Value, Double), CType(R.Cells(GridColumns.Quantity).Value, Double), CType(IIf(R.Cells(GridColumns.Discount_Percentage).Value.ToString = String.Empty, 0, R.Cells(GridColumns.Discount_Percentage).Value.ToString), Double), CType(R.Cells(GridColumns.LineTotal).Value, Double), CType(nReturns, Double), CType(nVal, Double), CType(R.Cells(GridColumns.BatchNo).Value, String), g_SelectedCompanyCode, R.Cells(GridColumns.Bonus).Value), True)
 
                 ' Stock and value are incremented relative to the stored figures inside the SQL,
                 ' while Bonus is set to the total computed in memory above.
-                dbCon.ExecuteNonQuery("Update ProductsManager Set CurrentStockLoose=(CurrentStockLoose+" & PackQuantityInLoose.ToString & "), CurrentValue = CurrentValue + " & nReturns.ToString & ", Bonus = " & nNewBonus & " Where Code='" & SqlText(R.Cells(2).Value) & "'", True)
-                dbCon.ExecuteNonQuery(cmd.GetCommand_InventoryLedger_Insert(dtpDate.Value, R.Cells(2).Value, txtSRID.Text, GetSourceName(Sources.Sale_Return), nPrevReturns, nNewReturns, nPrevValue, nNewValue, g_SelectedCompanyCode, CLng(nPrevBonus), CLng(nNewBonus), sProductAttributes), True)
+                dbCon.ExecuteNonQuery("Update ProductsManager Set CurrentStockLoose=(CurrentStockLoose+" & PackQuantityInLoose.ToString & "), CurrentValue = CurrentValue + " & nReturns.ToString & ", Bonus = " & nNewBonus & " Where Code='" & SqlText(R.Cells(GridColumns.ProductCode).Value) & "'", True)
+                dbCon.ExecuteNonQuery(cmd.GetCommand_InventoryLedger_Insert(dtpDate.Value, R.Cells(GridColumns.ProductCode).Value, txtSRID.Text, GetSourceName(Sources.Sale_Return), nPrevReturns, nNewReturns, nPrevValue, nNewValue, g_SelectedCompanyCode, CLng(nPrevBonus), CLng(nNewBonus), sProductAttributes), True)
 
                 ' For expiring products, batch stock is raised for the row's batch. Zero rows
                 ' updated means no ExpiryManager row matched the product and batch; a toast
                 ' reports it and the save carries on to commit.
-                If Expires(R.Cells(2).Value, dbCon) Then
-                    Dim RowsUpdated As Integer = dbCon.ExecuteNonQuery(cmd.GetCommand_ExpiryManager_Update_IncrementStock(R.Cells(2).Value, R.Cells(12).Value, ConvertPackQuantityToLooseIfAny(R.Cells(5).Value, R.Cells(4).Value, CLng(R.Cells(7).Value)), R.Cells(8).Value), True)
+                If Expires(R.Cells(GridColumns.ProductCode).Value, dbCon) Then
+                    Dim RowsUpdated As Integer = dbCon.ExecuteNonQuery(cmd.GetCommand_ExpiryManager_Update_IncrementStock(R.Cells(GridColumns.ProductCode).Value, R.Cells(GridColumns.BatchNo).Value, ConvertPackQuantityToLooseIfAny(R.Cells(GridColumns.Type).Value, R.Cells(GridColumns.PackQuantity).Value, CLng(R.Cells(GridColumns.Quantity).Value)), R.Cells(GridColumns.Bonus).Value), True)
                     If RowsUpdated = 0 Then
                         ShowMessageToast(Me, "Rows Updated:(" & RowsUpdated.ToString & ") Expiry Information was not updated properly. Invalid Sale Return", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
                     End If
@@ -836,17 +835,17 @@ Public Class SaleReturn
 
                 ' The values in columns 14, 15 and 16 are passed to the attribute stock commands
                 ' in their sub-ledger, route and salesman positions.
-                Dim nSubLedgerAccountCode As String = R.Cells(14).Value
-                Dim nSalesmanCode As String = R.Cells(15).Value
-                Dim nRouteCode As String = R.Cells(16).Value
+                Dim nSubLedgerAccountCode As String = R.Cells(GridColumns.InventoryAccountCode).Value
+                Dim nSalesmanCode As String = R.Cells(GridColumns.IncomeAccountCode).Value
+                Dim nRouteCode As String = R.Cells(GridColumns.COGSAccountCode).Value
 
                 'Update Item Attributes
-                nPrevReturns = GetStockForProductAttributes(R.Cells(2).Value, sProductAttributes, dbCon)
+                nPrevReturns = GetStockForProductAttributes(R.Cells(GridColumns.ProductCode).Value, sProductAttributes, dbCon)
                 nNewReturns = PackQuantityInLoose + nPrevReturns
-                nPrevValue = GetCurrentValueForProductAttributes(R.Cells(2).Value, sProductAttributes, dbCon)
+                nPrevValue = GetCurrentValueForProductAttributes(R.Cells(GridColumns.ProductCode).Value, sProductAttributes, dbCon)
                 ' nReturns is reset to the line total here, so attribute and location stock are
                 ' valued at return price rather than at average cost.
-                nReturns = R.Cells(11).Value
+                nReturns = R.Cells(GridColumns.LineTotal).Value
                 nNewValue = nPrevValue + nReturns
 
                 nPrevBonus = 0
@@ -854,29 +853,29 @@ Public Class SaleReturn
 
                 ' One attribute detail row per line, keyed by line number and return number.
                 ' PopulateGrid later joins on these to fill the Attributes column.
-                dbCon.ExecuteNonQuery(cmd.GetCommand_ItemAttributesStockDetail_Insert(R.Cells(2).Value, CType(i + 1, Integer), sProductAttributes, txtSRID.Text, GetSourceName(Sources.Sale_Return)), True)
+                dbCon.ExecuteNonQuery(cmd.GetCommand_ItemAttributesStockDetail_Insert(R.Cells(GridColumns.ProductCode).Value, CType(i + 1, Integer), sProductAttributes, txtSRID.Text, GetSourceName(Sources.Sale_Return)), True)
 
                 ' Insert-or-update on product plus attribute text. A new pair gets a stock row
                 ' with the entered quantity and value; an existing pair is incremented and has its
                 ' codes rewritten.
-                If dbCon.ExecuteScalar("Select 1 From [ItemAttributesCurrentStock] Where ProductCode='" & SqlText(R.Cells(2).Value) & "' And Attributes='" & SqlText(sProductAttributes) & "'") Is Nothing Then
-                    dbCon.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_Insert(R.Cells(2).Value, sProductAttributes, R.Cells(7).Value, nReturns, nSubLedgerAccountCode, nRouteCode, nSalesmanCode), True)
+                If dbCon.ExecuteScalar("Select 1 From [ItemAttributesCurrentStock] Where ProductCode='" & SqlText(R.Cells(GridColumns.ProductCode).Value) & "' And Attributes='" & SqlText(sProductAttributes) & "'") Is Nothing Then
+                    dbCon.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_Insert(R.Cells(GridColumns.ProductCode).Value, sProductAttributes, R.Cells(GridColumns.Quantity).Value, nReturns, nSubLedgerAccountCode, nRouteCode, nSalesmanCode), True)
                 Else
-                    dbCon.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_UpdateIncrementStock(R.Cells(2).Value, sProductAttributes, R.Cells(7).Value, nReturns), True)
-                    dbCon.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_UpdateAccounts(R.Cells(2).Value, sProductAttributes, nSubLedgerAccountCode, nRouteCode, nSalesmanCode), True)
+                    dbCon.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_UpdateIncrementStock(R.Cells(GridColumns.ProductCode).Value, sProductAttributes, R.Cells(GridColumns.Quantity).Value, nReturns), True)
+                    dbCon.ExecuteNonQuery(cmd.GetCommand_ItemAttributesCurrentStock_UpdateAccounts(R.Cells(GridColumns.ProductCode).Value, sProductAttributes, nSubLedgerAccountCode, nRouteCode, nSalesmanCode), True)
                 End If
 
                 'Insert Stock By Location
-                sProductAttributes = CType(R.Cells(13).Value, String)
+                sProductAttributes = CType(R.Cells(GridColumns.Attributes).Value, String)
 
                 ' Every line also records a transfer into location "1" under the single transfer
                 ' ID fetched before the transaction. The same insert-or-increment pattern then
                 ' applies to StockByLocation.
-                dbCon.ExecuteNonQuery(cmd.GetCommand_StockTransfers_Insert(nID, CType(i + 1, Integer), dtpDate.Value, GetSourceName(Sources.Sale_Return), "1", R.Cells(2).Value, sProductAttributes, PackQuantityInLoose, LoginedUserName), True)
-                If dbCon.ExecuteScalar("Select 1 From [StockByLocation] Where LocationCode='1' And ProductCode='" & SqlText(R.Cells(2).Value) & "' And Attributes='" & SqlText(sProductAttributes) & "'") Is Nothing Then
-                    dbCon.ExecuteNonQuery(cmd.GetCommand_StockByLocation_Insert(1, R.Cells(2).Value, sProductAttributes, R.Cells(7).Value, nReturns), True)
+                dbCon.ExecuteNonQuery(cmd.GetCommand_StockTransfers_Insert(nID, CType(i + 1, Integer), dtpDate.Value, GetSourceName(Sources.Sale_Return), "1", R.Cells(GridColumns.ProductCode).Value, sProductAttributes, PackQuantityInLoose, LoginedUserName), True)
+                If dbCon.ExecuteScalar("Select 1 From [StockByLocation] Where LocationCode='1' And ProductCode='" & SqlText(R.Cells(GridColumns.ProductCode).Value) & "' And Attributes='" & SqlText(sProductAttributes) & "'") Is Nothing Then
+                    dbCon.ExecuteNonQuery(cmd.GetCommand_StockByLocation_Insert(1, R.Cells(GridColumns.ProductCode).Value, sProductAttributes, R.Cells(GridColumns.Quantity).Value, nReturns), True)
                 Else
-                    dbCon.ExecuteNonQuery(cmd.GetCommand_StockByLocation_UpdateIncrementStock(1, R.Cells(2).Value, sProductAttributes, R.Cells(7).Value, nReturns), True)
+                    dbCon.ExecuteNonQuery(cmd.GetCommand_StockByLocation_UpdateIncrementStock(1, R.Cells(GridColumns.ProductCode).Value, sProductAttributes, R.Cells(GridColumns.Quantity).Value, nReturns), True)
                 End If
 
             Next
@@ -951,21 +950,21 @@ Public Class SaleReturn
                 ' Recomputed here after this save's own stock and value updates, so the cost can
                 ' differ from the one used in the stock loop above.
                 Dim nAverageCost As Double = 0
-                If R.Cells(5).Value.ToString.ToUpper = "PACK" Then
-                    nAverageCost = GetAverageCostForPack(R.Cells(2).Value.ToString, dbCon)
+                If R.Cells(GridColumns.Type).Value.ToString.ToUpper = "PACK" Then
+                    nAverageCost = GetAverageCostForPack(R.Cells(GridColumns.ProductCode).Value.ToString, dbCon)
                 Else
-                    nAverageCost = GetAverageCostForLoose(R.Cells(2).Value.ToString, dbCon)
+                    nAverageCost = GetAverageCostForLoose(R.Cells(GridColumns.ProductCode).Value.ToString, dbCon)
                 End If
 
-                Dim nCOGS As Double = nAverageCost * R.Cells(7).Value
-                nJAAccountCode = IIf(Utility.GlobalOptions.bItemAttributes And Not g_AttributesCategory = "Item Level Attributes", R.Cells(14).Value, GetProductInventoryAccount(R.Cells(2).Value, True, dbCon))
+                Dim nCOGS As Double = nAverageCost * R.Cells(GridColumns.Quantity).Value
+                nJAAccountCode = IIf(Utility.GlobalOptions.bItemAttributes And Not g_AttributesCategory = "Item Level Attributes", R.Cells(GridColumns.InventoryAccountCode).Value, GetProductInventoryAccount(R.Cells(GridColumns.ProductCode).Value, True, dbCon))
                 ' Column 13's attribute text is passed as the last InsertJournalEntry argument on
                 ' each of the row's three lines.
-                Dim nSubLedgerCode As String = R.Cells(13).Value
+                Dim nSubLedgerCode As String = R.Cells(GridColumns.Attributes).Value
                 ' The product code goes into nJALink, which is a Long, so the code must be
                 ' numeric; nJAActualID carries the quantity.
-                nJALink = R.Cells(2).Value
-                nJAActualID = R.Cells(7).Value
+                nJALink = R.Cells(GridColumns.ProductCode).Value
+                nJAActualID = R.Cells(GridColumns.Quantity).Value
                 nJACredit = nCOGS
                 nJADebit = 0
                 g_AccountOpeningBalance = GetAccountClosingBalance(nJAAccountCode, g_SelectedCompanyCode, dbCon)
@@ -974,10 +973,10 @@ Public Class SaleReturn
                 InsertJournalEntry(nJournalID, nJADate, nJASource, nJASourceID, nJAAccountCode, nJASLCode, nJALink, nJAActualID, nJASalesManCode, nJASubLedgerCode, nJASR, nJADistributors, nJADescription, nJACredit, nJADebit, g_AccountOpeningBalance, g_AccountClosingBalance, g_SelectedCompanyCode, dbCon, nSubLedgerCode)
                 g_AccountsListForVoucher.Add(New Utility.AccountInfoForVoucher(nJAAccountCode, GetAccountNameForCode(nJAAccountCode, dbCon), nJADescription, nJACredit, nJADebit))
 
-                nJAAccountCode = IIf(Utility.GlobalOptions.bItemAttributes And Not g_AttributesCategory = "Item Level Attributes", R.Cells(15).Value, GetProductIncomeAccount(R.Cells(2).Value, True, dbCon))
-                nJALink = R.Cells(2).Value
-                nJAActualID = R.Cells(7).Value
-                nJACredit = R.Cells(11).Value
+                nJAAccountCode = IIf(Utility.GlobalOptions.bItemAttributes And Not g_AttributesCategory = "Item Level Attributes", R.Cells(GridColumns.IncomeAccountCode).Value, GetProductIncomeAccount(R.Cells(GridColumns.ProductCode).Value, True, dbCon))
+                nJALink = R.Cells(GridColumns.ProductCode).Value
+                nJAActualID = R.Cells(GridColumns.Quantity).Value
+                nJACredit = R.Cells(GridColumns.LineTotal).Value
                 nJADebit = 0
                 g_AccountOpeningBalance = GetAccountClosingBalance(nJAAccountCode, g_SelectedCompanyCode, dbCon)
                 g_DebitOrCreditAmount = DebitOrCreditAccount(nJAAccountCode, AccountTypes.Creditor, g_SelectedCompanyCode, nJACredit, nJADebit, dbCon)
@@ -987,9 +986,9 @@ Public Class SaleReturn
                 g_AccountsListForVoucher.Add(New Utility.AccountInfoForVoucher(nJAAccountCode, GetAccountNameForCode(nJAAccountCode, dbCon), nJADescription, nJACredit, nJADebit))
 
 
-                nJAAccountCode = IIf(Utility.GlobalOptions.bItemAttributes And Not g_AttributesCategory = "Item Level Attributes", R.Cells(16).Value, GetProductCOGSAccount(R.Cells(2).Value, True, dbCon))
-                nJALink = R.Cells(2).Value
-                nJAActualID = R.Cells(7).Value
+                nJAAccountCode = IIf(Utility.GlobalOptions.bItemAttributes And Not g_AttributesCategory = "Item Level Attributes", R.Cells(GridColumns.COGSAccountCode).Value, GetProductCOGSAccount(R.Cells(GridColumns.ProductCode).Value, True, dbCon))
+                nJALink = R.Cells(GridColumns.ProductCode).Value
+                nJAActualID = R.Cells(GridColumns.Quantity).Value
                 nJACredit = 0
                 nJADebit = nCOGS
                 g_AccountOpeningBalance = GetAccountClosingBalance(nJAAccountCode, g_SelectedCompanyCode, dbCon)
@@ -1138,8 +1137,8 @@ Public Class SaleReturn
             ' The batch comparison treats no selection as an empty string. Quantities merge
             ' through CInt, so fractional input is rounded, and the write raises CellValueChanged
             ' for that row.
-            If R.Cells("ProductCode").Value = txtProductCode.Text.Trim And R.Cells(13).Value = sProductAttributes And R.Cells(12).Value = If(cmbBatchNo.SelectedItem, "") And Not txtProductCode.Text.Trim = String.Empty Then
-                R.Cells(7).Value = CInt(R.Cells(7).Value) + CInt(txtQuantity.Text)
+            If R.Cells("ProductCode").Value = txtProductCode.Text.Trim And R.Cells(GridColumns.Attributes).Value = sProductAttributes And R.Cells(GridColumns.BatchNo).Value = If(cmbBatchNo.SelectedItem, "") And Not txtProductCode.Text.Trim = String.Empty Then
+                R.Cells(GridColumns.Quantity).Value = CInt(R.Cells(GridColumns.Quantity).Value) + CInt(txtQuantity.Text)
                 bLineExists = True
             End If
         Next
@@ -1193,9 +1192,9 @@ Public Class SaleReturn
         Dim dbCon As New DBConn
         Try
             dbCon.Open()
-            Dim nQuantity As Double = dgvSR.Rows(e.RowIndex).Cells(7).Value
-            Dim nLineTotal As Double = (CDbl(dgvSR.Rows(e.RowIndex).Cells(6).Value) * CDbl(dgvSR.Rows(e.RowIndex).Cells(7).Value)) - (CDbl(dgvSR.Rows(e.RowIndex).Cells(7).Value) * CDbl(IIf(dgvSR.Rows(e.RowIndex).Cells(10).Value.ToString = String.Empty, 0, dgvSR.Rows(e.RowIndex).Cells(10).Value)))
-            dgvSR.Rows(e.RowIndex).Cells(11).Value = nLineTotal
+            Dim nQuantity As Double = dgvSR.Rows(e.RowIndex).Cells(GridColumns.Quantity).Value
+            Dim nLineTotal As Double = (CDbl(dgvSR.Rows(e.RowIndex).Cells(GridColumns.ReturnPrice).Value) * CDbl(dgvSR.Rows(e.RowIndex).Cells(GridColumns.Quantity).Value)) - (CDbl(dgvSR.Rows(e.RowIndex).Cells(GridColumns.Quantity).Value) * CDbl(IIf(dgvSR.Rows(e.RowIndex).Cells(GridColumns.Discount).Value.ToString = String.Empty, 0, dgvSR.Rows(e.RowIndex).Cells(GridColumns.Discount).Value)))
+            dgvSR.Rows(e.RowIndex).Cells(GridColumns.LineTotal).Value = nLineTotal
 
             If bViewMode Then
                 If txtDiscountRs.Text > 0 Then
