@@ -55,6 +55,7 @@ Public Class LabelsTests
     <Fact>
     Public Sub ThermalLabel()
         Using App As New Program
+            Program.Execute("Insert Into ProductsManager (Code, Name, CurrentStockLoose, LastSalePriceLoose, IsActive, Barcode, CompanyCode) Values (2, 'Milk', 3, 90, 1, '01234567890', 1)")
             Dim Screen = OpenLabels(App, "StickerThermal")
             Screen.txtColorSize.Text = "Large"
             Dim Report = DirectCast(Previewed(AddressOf Screen.btnPrintPreview.PerformClick).Single(), BarcodeXtraReport)
@@ -65,6 +66,16 @@ Public Class LabelsTests
 
             Screen.txtCopies.Text = "2"
             Assert.Equal(2, Printed("BarcodeXtraReport", AddressOf Screen.btnPrint.PerformClick))
+
+            ' The hidden starting position does not stop a barcode that starts with 0.
+            Screen.cmbProducts.SelectedItem = "Milk"
+            Assert.Equal("01234567890", DirectCast(Previewed(AddressOf Screen.btnPrintPreview.PerformClick).Single(), BarcodeXtraReport).BarCodeControl.Text)
+            Assert.Equal(1, Printed("BarcodeXtraReport", AddressOf Screen.btnPrint.PerformClick))
+            ' A product whose barcode changed after the list was loaded leaves the barcode box empty.
+            Dim Fresh = App.Open(Of PrintBarcodes)(App.Main.mnuPrintBarcodes)
+            Program.Execute("Update ProductsManager Set Barcode='123' Where Code=2")
+            Fresh.cmbProducts.SelectedItem = "Milk"
+            Assert.Equal("Milk", Fresh.txtProductName.Text)
         End Using
     End Sub
 

@@ -116,6 +116,22 @@ Public Class StockTests
             F.btnAdd.PerformClick()
             F.btnSave.PerformClick()
             Assert.Equal(5.0, CDbl(Program.Scalar("Select Quantity From StockBySaleMan Where SalesManCode=2 And ProductCode=1")))
+
+            ' A second screen opened meanwhile draws the same issue number: its save fails whole and keeps its lines.
+            Product(2, "Tea", 10, 50, 8)
+            Dim G = App.Open(Of IssueStock)(App.Main.mnuIssueStock)
+            F.SearchLookUpEditSalesMan.EditValue = 2L
+            F.SearchLookUpEditProducts.EditValue = 1L
+            F.btnAdd.PerformClick()
+            F.btnSave.PerformClick()
+            G.SearchLookUpEditSalesMan.EditValue = 2L
+            For Each Code As Long In {2L, 1L}
+                G.SearchLookUpEditProducts.EditValue = Code
+                G.btnAdd.PerformClick()
+            Next
+            Assert.Single(Answering(AddressOf G.btnSave.PerformClick))
+            Assert.Equal(2, G.dgvIssueStock.Rows.Count)
+            Assert.Equal(0L, CLng(Program.Scalar("Select Count(*) From IssueStock Where ProductCode=2")))
         End Using
     End Sub
 
@@ -150,6 +166,22 @@ Public Class StockTests
             Dim Received = Rows("Select RecieveCode, SalesManCode, ProductCode, Quantity From RecieveStock").Single()
             Assert.Equal({1.0, 2.0, 1.0, 3.0}, Received.ItemArray.Take(4).Select(Function(v) CDbl(v)).ToArray())
             Assert.Equal(1.0, CDbl(Program.Scalar("Select Quantity From StockBySaleMan Where SalesManCode=2 And ProductCode=1")))
+
+            ' A second screen opened meanwhile draws the same receipt number: its save fails whole and keeps its lines.
+            Product(2, "Tea", 10, 50, 8)
+            Dim G = App.Open(Of RecieveStock)(App.Main.mnuRecieveStock)
+            F.SearchLookUpEditSalesMan.EditValue = 2L
+            F.SearchLookUpEditProducts.EditValue = 1L
+            F.btnAdd.PerformClick()
+            F.btnSave.PerformClick()
+            G.SearchLookUpEditSalesMan.EditValue = 2L
+            For Each Code As Long In {2L, 1L}
+                G.SearchLookUpEditProducts.EditValue = Code
+                G.btnAdd.PerformClick()
+            Next
+            Assert.Single(Answering(AddressOf G.btnSave.PerformClick))
+            Assert.Equal(2, G.dgvRecieveStock.Rows.Count)
+            Assert.Equal(0L, CLng(Program.Scalar("Select Count(*) From RecieveStock Where ProductCode=2")))
         End Using
     End Sub
 

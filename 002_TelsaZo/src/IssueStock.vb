@@ -205,8 +205,12 @@ Public Class IssueStock
         ' ResetControls, which draws a new issue number and empties the grid.
         If Not VerifySave() Then Exit Sub
         If Not ValidateGridForBarCode() Then Exit Sub
-        SaveIssueStock()
-        ResetControls()
+        Try
+            SaveIssueStock()
+            ResetControls()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
 
     End Sub
     ''' <summary>
@@ -237,24 +241,30 @@ Public Class IssueStock
     ''' Two passes share one open connection. The first writes an issue line per row with the
     ''' current issue number, salesperson, product, quantity, current time and logged-in user. The
     ''' second uses ProductExist to choose between the salesperson-stock update command and the
-    ''' insert command for each product.
+    ''' insert command for each product. Both run in one transaction: an error writes nothing and goes
+    ''' to the caller.
     ''' </summary>
     Sub SaveIssueStock()
         Dim cn As New DBConn
         cn.Open()
-        For i As Integer = 0 To dgvIssueStock.Rows.Count - 1
-            Dim dgvr As DataGridViewRow = dgvIssueStock.Rows(i)
-            cn.ExecuteNonQuery(cmd.GetCommand_IssueStock_Insert(txtIssueStockID.Text, SearchLookUpEditSalesMan.EditValue, dgvr.Cells("ProductCode").Value.ToString, CDbl(dgvr.Cells("Quantity").Value.ToString), Now, LoginedUserName), True)
-        Next
-        For i As Integer = 0 To dgvIssueStock.Rows.Count - 1
-            Dim dgvr As DataGridViewRow = dgvIssueStock.Rows(i)
-            If ProductExist(dgvr.Cells("ProductCode").Value, SearchLookUpEditSalesMan.EditValue, cn) Then
-                cn.ExecuteNonQuery(cmd.GetCommand_StockBySaleMane_Update(SearchLookUpEditSalesMan.EditValue, dgvr.Cells("ProductCode").Value.ToString, CDbl(dgvr.Cells("Quantity").Value.ToString)), True)
-            Else
-                cn.ExecuteNonQuery(cmd.GetCommand_StockBySaleMan_Insert(SearchLookUpEditSalesMan.EditValue, dgvr.Cells("ProductCode").Value.ToString, CDbl(dgvr.Cells("Quantity").Value.ToString)), True)
-            End If
-        Next
-        cn.Close()
+        cn.BeginTransaction()
+        Try
+            For i As Integer = 0 To dgvIssueStock.Rows.Count - 1
+                Dim dgvr As DataGridViewRow = dgvIssueStock.Rows(i)
+                cn.ExecuteNonQuery(cmd.GetCommand_IssueStock_Insert(txtIssueStockID.Text, SearchLookUpEditSalesMan.EditValue, dgvr.Cells("ProductCode").Value.ToString, CDbl(dgvr.Cells("Quantity").Value.ToString), Now, LoginedUserName), True)
+            Next
+            For i As Integer = 0 To dgvIssueStock.Rows.Count - 1
+                Dim dgvr As DataGridViewRow = dgvIssueStock.Rows(i)
+                If ProductExist(dgvr.Cells("ProductCode").Value, SearchLookUpEditSalesMan.EditValue, cn) Then
+                    cn.ExecuteNonQuery(cmd.GetCommand_StockBySaleMane_Update(SearchLookUpEditSalesMan.EditValue, dgvr.Cells("ProductCode").Value.ToString, CDbl(dgvr.Cells("Quantity").Value.ToString)), True)
+                Else
+                    cn.ExecuteNonQuery(cmd.GetCommand_StockBySaleMan_Insert(SearchLookUpEditSalesMan.EditValue, dgvr.Cells("ProductCode").Value.ToString, CDbl(dgvr.Cells("Quantity").Value.ToString)), True)
+                End If
+            Next
+            cn.CommitTransaction()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
 

@@ -665,13 +665,13 @@ Public Class PrintBarcodes
     ''' report for the current LabelPrinterType.
     ''' </summary>
     Private Sub btnPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPreview.Click
-        ' The starting-position checks below run for every layout, including those where that box
-        ' is hidden, so its value must be from 1 to 40 even for thermal printing.
+        ' The starting-position checks below run only for A4 sheets, the one layout that reads
+        ' that box; the others hide it.
         If Not IsNumericGreaterThanZero(txtCopies.Text) Then
             ShowMessageToast(Me, "Copies count should numeric and greater than zero.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
-        ElseIf Not IsNumericGreaterThanZero(txtStartingPosition.Text) Then
+        ElseIf LabelPrinterType = LabelPrinters.A4Stickers AndAlso Not IsNumericGreaterThanZero(txtStartingPosition.Text) Then
             ShowMessageToast(Me, "Starting Position should numeric and greater than zero.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
-        ElseIf Not IsBetweenRange(txtStartingPosition.Text) Then
+        ElseIf LabelPrinterType = LabelPrinters.A4Stickers AndAlso Not IsBetweenRange(txtStartingPosition.Text) Then
             ' IsBetweenRange is the only range check on the starting position; its message states
             ' the accepted range as 1 to 40.
             ShowMessageToast(Me, "Starting Position should between 1 to 40", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
@@ -915,14 +915,14 @@ Public Class PrintBarcodes
     End Sub
 
     ''' <summary>
-    ''' Loads the chosen product, then copies the first character of the barcode box into the
-    ''' starting position.
+    ''' Loads the chosen product, then copies the first character of the barcode box, when it holds
+    ''' one, into the starting position.
     ''' </summary>
     Private Sub cmbProducts_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbProducts.SelectedIndexChanged
         PopulateBarcode()
-        ' For example, the barcode 31234567890 sets the starting position to 3. If the barcode box
-        ' is still empty here, Substring(0, 1) throws ArgumentOutOfRangeException.
-        Me.txtStartingPosition.Text = Me.txtBarcode.Text.Substring(0, 1)
+        ' For example, the barcode 31234567890 sets the starting position to 3. An empty barcode
+        ' box leaves it as it was.
+        If Me.txtBarcode.Text <> "" Then Me.txtStartingPosition.Text = Me.txtBarcode.Text.Substring(0, 1)
     End Sub
 
     ''' <summary>
@@ -994,7 +994,7 @@ Public Class PrintBarcodes
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         If Not IsNumericGreaterThanZero(txtCopies.Text) Then
             ShowMessageToast(Me, "Copies count should numeric and greater than zero.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
-        ElseIf Not IsNumericGreaterThanZero(txtStartingPosition.Text) Then
+        ElseIf LabelPrinterType = LabelPrinters.A4Stickers AndAlso Not IsNumericGreaterThanZero(txtStartingPosition.Text) Then
             ShowMessageToast(Me, "Starting Position should numeric and greater than zero.", LansatoEntityFormSimple.ToastPosition.ScreenCenter, LansatoEntityFormSimple.ToastIcon.Information)
         Else
             ' Same Int16 limit of 32767 as in the preview handler.

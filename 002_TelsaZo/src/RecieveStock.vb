@@ -104,9 +104,13 @@ Public Class RecieveStock
         If VerifySave() = False Then Exit Sub
         If ValidateGridForBarCode() = False Then Exit Sub
 
-        SaveRecieveStock()
+        Try
+            SaveRecieveStock()
 
-        ResetControls()
+            ResetControls()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     ''' <summary>
@@ -203,31 +207,37 @@ Public Class RecieveStock
     ''' <summary>
     ''' Works in two passes on one connection. The first inserts every receipt line under the same
     ''' receipt ID, user and time. The second adjusts the salesman's return record only for products
-    ''' that already exist for that salesman.
+    ''' that already exist for that salesman. Both run in one transaction: an error writes nothing and
+    ''' goes to the caller.
     ''' </summary>
     Sub SaveRecieveStock()
         Dim db As New DBConn
         db.Open()
+        db.BeginTransaction()
+        Try
 
-        For i As Integer = 0 To dgvRecieveStock.Rows.Count - 1
-            Dim Row As DataGridViewRow = dgvRecieveStock.Rows(i)
-            db.ExecuteNonQuery(cmd.GetCommand_RecieveStock_Insert( _
-                               txtRecieveStockID.Text, _
-                               SearchLookUpEditSalesMan.EditValue, _
-                               CLng(Row.Cells("ProductCode").Value.ToString), _
-                               CDbl(Row.Cells("Quantity").Value.ToString), _
-                               Now, LoginedUserName), True)
+            For i As Integer = 0 To dgvRecieveStock.Rows.Count - 1
+                Dim Row As DataGridViewRow = dgvRecieveStock.Rows(i)
+                db.ExecuteNonQuery(cmd.GetCommand_RecieveStock_Insert( _
+                                   txtRecieveStockID.Text, _
+                                   SearchLookUpEditSalesMan.EditValue, _
+                                   CLng(Row.Cells("ProductCode").Value.ToString), _
+                                   CDbl(Row.Cells("Quantity").Value.ToString), _
+                                   Now, LoginedUserName), True)
 
-        Next
+            Next
 
-        For i As Integer = 0 To dgvRecieveStock.Rows.Count - 1
-            Dim Row As DataGridViewRow = dgvRecieveStock.Rows(i)
-            If ProductExist(Row.Cells("ProductCode").Value, SearchLookUpEditSalesMan.EditValue, db) Then
-                db.ExecuteNonQuery(cmd.GetCommand_StockReturnBySaleMane_Update(SearchLookUpEditSalesMan.EditValue, CLng(Row.Cells("ProductCode").Value.ToString), CDbl(Row.Cells("Quantity").Value.ToString)), True)
-            End If
-        Next
+            For i As Integer = 0 To dgvRecieveStock.Rows.Count - 1
+                Dim Row As DataGridViewRow = dgvRecieveStock.Rows(i)
+                If ProductExist(Row.Cells("ProductCode").Value, SearchLookUpEditSalesMan.EditValue, db) Then
+                    db.ExecuteNonQuery(cmd.GetCommand_StockReturnBySaleMane_Update(SearchLookUpEditSalesMan.EditValue, CLng(Row.Cells("ProductCode").Value.ToString), CDbl(Row.Cells("Quantity").Value.ToString)), True)
+                End If
+            Next
 
-        db.Close()
+            db.CommitTransaction()
+        Finally
+            db.Close()
+        End Try
     End Sub
 
     Private Sub btnReset_Click(sender As System.Object, e As System.EventArgs) Handles btnReset.Click
